@@ -196,7 +196,7 @@ Public Class DemoMaker
                     CacheKey.SetValue("Wh", CCryptography.Encrypt("0"))
                     CacheKey.SetValue("WD", CCryptography.Encrypt(msExpires))
                     msStatusDaysRemaining = CInt(AllowedValue)
-                    msStatusText = "There are " & AllowedValue & " days remaining"
+                    msStatusText = StatusString(Type.dmDate, CInt(AllowedValue))
                 Case Else
                     CacheKey.SetValue("Wh", CCryptography.Encrypt(msExpires))
                     CacheKey.SetValue("WD", CCryptography.Encrypt(Date.Today.ToString()))
