@@ -11,6 +11,9 @@ Public Module App
     Public ConnectionString As String
     Public RootCatalog As CatalogNode
 
+    ' The folder of the program's assembly, where its database, schema script and Reports.xml lie.
+    Private ReadOnly ProgramFolder As String = IO.Path.GetDirectoryName(GetType(App).Assembly.Location)
+
     <STAThread()> _
     Public Sub Main()
         Application.Run(New frmMain)
@@ -22,7 +25,7 @@ Public Module App
     ''' </summary>
     Public Sub InitializeApp(ByVal form As frmMain)
         MainForm = form
-        ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\AppointmentBook.mdb"
+        ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ProgramFolder & "\AppointmentBook.mdb"
         DataManager = New AppointmentBookDataManager
         RootCatalog = New CatalogNode("Home", "Home", frmMain.siAppointmentBook, CatalogType.Home, _
             New CatalogNode("Task Views", "Group1", frmMain.siFolder, CatalogType.CatalogGroup1, _
@@ -44,7 +47,7 @@ Public Module App
     ''' a trailing separator.
     ''' </summary>
     Public Function GetLayoutDataPath() As String
-        Return Application.StartupPath
+        Return ProgramFolder
     End Function
 
 End Module

@@ -1,0 +1,46 @@
+' Starts the program as its Sub Main does, on a new database, for the tests.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module TestApp
+
+    ''' <summary>
+    ''' Closes a main window left by an earlier test, removes the database so that the program
+    ''' creates it anew from its script, and builds frmMain, which shows the Home view.
+    ''' </summary>
+    Public Function Start() As frmMain
+        If App.MainForm IsNot Nothing Then
+            App.MainForm.Close()
+            App.MainForm.Dispose()
+        End If
+        Dim db As String = IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb")
+        If IO.File.Exists(db) Then IO.File.Delete(db)
+        Dim main As New frmMain
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Runs act; when it waits in a modal dialog (a message box or a ShowDialog form), hands that
+    ''' dialog to answer, which closes it (for example by setting its DialogResult).
+    ''' </summary>
+    Public Sub WhenModal(ByVal answer As Action(Of Form), ByVal act As Action)
+        Dim t As New Timer
+        t.Interval = 200
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.Modal Then
+                                       t.Stop()
+                                       answer(f)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+End Module
