@@ -433,10 +433,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim dt As DataTable = ds.ProductCategories.GetChanges()
             If dt Is Nothing Then Return True
-            daProductCategories.Update(dt)
+            ' The rows of ds itself are saved, so a new row takes its database key in place.
+            daProductCategories.Update(ds.ProductCategories)
             ds.AcceptChanges()
-            'The above accepts all changes so the errors can be lost unless merged
-            ds.Merge(dt)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -601,10 +600,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim dt As DataTable = ds.ServiceCategories.GetChanges()
             If dt Is Nothing Then Return True
-            daServiceCategories.Update(dt)
+            ' The rows of ds itself are saved, so a new row takes its database key in place.
+            daServiceCategories.Update(ds.ServiceCategories)
             ds.AcceptChanges()
-            'The above accepts all changes so the errors can be lost unless merged
-            ds.Merge(dt)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -92,10 +92,10 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim appDT As DataTable = ds.Shippers.GetChanges()
             If appDT Is Nothing Then Return True
-            daShippers.Update(appDT)
-            ' This uses the same save, accept and merge sequence as UpdateServices.
+            ' The rows of ds itself are saved, so a new shipper takes its database key in place
+            ' (a merged copy would come in beside the row with the temporary key).
+            daShippers.Update(ds.Shippers)
             ds.AcceptChanges()
-            ds.Merge(appDT)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -166,8 +166,8 @@ Partial Public Class AppointmentBookDataManager
             ' Try to update the related order details table.
             Dim childView As DataView = dataRow.CreateChildView("OrdersOrderDetails")
             ' With no detail rows this ReDim gives an empty array, and Update sends nothing. The
-            ' child view holds current rows only, so detail rows deleted from this order are not
-            ' in it.
+            ' child view also holds the detail rows deleted from this order, so they are deleted.
+            childView.RowStateFilter = DataViewRowState.CurrentRows Or DataViewRowState.Deleted
             ReDim rows(childView.Count - 1)
             Dim i As Integer
             For i = 0 To childView.Count - 1
@@ -289,14 +289,15 @@ Partial Public Class AppointmentBookDataManager
             ' Try to update the related purchase details table.
             Dim cView As DataView = dataRow.CreateChildView("PurchasesPurchaseDetails")
             ' As with order details, no child rows gives an empty array, and deleted child rows
-            ' are not in the view.
+            ' are in the view.
+            cView.RowStateFilter = DataViewRowState.CurrentRows Or DataViewRowState.Deleted
             ReDim rows(cView.Count - 1)
             Dim i As Integer
             For i = 0 To cView.Count - 1
                 rows(i) = cView(i).Row
-                ' Each detail row with PurchaseType 2 goes through UpdateStock with its ItemID and
+                ' Each new detail row with PurchaseType 2 goes through UpdateStock with its ItemID and
                 ' Quantity before the details are saved.
-                If rows(i)("PurchaseType") = 2 Then
+                If rows(i).RowState = DataRowState.Added AndAlso rows(i)("PurchaseType") = 2 Then
                     UpdateStock(CInt(rows(i)("ItemID")), CInt(rows(i)("Quantity")))
                 End If
 
@@ -311,7 +312,11 @@ Partial Public Class AppointmentBookDataManager
 
 
     Private Sub UpdateStock(ByVal ItemID As Integer, ByVal quantity As Integer)
-        Dim cmd As New OleDbCommand("SELECT @@IDENTITY", ApptBookConnection)
+        Dim cmd As New OleDbCommand("UPDATE Products SET UnitsInStock = UnitsInStock - ? WHERE ProductID = ?", ApptBookConnection)
+        cmd.Parameters.Add("Quantity", quantity)
+        cmd.Parameters.Add("ProductID", ItemID)
+        If Not (ApptBookConnection.State = ConnectionState.Open) Then ApptBookConnection.Open()
+        cmd.ExecuteNonQuery()
         cmd.Dispose()
     End Sub
 
