@@ -264,6 +264,7 @@ Namespace Janus.Windows.GridEX.EditControls
 
         Private Sub Relist()
             mSetting = True
+            mBox.SelectedIndex = -1
             mBox.Items.Clear()
             For Each it As GridEXValueListItem In ValueList : mBox.Items.Add(it) : Next
             mSetting = False
