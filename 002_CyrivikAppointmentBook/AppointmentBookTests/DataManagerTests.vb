@@ -208,4 +208,30 @@ Public Class DataManagerTests
         End Try
     End Sub
 
+    ' A shipper added in the order editor's Shippers dialog is saved with the whole dataset and comes
+    ' back once, with its database key, in the editor's Ship Via list.
+    <Fact>
+    Public Sub AShipperAddedFromAnOrderShowsOnceInShipVia()
+        TestApp.Start()
+        Seed()
+        Db("INSERT INTO Orders (OrderID, CustomerID, EmployeeID, ShipVia) VALUES (1, 'C1', 7, 3)")
+        Dim orders As IView = Quiet(Function() Dm.CreateOrdersView())
+        Dm.EditOrder(orders.DataSet.Orders.DefaultView(0))
+        Dim f As frmOrders = Application.OpenForms.OfType(Of frmOrders)().Single()
+        Try
+            TestApp.WhenModal(Sub(d)
+                                  Dim g As Janus.Windows.GridEX.GridEX = CType(d.Controls.Find("GridEX1", True)(0), Janus.Windows.GridEX.GridEX)
+                                  CType(d.Controls.Find("btnAdd", True)(0), Button).PerformClick()
+                                  g.SetValue("CompanyName", "Rail")
+                                  g.UpdateData()
+                                  CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                              End Sub, Sub() CType(f.Controls.Find("btnShipppers", True)(0), Button).PerformClick())
+            Dim shipVia As Janus.Windows.GridEX.EditControls.ValueListUpDown = CType(f.Controls.Find("jsudShipVia", True)(0), Janus.Windows.GridEX.EditControls.ValueListUpDown)
+            Assert.Equal({"3=Post", "4=Rail"}, shipVia.ValueList.Select(Function(i) i.Value & "=" & i.Text))
+            Assert.Equal(4L, Db("SELECT ShipperID FROM Shippers WHERE CompanyName = 'Rail'"))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
