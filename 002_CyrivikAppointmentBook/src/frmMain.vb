@@ -351,6 +351,7 @@ Public Class frmMain
         ' owner, which shows all employees.
         al.Add(New NamedObject(Nothing, "(All)"))
         For Each row In table.Rows
+            If row.Inactive Then Continue For ' the schedule has no owner for an inactive employee
             ' get the image from the database.. create the image object, an entry to the arraylist and add it to
             ' the combobox...
             Try

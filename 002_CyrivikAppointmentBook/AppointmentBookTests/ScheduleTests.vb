@@ -1,0 +1,237 @@
+Imports System.Reflection
+Imports Janus.Windows.Schedule
+
+' The schedule, the timeline, the dashboard's count and the appointment editors, driven through
+' the main window as a user would.
+Public Class ScheduleTests
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    ' A designer control (Friend) or private member of a form or control.
+    Friend Shared Function Member(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType()
+        Do While t IsNot Nothing
+            Dim p As PropertyInfo = t.GetProperty(name, Flags Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+            Dim f As FieldInfo = t.GetField(name, Flags Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(name)
+    End Function
+
+    Private Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        GetType(Control).GetMethod("On" & what, Flags).Invoke(c, New Object() {e})
+    End Sub
+
+    ' Clicks the catalog's item in the main window's button bar.
+    Friend Shared Sub SelectCatalog(ByVal main As frmMain, ByVal key As String)
+        Dim bar As Control = Member(main, "bbarMain")
+        Dim itemAt As MethodInfo = bar.GetType().GetMethod("ItemAt", Flags)
+        For y As Integer = 0 To 1000
+            Dim it As Janus.Windows.ButtonBar.ButtonBarItem = itemAt.Invoke(bar, New Object() {y})
+            If it IsNot Nothing AndAlso it.Key = key Then Mouse(bar, "MouseUp", 5, y) : Application.DoEvents() : Return
+        Next
+        Throw New ArgumentException(key)
+    End Sub
+
+    ' Clicks an item of a view's explorer bar.
+    Friend Shared Sub ClickItem(ByVal view As Object, ByVal key As String)
+        Dim bar As Janus.Windows.ExplorerBar.ExplorerBar = Member(view, "ExplorerBar1")
+        Dim item As Janus.Windows.ExplorerBar.ExplorerBarItem = bar.Groups(0).Items(key)
+        If item Is Nothing Then
+            For Each g As Janus.Windows.ExplorerBar.ExplorerBarGroup In bar.Groups
+                If item Is Nothing Then item = g.Items(key)
+            Next
+        End If
+        Assert.True(item.Enabled, key)
+        Dim handler As [Delegate] = Member(bar, "ItemClickEvent")
+        handler.DynamicInvoke(bar, New Janus.Windows.ExplorerBar.ItemEventArgs(item))
+        Application.DoEvents()
+    End Sub
+
+    ' Clicks the first appointment drawn on the schedule.
+    Private Shared Sub ClickAppointment(ByVal s As Schedule)
+        s.Refresh()
+        For y As Integer = 0 To s.Height - 1 Step 3
+            For x As Integer = 0 To s.Width - 1 Step 10
+                If s.HitTest(x, y) = HitTest.Appointment Then Mouse(s, "MouseDown", x, y) : Mouse(s, "MouseUp", x, y) : Return
+            Next
+        Next
+        Throw New InvalidOperationException("no appointment drawn")
+    End Sub
+
+    ' Employees Ann (active) and Ivy (inactive), saved by the DataManager; returns their IDs.
+    Friend Shared Function AddEmployees() As Integer()
+        Dim ds As New AppointmentBook
+        For Each n As String() In {New String() {"Ann", "False"}, New String() {"Ivy", "True"}}
+            Dim r As DataRow = ds.Employees.NewRow()
+            r("FirstName") = n(0) : r("LastName") = "Test" : r("Inactive") = CBool(n(1))
+            ds.Employees.Rows.Add(r)
+        Next
+        Assert.True(App.DataManager.UpdateEmployees(ds))
+        Dim list As New AppointmentBook
+        App.DataManager.FillEmployeeList(list)
+        Return list.EmployeeList.Rows.Cast(Of DataRow)().OrderBy(Function(r) r("Name")).Select(Function(r) CInt(r("EmployeeID"))).ToArray()
+    End Function
+
+    Private Shared Sub AddAppointment(ByVal subject As String, ByVal owner As Integer, ByVal start As Date, Optional ByVal reminder As Object = Nothing)
+        Dim ds As New AppointmentBook
+        Dim r As DataRow = ds.Appointments.NewRow()
+        r("Subject") = subject : r("OwnerID") = owner : r("StartDate") = start : r("EndDate") = start.AddMinutes(30)
+        r("SaleDone") = False
+        If reminder IsNot Nothing Then r("ReminderDate") = reminder
+        ds.Appointments.Rows.Add(r)
+        Assert.True(App.DataManager.UpdateAppointments(ds))
+    End Sub
+
+    Private Shared Function DbAppointments() As List(Of AppointmentBook.AppointmentsRow)
+        Dim ds As New AppointmentBook
+        App.DataManager.FillAppointments(ds)
+        Return ds.Appointments.Rows.Cast(Of AppointmentBook.AppointmentsRow)().ToList()
+    End Function
+
+    Private Shared Function OpenSchedule(ByVal main As frmMain) As Schedule
+        SelectCatalog(main, "Schedule")
+        Return CType(main.ActiveView, ScheduleView).ScheduleControl
+    End Function
+
+    Private Shared Function Texts(ByVal list As IEnumerable(Of ScheduleAppointment)) As String
+        Return String.Join(",", list.Select(Function(a) CStr(a.GetValue("Subject"))).OrderBy(Function(x) x))
+    End Function
+
+    <Fact>
+    Public Sub TheScheduleShowsEachAppointmentOnItsDayForItsOwner()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("today", ids(0), Date.Today.AddHours(10))
+        AddAppointment("tomorrow", ids(0), Date.Today.AddDays(1).AddHours(10))
+        Dim s As Schedule = OpenSchedule(main)
+        Assert.IsType(Of ScheduleView)(main.ActiveView)
+        Assert.Equal(Date.Today, s.Date)
+        Assert.Equal("today", Texts(s.GetAppointmentsFromDate(Date.Today)))
+        Assert.Equal("Ann Test", s.Owners(ids(0)).Text)
+        Assert.Null(s.Owners(ids(1)))
+        ClickAppointment(s)
+        Assert.Equal("today", s.CurrentAppointment.GetValue("Subject"))
+    End Sub
+
+    <Fact>
+    Public Sub TheEmployeeFilterListsOnlyOwnersAndShowsTheChosenOnesAppointments()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        Dim s As Schedule = OpenSchedule(main)
+        Dim combo As Janus.Windows.GridEX.EditControls.MultiColumnCombo = Member(main, "jsmcEmployeeID")
+        Dim values As Object() = CType(combo.DataSource, ArrayList).Cast(Of NamedObject)().Select(Function(n) n.Value).ToArray()
+        Assert.DoesNotContain(CObj(ids(1)), values.Select(Function(v) If(v Is Nothing, Nothing, CObj(CInt(v)))))
+        combo.Value = ids(0)
+        Assert.Equal("Ann Test", s.CurrentOwner.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheSelectedAppointmentDeletesItsRow()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("gone", ids(0), Date.Today.AddHours(10))
+        Dim s As Schedule = OpenSchedule(main)
+        ClickAppointment(s)
+        TestApp.WhenModal(Sub(f) f.DialogResult = DialogResult.Yes, Sub() ClickItem(main.ActiveView, "DeleteAppointment"))
+        Assert.Empty(s.GetAppointmentsFromDate(Date.Today))
+        Assert.Equal(0, DbAppointments().Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheDashboardCountsTodaysAppointments()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("a", ids(0), Date.Today.AddHours(9))
+        AddAppointment("b", ids(1), Date.Today.AddHours(11))
+        AddAppointment("c", ids(0), Date.Today.AddDays(1).AddHours(9))
+        SelectCatalog(main, "Schedule")
+        SelectCatalog(main, "Home")
+        Assert.Equal("2 appointments today", CType(Member(main.ActiveView, "lblDescribe1"), Label).Text)
+    End Sub
+
+    <Fact>
+    Public Sub ADueReminderIsShownAndDismissed()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        Dim start As Date = Date.Now.AddMinutes(10)
+        AddAppointment("due", ids(0), start, start.AddMinutes(-15))
+        AddAppointment("later", ids(0), start.AddHours(2), start.AddHours(1))
+        OpenSchedule(main)
+        Dim form As ReminderForm = Nothing
+        Dim t As DateTime = Date.Now.AddSeconds(5)
+        Do While form Is Nothing AndAlso Date.Now < t
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+            form = Application.OpenForms.OfType(Of ReminderForm)().FirstOrDefault()
+        Loop
+        Assert.NotNull(form)
+        Dim items As ListView = Member(form, "lvwItems")
+        Assert.Equal("due", items.Items.Cast(Of ListViewItem)().Single().Text)
+        CType(Member(form, "btnDismissAll"), Button).PerformClick()
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of ReminderForm)())
+        Assert.True(DbAppointments().Single(Function(r) r.Subject = "due").IsReminderDateNull)
+    End Sub
+
+    <Fact>
+    Public Sub AnAppointmentBookedForAnEmployeeShowsOnItsDayAndInTheTimeline()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        Dim s As Schedule = OpenSchedule(main)
+        CType(Member(main, "jsmcEmployeeID"), Janus.Windows.GridEX.EditControls.MultiColumnCombo).Value = ids(0)
+        Dim day As Date = Date.Today.AddDays(2)
+        s.SelectedDays = New DateRange(day.AddHours(9), day.AddHours(10))
+        ClickItem(main.ActiveView, "NewAppointment")
+        Dim frm As frmAppointments = Application.OpenForms.OfType(Of frmAppointments)().Single()
+        CType(Member(frm, "editSubject"), TextBox).Text = "booked"
+        Dim reminder As CheckBox = Member(frm, "chkReminder")
+        reminder.Checked = True
+        CType(Member(frm, "btnSave"), Button).PerformClick()
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of frmAppointments)())
+        Dim a As ScheduleAppointment = s.GetAppointmentsFromDate(day).Single()
+        Assert.Equal("booked", a.GetValue("Subject"))
+        Assert.Equal(day.AddHours(9), CDate(a.GetValue("StartDate")))
+        Assert.Equal(ids(0), CInt(a.GetValue("OwnerID")))
+        Dim row As AppointmentBook.AppointmentsRow = DbAppointments().Single()
+        Assert.Equal(day.AddHours(9).AddMinutes(-15), row.ReminderDate)
+        SelectCatalog(main, "Timeline")
+        Dim tl As Janus.Windows.TimeLine.TimeLine = CType(main.ActiveView, TimeLineView).TimeLineControl
+        Assert.Equal("booked", CType(tl.Items(0).DataRow, DataRowView)("Subject"))
+    End Sub
+
+    <Fact>
+    Public Sub GoToDateMovesTheScheduleAndTheTimeline()
+        Dim main As frmMain = TestApp.Start()
+        Dim day As New Date(2030, 5, 17)
+        Dim pick As Action(Of Form) = Sub(f)
+                                          f.Controls.OfType(Of DateTimePicker)().Single().Value = day
+                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                      End Sub
+        Dim s As Schedule = OpenSchedule(main)
+        TestApp.WhenModal(pick, Sub() ClickItem(main.ActiveView, "GotoDate"))
+        Assert.Equal(day, s.Date)
+        SelectCatalog(main, "Timeline")
+        TestApp.WhenModal(pick, Sub() ClickItem(main.ActiveView, "GotoDate"))
+        Assert.Equal(day, CType(main.ActiveView, TimeLineView).TimeLineControl.FirstDate.Date)
+    End Sub
+
+    <Fact>
+    Public Sub TheOptionsChangeTheSchedule()
+        Dim main As frmMain = TestApp.Start()
+        Dim s As Schedule = OpenSchedule(main)
+        TestApp.WhenModal(Sub(f)
+                              Dim combos As ComboBox() = f.Controls.OfType(Of ComboBox)().ToArray()
+                              combos(0).SelectedItem = "Sunday"
+                              combos(1).SelectedItem = "15 minutes"
+                              f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                          End Sub, Sub() ClickItem(main.ActiveView, "Options"))
+        Assert.Equal(ScheduleDayOfWeek.Sunday, s.FirstDayOfWeek)
+        Assert.Equal(Interval.Fifteen, s.Interval)
+        Assert.True(CType(Member(main.ActiveView, "fifteenminutes"), MenuItem).Checked)
+    End Sub
+
+End Class
