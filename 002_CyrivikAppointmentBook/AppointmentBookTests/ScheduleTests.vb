@@ -186,6 +186,9 @@ Public Class ScheduleTests
         s.SelectedDays = New DateRange(day.AddHours(9), day.AddHours(10))
         ClickItem(main.ActiveView, "NewAppointment")
         Dim frm As frmAppointments = Application.OpenForms.OfType(Of frmAppointments)().Single()
+        Dim employees As ComboBox = Member(frm, "cboEmployee")
+        Assert.Equal(New Object() {ids(0)}, CType(employees.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CObj(CInt(r("EmployeeID")))).ToArray())
+        Assert.Equal(ids(0), CInt(employees.SelectedValue))
         CType(Member(frm, "editSubject"), TextBox).Text = "booked"
         Dim reminder As CheckBox = Member(frm, "chkReminder")
         reminder.Checked = True

@@ -66,6 +66,8 @@ Public Class frmAppointments
 
         mLoading = True
         SetList(cboEmployee, dsAppointmentBook.EmployeeList, "Name", "EmployeeID")
+        ' Inactive employees have no column on the schedule, so they are not offered.
+        CType(cboEmployee.DataSource, DataView).RowFilter = "Inactive = False"
         SetList(cboCategory, dsAppointmentBook.ServiceCategories, "ServiceCategoryName", "ServiceCategoryID")
         SetList(cboService, dsAppointmentBook.Services, "ServiceName", "ServiceID")
         SetList(cboCustomer, dsAppointmentBook.CustomerList, "Name", "CustomerID")
