@@ -1,19 +1,18 @@
-Imports System.Reflection
 Imports Janus.Windows.Schedule
 
 ' The schedule, the timeline, the dashboard's count and the appointment editors, driven through
 ' the main window as a user would.
 Public Class ScheduleTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+    Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
 
     ' A designer control (Friend) or private member of a form or control.
     Friend Shared Function Member(ByVal o As Object, ByVal name As String) As Object
         Dim t As Type = o.GetType()
         Do While t IsNot Nothing
-            Dim p As PropertyInfo = t.GetProperty(name, Flags Or BindingFlags.DeclaredOnly)
+            Dim p As Reflection.PropertyInfo = t.GetProperty(name, Flags Or Reflection.BindingFlags.DeclaredOnly)
             If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-            Dim f As FieldInfo = t.GetField(name, Flags Or BindingFlags.DeclaredOnly)
+            Dim f As Reflection.FieldInfo = t.GetField(name, Flags Or Reflection.BindingFlags.DeclaredOnly)
             If f IsNot Nothing Then Return f.GetValue(o)
             t = t.BaseType
         Loop
@@ -28,7 +27,7 @@ Public Class ScheduleTests
     ' Clicks the catalog's item in the main window's button bar.
     Friend Shared Sub SelectCatalog(ByVal main As frmMain, ByVal key As String)
         Dim bar As Control = Member(main, "bbarMain")
-        Dim itemAt As MethodInfo = bar.GetType().GetMethod("ItemAt", Flags)
+        Dim itemAt As Reflection.MethodInfo = bar.GetType().GetMethod("ItemAt", Flags)
         For y As Integer = 0 To 1000
             Dim it As Janus.Windows.ButtonBar.ButtonBarItem = itemAt.Invoke(bar, New Object() {y})
             If it IsNot Nothing AndAlso it.Key = key Then Mouse(bar, "MouseUp", 5, y) : Application.DoEvents() : Return
@@ -235,6 +234,97 @@ Public Class ScheduleTests
         Assert.Equal(ScheduleDayOfWeek.Sunday, s.FirstDayOfWeek)
         Assert.Equal(Interval.Fifteen, s.Interval)
         Assert.True(CType(Member(main.ActiveView, "fifteenminutes"), MenuItem).Checked)
+    End Sub
+
+    <Fact>
+    Public Sub DraggingAnAppointmentSavesItsNewTime()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("moved", ids(0), Date.Today.AddHours(10))
+        Dim s As Schedule = OpenSchedule(main)
+        ClickAppointment(s)
+        Dim p As Drawing.Point = CType(Member(s, "mDownPoint"), Drawing.Point) ' where the appointment was clicked
+        Mouse(s, "MouseDown", p.X, p.Y)
+        GetType(Control).GetMethod("OnMouseMove", Flags).Invoke(s, New Object() {New MouseEventArgs(MouseButtons.Left, 0, p.X, p.Y + 72, 0)})
+        Mouse(s, "MouseUp", p.X, p.Y + 72)
+        Dim shift As Integer = 4 * 60 \ CInt(s.Interval) ' four slots down
+        Assert.Equal(Date.Today.AddHours(10).AddMinutes(shift), DbAppointments().Single().StartDate)
+    End Sub
+
+    <Fact>
+    Public Sub TheMemoOfTheSelectedAppointmentIsSaved()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("memo", ids(0), Date.Today.AddHours(10))
+        Dim s As Schedule = OpenSchedule(main)
+        ClickAppointment(s)
+        ClickItem(main.ActiveView, "EditMemo")
+        Dim frm As frmAppointmentMemo = Application.OpenForms.OfType(Of frmAppointmentMemo)().Single()
+        Assert.Equal("Ann Test", CType(Member(frm, "lblConsultant"), Label).Text)
+        CType(Member(frm, "rtbAppointmentMemo"), RichTextBox).Text = "warm tones"
+        CType(Member(frm, "btnSave"), Button).PerformClick()
+        Application.DoEvents()
+        Assert.Equal("warm tones", DbAppointments().Single().Memo)
+    End Sub
+
+    <Fact>
+    Public Sub TheViewIntervalAndRefreshChangeWhatTheScheduleShows()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        Dim s As Schedule = OpenSchedule(main)
+        ClickItem(main.ActiveView, "MonthView")
+        Assert.Equal(Janus.Windows.Schedule.ScheduleView.Month, s.View)
+        Assert.True(CType(Member(main, "tbtnMonth"), ToolBarButton).Pushed)
+        CType(Member(main.ActiveView, "tenminutes"), MenuItem).PerformClick()
+        Assert.Equal(Interval.Ten, s.Interval)
+        Assert.Equal({"tenminutes"}, {"fiveminutes", "sixminutes", "tenminutes", "fifteenminutes", "thirtyminutes", "sixtyminutes"}.Where(Function(n) CType(Member(main.ActiveView, n), MenuItem).Checked))
+        Dim day As Date = Date.Today.AddDays(3)
+        s.Date = day
+        AddAppointment("elsewhere", ids(0), day.AddHours(9))
+        ClickItem(main.ActiveView, "Refresh")
+        Assert.Equal(day, s.Date)
+        Assert.Equal("elsewhere", Texts(s.GetAppointmentsFromDate(day)))
+    End Sub
+
+    <Fact>
+    Public Sub DeletingATimelineItemDeletesItsRowWhenTheViewIsLeft()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("gone", ids(0), Date.Today.AddHours(10))
+        SelectCatalog(main, "Timeline")
+        Dim tl As Janus.Windows.TimeLine.TimeLine = CType(main.ActiveView, TimeLineView).TimeLineControl
+        tl.Refresh()
+        Dim r As Drawing.Rectangle = Member(tl.Items(0), "Bounds")
+        Mouse(tl, "MouseDown", r.X + 1, r.Y + 1) : Mouse(tl, "MouseUp", r.X + 1, r.Y + 1)
+        TestApp.WhenModal(Sub(f) f.DialogResult = DialogResult.Yes, Sub() ClickItem(main.ActiveView, "DeleteAppointment"))
+        SelectCatalog(main, "Schedule")
+        Assert.Empty(DbAppointments())
+    End Sub
+
+    <Fact>
+    Public Sub TheTimelineSettingsApplyOnOkOnly()
+        Dim main As frmMain = TestApp.Start()
+        SelectCatalog(main, "Timeline")
+        Dim tl As Janus.Windows.TimeLine.TimeLine = CType(main.ActiveView, TimeLineView).TimeLineControl
+        Dim was As Boolean = tl.ShowWeekNumbers
+        For Each answer As DialogResult In {DialogResult.Cancel, DialogResult.OK}
+            TestApp.WhenModal(Sub(f)
+                                  CType(Member(f, "chbWeekNumbers"), CheckBox).Checked = Not was
+                                  CType(Member(f, If(answer = DialogResult.OK, "btnOk", "btnCancel")), Button).PerformClick()
+                              End Sub, Sub() ClickItem(main.ActiveView, "Options"))
+            Assert.Equal(answer = DialogResult.OK, tl.ShowWeekNumbers <> was)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupWritesTheHeaderToTheSchedulePrintDocument()
+        Dim main As frmMain = TestApp.Start()
+        OpenSchedule(main)
+        TestApp.WhenModal(Sub(f)
+                              CType(Member(f, "txtCenterHeader"), TextBox).Text = "Salon"
+                              CType(Member(f, "btnOK"), Button).PerformClick()
+                          End Sub, Sub() ClickItem(main.ActiveView, "PageSetup"))
+        Assert.Equal("Salon", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
     End Sub
 
 End Class
