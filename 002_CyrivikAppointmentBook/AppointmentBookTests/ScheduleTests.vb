@@ -117,13 +117,13 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub TheEmployeeFilterListsOnlyOwnersAndShowsTheChosenOnesAppointments()
+    Public Sub TheEmployeeFilterListsOnlyOwnersAndSelectsTheChosenOne()
         Dim main As frmMain = TestApp.Start()
         Dim ids As Integer() = AddEmployees()
         Dim s As Schedule = OpenSchedule(main)
         Dim combo As Janus.Windows.GridEX.EditControls.MultiColumnCombo = Member(main, "jsmcEmployeeID")
-        Dim values As Object() = CType(combo.DataSource, ArrayList).Cast(Of NamedObject)().Select(Function(n) n.Value).ToArray()
-        Assert.DoesNotContain(CObj(ids(1)), values.Select(Function(v) If(v Is Nothing, Nothing, CObj(CInt(v)))))
+        Dim listed As IEnumerable(Of Integer) = CType(combo.DataSource, ArrayList).Cast(Of NamedObject)().Where(Function(n) n.Value IsNot Nothing).Select(Function(n) CInt(n.Value))
+        Assert.Equal({ids(0)}, listed) ' "(All)" and the active employee, not the inactive one
         combo.Value = ids(0)
         Assert.Equal("Ann Test", s.CurrentOwner.Text)
     End Sub
