@@ -91,7 +91,9 @@ Public Class ScheduleTests
         Return ds.Appointments.Rows.Cast(Of AppointmentBook.AppointmentsRow)().ToList()
     End Function
 
+    ' Opens the schedule with its designer settings: the layout an earlier test's view saved is removed.
     Private Shared Function OpenSchedule(ByVal main As frmMain) As Schedule
+        IO.File.Delete(IO.Path.Combine(App.GetLayoutDataPath(), "Schedule.gxl"))
         SelectCatalog(main, "Schedule")
         Return CType(main.ActiveView, ScheduleView).ScheduleControl
     End Function
