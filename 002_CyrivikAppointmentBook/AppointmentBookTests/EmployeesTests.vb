@@ -53,4 +53,19 @@ Public Class EmployeesTests
         Assert.Equal(New Date(2020, 3, 4), CDate(saved("HireDate")))
     End Sub
 
+    <Fact>
+    Public Sub AnEmployeeDeletedFromTheEditorIsGoneWhenTheViewIsLeft()
+        Dim main As frmMain = TestApp.Start()
+        ScheduleTests.AddEmployees()
+        ScheduleTests.SelectCatalog(main, "Employees1")
+        CType(ScheduleTests.Member(main.ActiveView, "jsgxEmployees"), Janus.Windows.GridEX.GridEX).Row = 0
+        Toolbar(main, "tbtnEdit")
+        Dim frm As frmEmployees = OpenEditor()
+        TestApp.WhenModal(Sub(f) f.DialogResult = DialogResult.Yes, Sub() CType(ScheduleTests.Member(frm, "btnDelete"), Button).PerformClick())
+        Application.DoEvents()
+        Assert.Empty(Application.OpenForms.OfType(Of frmEmployees)())
+        ScheduleTests.SelectCatalog(main, "Home")
+        Assert.Single(DbEmployees())
+    End Sub
+
 End Class
