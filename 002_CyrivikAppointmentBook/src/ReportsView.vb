@@ -40,7 +40,7 @@ Public Class ReportsView
             Case "First"
                 PrintPreviewControl1.StartPage = 0
             Case "Prev"
-                PrintPreviewControl1.StartPage = PrintPreviewControl1.StartPage - 1
+                PrintPreviewControl1.StartPage = Math.Max(0, PrintPreviewControl1.StartPage - 1)
             Case "Next"
                 PrintPreviewControl1.StartPage = PrintPreviewControl1.StartPage + 1
             Case "Last"
@@ -67,11 +67,14 @@ Public Class ReportsView
                         Dim prt As PrintDocument = PrintPreviewControl1.Document
                         ' just reassign the reference.
                         PrintPreviewControl1.Document = prt
+                        PrintPreviewControl1.InvalidatePreview()
                     End If
                 Catch
                 End Try
             Case "Print"
                 Try
+                    ' Mono's preview leaves its own print controller on the document.
+                    PrintPreviewControl1.Document.PrintController = New StandardPrintController
                     PrintPreviewControl1.Document.Print()
                 Catch
                 End Try
@@ -135,6 +138,7 @@ Public Class ReportsView
             C1Report1.Render()
             ' The whole report is rendered before the preview gets it.
             PrintPreviewControl1.Document = C1Report1.Document
+            PrintPreviewControl1.InvalidatePreview()
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.Focus()
         Catch

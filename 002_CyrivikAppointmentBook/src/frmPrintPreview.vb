@@ -9,6 +9,8 @@ Public Class frmPrintPreview
     Private tbtnZoomIn As ToolBarButton
     Private tbtnZoomOut As ToolBarButton
     Private tbtnClose As ToolBarButton
+    ' Mono's preview control leaves its own print controller on the document: this one prints.
+    Private m_Controller As System.Drawing.Printing.PrintController
 
     Sub New()
         MyBase.New()
@@ -36,12 +38,14 @@ Public Class frmPrintPreview
     ''' Shows the pages of the document in a modeless window.
     ''' </summary>
     Public Overloads Sub Show(ByVal doc As System.Drawing.Printing.PrintDocument)
+        m_Controller = doc.PrintController
         ppcPreview.Document = doc
         Me.Show()
     End Sub
 
     Private Sub tbrPreview_ButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs) Handles tbrPreview.ButtonClick
         If e.Button Is tbtnPrint Then
+            ppcPreview.Document.PrintController = m_Controller
             ppcPreview.Document.Print()
         ElseIf e.Button Is tbtnPrevious Then
             If ppcPreview.StartPage > 0 Then ppcPreview.StartPage -= 1
@@ -54,6 +58,10 @@ Public Class frmPrintPreview
         ElseIf e.Button Is tbtnClose Then
             Me.Close()
         End If
+    End Sub
+
+    Private Sub frmPrintPreview_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If ppcPreview.Document IsNot Nothing Then ppcPreview.Document.PrintController = m_Controller
     End Sub
 
 End Class
