@@ -1,0 +1,142 @@
+' The Reports view (render, page, zoom, print) and printing from the main window through the print
+' preview window. Printing needs a printer: under Mono, PrintDocument.Print throws
+' InvalidPrinterException when none is installed (see README: cups with the cups-pdf printer).
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+Public Class ReportsPrintingTests
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
+        ' A WithEvents field is a property over a field named with a leading underscore.
+        Dim p As PropertyInfo = o.GetType().GetProperty(name, Flags)
+        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Flags).GetValue(o))
+    End Function
+
+    Private Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
+            cn.Open()
+            Using cmd As New SqliteCommand(text, cn)
+                For Each v As Object In values
+                    cmd.Parameters.Add(New SqliteParameter With {.Value = v})
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function OpenReports(ByVal employees As Integer) As ReportsView
+        Dim main As frmMain = TestApp.Start()
+        For i As Integer = 1 To employees
+            Sql("INSERT INTO Employees (FirstName, LastName) VALUES (?, ?)", "Anna" & i, "Smith" & i)
+        Next
+        main.SelectedCatalog = App.RootCatalog.Catalogs(0).Catalogs(3)
+        Application.DoEvents()
+        Return CType(main.ActiveView, ReportsView)
+    End Function
+
+    Private Shared Sub Choose(ByVal view As ReportsView, ByVal index As Integer)
+        CType(Field(view, "cmbReport"), ComboBox).SelectedIndex = index
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Click(ByVal view As ReportsView, ByVal tag As String)
+        Dim bar As ToolBar = CType(Field(view, "Toolbar1"), ToolBar)
+        Dim button As ToolBarButton = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) tag.Equals(b.Tag))
+        GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {New ToolBarButtonClickEventArgs(button)})
+    End Sub
+
+    Private Shared Function Picture(ByVal c As Control) As Bitmap
+        Application.DoEvents()
+        Dim b As New Bitmap(c.Width, c.Height)
+        c.DrawToBitmap(b, New Rectangle(0, 0, c.Width, c.Height))
+        Return b
+    End Function
+
+    Private Shared Function Same(ByVal a As Bitmap, ByVal b As Bitmap) As Boolean
+        For x As Integer = 0 To a.Width - 1
+            For y As Integer = 0 To a.Height - 1
+                If a.GetPixel(x, y) <> b.GetPixel(x, y) Then Return False
+            Next
+        Next
+        Return True
+    End Function
+
+    ''' <summary>Whether the document went to the printer (not into a preview) when act printed it.</summary>
+    Private Shared Function Printed(ByVal doc As PrintDocument, ByVal act As Action) As Boolean
+        Dim toPrinter As Boolean = False
+        Dim h As PrintEventHandler = Sub(s, e) toPrinter = Not doc.PrintController.IsPreview
+        AddHandler doc.EndPrint, h
+        act()
+        RemoveHandler doc.EndPrint, h
+        Return toPrinter
+    End Function
+
+    <Fact>
+    Public Sub TheReportShowsTheEmployeesInThePreview()
+        Dim view As ReportsView = OpenReports(9)
+        Dim combo As ComboBox = CType(Field(view, "cmbReport"), ComboBox)
+        Assert.Equal({"Employees"}, combo.Items.Cast(Of String)().ToArray())
+        Choose(view, 0)
+        Assert.Equal("Ready", CType(Field(view, "status"), StatusBar).Text)
+        Dim preview As PrintPreviewControl = CType(Field(view, "PrintPreviewControl1"), PrintPreviewControl)
+        Dim before As Bitmap = Picture(preview)
+        ' Another name: the report shown again holds it.
+        Sql("UPDATE Employees SET LastName = ? WHERE FirstName = ?", "Wwwwwwwwwwwwwwwwwwww", "Anna1")
+        Dim message As String = Nothing
+        ' With no report chosen the view tells of the failure.
+        TestApp.WhenModal(Sub(f)
+                              message = f.Text
+                              f.DialogResult = DialogResult.OK
+                          End Sub, Sub() Choose(view, -1))
+        Assert.Equal("AppointmentBook", message)
+        Choose(view, 0)
+        Assert.False(Same(before, Picture(preview)))
+        ' The rendered pages: nine employees on two pages.
+        Dim doc As PrintDocument = preview.Document
+        Dim controller As New PreviewPrintController
+        doc.PrintController = controller
+        doc.Print()
+        Assert.Equal(2, controller.GetPreviewPageInfo().Length)
+    End Sub
+
+    <Fact>
+    Public Sub PagingZoomAndPrintActOnTheReport()
+        Dim view As ReportsView = OpenReports(9)
+        Choose(view, 0)
+        Dim preview As PrintPreviewControl = CType(Field(view, "PrintPreviewControl1"), PrintPreviewControl)
+        Click(view, "Prev")
+        Assert.Equal(0, preview.StartPage)
+        Click(view, "Next")
+        Assert.Equal(1, preview.StartPage)
+        Click(view, "First")
+        Assert.Equal(0, preview.StartPage)
+        Click(view, "Zoom")
+        Assert.Equal(1.0, preview.Zoom)
+        Picture(preview)
+        Assert.True(Printed(preview.Document, Sub() Click(view, "Print")))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewOfAGridViewAndThenPrintGoToThePrinter()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Employees (FirstName, LastName) VALUES (?, ?)", "Anna", "Smith")
+        main.SelectedCatalog = App.RootCatalog.Catalogs(1).Catalogs(1)
+        Application.DoEvents()
+        Dim doc As PrintDocument = main.ActiveView.GetPrintDocument()
+        CType(Field(main, "mnuPrintPreview"), MenuItem).PerformClick()
+        Dim frm As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview)().Single()
+        Dim preview As PrintPreviewControl = CType(Field(frm, "ppcPreview"), PrintPreviewControl)
+        Assert.Same(doc, preview.Document)
+        Picture(preview)
+        Dim bar As ToolBar = CType(Field(frm, "tbrPreview"), ToolBar)
+        Dim print As New ToolBarButtonClickEventArgs(CType(Field(frm, "tbtnPrint"), ToolBarButton))
+        Assert.True(Printed(doc, Sub() GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {print})))
+        Picture(preview)
+        frm.Close()
+        Assert.True(Printed(doc, Sub() CType(Field(main, "mnuPrint"), MenuItem).PerformClick()))
+    End Sub
+
+End Class
