@@ -27,8 +27,14 @@ Public Class ReportsPrintingTests
         End Using
     End Sub
 
+    ''' <summary>Without a printer Mono's preview fails in a message box, so stop before that.</summary>
+    Private Shared Function Start() As frmMain
+        Assert.True(PrinterSettings.InstalledPrinters.Count > 0, "No printer is installed (see README).")
+        Return TestApp.Start()
+    End Function
+
     Private Shared Function OpenReports(ByVal employees As Integer) As ReportsView
-        Dim main As frmMain = TestApp.Start()
+        Dim main As frmMain = Start()
         For i As Integer = 1 To employees
             Sql("INSERT INTO Employees (FirstName, LastName) VALUES (?, ?)", "Anna" & i, "Smith" & i)
         Next
@@ -121,7 +127,7 @@ Public Class ReportsPrintingTests
 
     <Fact>
     Public Sub PrintPreviewOfAGridViewAndThenPrintGoToThePrinter()
-        Dim main As frmMain = TestApp.Start()
+        Dim main As frmMain = Start()
         Sql("INSERT INTO Employees (FirstName, LastName) VALUES (?, ?)", "Anna", "Smith")
         main.SelectedCatalog = App.RootCatalog.Catalogs(1).Catalogs(1)
         Application.DoEvents()
