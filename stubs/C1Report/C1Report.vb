@@ -48,6 +48,7 @@ Namespace Global.C1.Win.C1Report
         Private m_Records As DataTable
         Private m_Next As Integer
         Private WithEvents m_Document As New PrintDocument
+        Private mPicture As Boolean
 
         Public Event EndPage As EventHandler(Of ReportEventArgs)
         Public Event EndReport As EventHandler
@@ -172,6 +173,26 @@ Namespace Global.C1.Win.C1Report
         End Sub
 
         Private Sub m_Document_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles m_Document.PrintPage
+            If Not mPicture AndAlso Not m_Document.PrintController.IsPreview Then
+                ' libgdiplus sets text on a printer page at 100/72 of its place (and clips it away in a box):
+                ' the page is drawn on a picture of 1/100-inch pixels, which is printed.
+                Using bmp As New Bitmap(e.PageBounds.Width, e.PageBounds.Height)
+                    bmp.SetResolution(100, 100)
+                    Using pg As Graphics = Graphics.FromImage(bmp)
+                        pg.Clear(Color.White)
+                        Dim pe As New PrintPageEventArgs(pg, e.MarginBounds, e.PageBounds, e.PageSettings)
+                        mPicture = True
+                        Try
+                            m_Document_PrintPage(sender, pe)
+                        Finally
+                            mPicture = False
+                        End Try
+                        e.HasMorePages = pe.HasMorePages
+                    End Using
+                    e.Graphics.DrawImage(bmp, e.PageBounds)
+                End Using
+                Return
+            End If
             If m_Records Is Nothing Then Return
             Dim perPage As Integer = RecordsPerPage(e.MarginBounds.Height)
             Dim top As Single = e.MarginBounds.Top

@@ -24,6 +24,7 @@ Namespace Janus.Windows.GridEX
         Public Property PrintHierarchical As Boolean
 
         Private mRows As GridEXRow(), mNext As Integer
+        Private mPicture As Boolean
 
         Protected Overrides Sub OnBeginPrint(ByVal e As PrintEventArgs)
             MyBase.OnBeginPrint(e)
@@ -32,6 +33,26 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
+            If Not mPicture AndAlso Not PrintController.IsPreview Then
+                ' libgdiplus sets text on a printer page at 100/72 of its place (and clips it away in a box):
+                ' the page is drawn on a picture of 1/100-inch pixels, which is printed.
+                Using bmp As New Bitmap(e.PageBounds.Width, e.PageBounds.Height)
+                    bmp.SetResolution(100, 100)
+                    Using pg As Graphics = Graphics.FromImage(bmp)
+                        pg.Clear(Color.White)
+                        Dim pe As New PrintPageEventArgs(pg, e.MarginBounds, e.PageBounds, e.PageSettings)
+                        mPicture = True
+                        Try
+                            OnPrintPage(pe)
+                        Finally
+                            mPicture = False
+                        End Try
+                        e.HasMorePages = pe.HasMorePages
+                    End Using
+                    e.Graphics.DrawImage(bmp, e.PageBounds)
+                End Using
+                Return
+            End If
             MyBase.OnPrintPage(e)
             Dim g As Graphics = e.Graphics, m As Rectangle = e.MarginBounds
             Dim body As Font = If(GridEX Is Nothing, SystemFonts.DefaultFont, GridEX.Font)

@@ -9,6 +9,7 @@ Namespace Janus.Windows.Schedule
     ''' </summary>
     Public Class SchedulePrintDocument
         Inherits Printing.PrintDocument
+        Private mPicture As Boolean
 
         Private mLines As List(Of KeyValuePair(Of String, Boolean))
         Private mPageStarts As List(Of Integer)
@@ -73,6 +74,26 @@ Namespace Janus.Windows.Schedule
         End Function
 
         Protected Overrides Sub OnPrintPage(ByVal e As Printing.PrintPageEventArgs)
+            If Not mPicture AndAlso Not PrintController.IsPreview Then
+                ' libgdiplus sets text on a printer page at 100/72 of its place (and clips it away in a box):
+                ' the page is drawn on a picture of 1/100-inch pixels, which is printed.
+                Using bmp As New Bitmap(e.PageBounds.Width, e.PageBounds.Height)
+                    bmp.SetResolution(100, 100)
+                    Using pg As Graphics = Graphics.FromImage(bmp)
+                        pg.Clear(Color.White)
+                        Dim pe As New Printing.PrintPageEventArgs(pg, e.MarginBounds, e.PageBounds, e.PageSettings)
+                        mPicture = True
+                        Try
+                            OnPrintPage(pe)
+                        Finally
+                            mPicture = False
+                        End Try
+                        e.HasMorePages = pe.HasMorePages
+                    End Using
+                    e.Graphics.DrawImage(bmp, e.PageBounds)
+                End Using
+                Return
+            End If
             MyBase.OnPrintPage(e)
             Dim g As Graphics = e.Graphics
             Dim m As Rectangle = e.MarginBounds
