@@ -557,7 +557,7 @@ Partial Public Class AppointmentBookDataManager
     Public Function CreateView(ByVal catalogType As CatalogType) As IView
         ' A catalog type without a Case here returns Nothing.
         Select Case catalogType
-            Case catalogType.Home
+            Case catalogType.Home, catalogType.CatalogGroup1, catalogType.CatalogGroup2
                 Return CreateDashboardView()
             Case catalogType.Customer
                 Return CreateCustomersView()
