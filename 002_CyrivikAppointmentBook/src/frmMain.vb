@@ -13,7 +13,7 @@ Public Class frmMain
             Dim Customer As String = Configuration.ConfigurationSettings.AppSettings("CustomerName")
         Catch
             MessageBox.Show("Couldn't load configuration settings. Exiting.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Application.Exit()
+            End
         End Try
 
         ' The splash form shows while data loads. Update paints it now, because the message loop
@@ -639,7 +639,7 @@ Public Class frmMain
         mnuFoldersListVisibility.Checked = tvwCatalogs.Visible
         mnuGroupByboxVisibility.Enabled = hasData AndAlso gh.GridEX.View = Janus.Windows.GridEX.View.TableView
         mnuGroupByboxVisibility.Checked = hasData AndAlso gh.GridEX.View = Janus.Windows.GridEX.View.TableView AndAlso gh.GridEX.GroupByBoxVisible
-        mnuExpandCollapse.Enabled = hasData
+        mnuExpandCollapse.Enabled = hasData AndAlso mnuExpandCollapse.Enabled
     End Sub
 
     Private Sub mnuExplorerBarVisibility_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExplorerBarVisibility.Click
