@@ -7,7 +7,7 @@ Public Class frmAbout
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        lblVersion.Text = "Version " & Application.ProductVersion
+        lblVersion.Text = "Version " & GetType(frmAbout).Assembly.GetName().Version.ToString()
         lblCustomer.Text = "Licensed to: " & Configuration.ConfigurationManager.AppSettings("CustomerName")
     End Sub
 

@@ -115,7 +115,7 @@ CREATE VIEW ProductSales AS SELECT p.PurchaseID, p.PurchaseDate, e.FirstName, p.
 CREATE VIEW CustomerProductHistory AS SELECT * FROM ProductSales;
 
 -- Rows the program itself needs
-INSERT INTO Business (BusinessName, BusinessABN, Address1, City, State) VALUES ('', '', '', '', '');
+INSERT INTO Business (BusinessName, BusinessABN, Address1, City, State) VALUES ('Cyrivik', '', '', '', '');
 INSERT INTO PaymentMethods (PaymentMethodID, Description) VALUES (1, 'Cash');
 INSERT INTO PurchaseCategories (PurchaseCategoryID, Name) VALUES (1, 'Service');
 INSERT INTO PurchaseCategories (PurchaseCategoryID, Name) VALUES (2, 'Product');
