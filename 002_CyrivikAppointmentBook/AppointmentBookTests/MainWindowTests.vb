@@ -197,9 +197,12 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub TheStatusBarCountsTheViewsRecords()
-        Dim main As frmMain = Nothing
-        Customers(main)
-        Assert.Equal("3 Records", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
+        ' Four, not the designer's fixed 3.
+        Dim main As frmMain = TestApp.Start()
+        AddCustomers()
+        Exec("INSERT INTO Customers (CustomerID, LastName) VALUES ('KLO04', 'Lowe')")
+        SelectCatalog(main, "Customers1")
+        Assert.Equal("4 Records", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
         SelectCatalog(main, "Home")
         Assert.Equal("", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
     End Sub
@@ -222,6 +225,10 @@ Public Class MainWindowTests
             Assert.False(cols("Title").Visible)
             Assert.True(cols("Address").Visible)
             Assert.True(cols("Address").Position < cols("Title").Position)
+            ' And a restart: the view saved it in its layout file.
+            main = TestApp.Start()
+            SelectCatalog(main, "Customers1")
+            Assert.False(main.ActiveView.GetGridEXHandler.GridEX.RootTable.Columns("Title").Visible)
         Finally
             ForgetLayout(main)
         End Try
