@@ -134,7 +134,7 @@ Partial Public Class ServicesView
         ' edit the item in the selected row
         If jsgxServices.DataChanged Then
             ' update child datarows first
-            If jsgxServices.UpdateData() = True Then
+            If jsgxServices.UpdateData() = False Then
                 Exit Sub   ' NOTE: can't edit the service until current changes to the database are aborted or committed
             End If
         End If
