@@ -66,7 +66,7 @@ Public Class frmServiceCategories
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         If Not (mData Is Nothing) Then
-            mData.Table.DataSet.Tables("Categories").RejectChanges()
+            mData.Table.DataSet.Tables("ServiceCategories").RejectChanges()
         End If
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
