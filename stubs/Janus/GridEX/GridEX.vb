@@ -462,6 +462,12 @@ Namespace Janus.Windows.GridEX
             EnsureRows()
         End Sub
 
+        ' Focus leaving the grid commits the current row's pending edit.
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            If mEditRow IsNot Nothing Then UpdateData()
+        End Sub
+
         Friend Sub OnColumnsChanged()
             mColsDirty = True
             If Not mInit AndAlso mQuiet = 0 AndAlso Not mBuilding Then FillGrid()
