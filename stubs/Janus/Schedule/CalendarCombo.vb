@@ -153,6 +153,17 @@ Namespace Janus.Windows.CalendarCombo
             OnBindableValueChanged()
         End Sub
 
+        ' A key or click on an empty combo shows its date first, so the user can set one.
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            If mEmpty Then SetDate(MyBase.Value)
+            MyBase.OnKeyDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If mEmpty Then SetDate(MyBase.Value)
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overridable Sub OnBindableValueChanged()
             RaiseEvent BindableValueChanged(Me, EventArgs.Empty)
         End Sub
