@@ -1,0 +1,257 @@
+' The Customers, Suppliers, Products and Services views, their editors and the category dialogs.
+Imports Mono.Data.Sqlite
+Imports Janus.Windows.GridEX
+
+Public Class ItemViewsTests
+
+    Private Shared Function Sql(ByVal text As String, ParamArray values() As Object) As Object
+        Using c As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
+            c.Open()
+            Using cmd As New SqliteCommand(text, c)
+                For Each v As Object In values
+                    cmd.Parameters.Add(New SqliteParameter() With {.Value = v})
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Show(ByVal main As frmMain, ByVal key As String)
+        If key = App.RootCatalog.Key Then main.SelectedCatalog = App.RootCatalog
+        For Each g As CatalogNode In App.RootCatalog.Catalogs
+            For Each c As CatalogNode In g.Catalogs
+                If c.Key = key Then main.SelectedCatalog = c
+            Next
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ' Clicks one of the main window's menu items (File > New > ...).
+    Private Shared Sub Menu(ByVal main As frmMain, ByVal name As String)
+        Dim p = GetType(frmMain).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        DirectCast(p.GetValue(main), MenuItem).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ' Moves the focus into a field and types text there, as a user does.
+    Private Shared Sub Type(ByVal f As Form, ByVal name As String, ByVal text As String)
+        Dim c As Control = f.Controls.Find(name, True)(0)
+        c.Focus()
+        c.Text = text
+    End Sub
+
+    ' Clicks a button, which takes the focus first.
+    Private Shared Sub Click(ByVal f As Form, ByVal name As String)
+        Dim b As Button = Ctl(Of Button)(f, name)
+        b.Focus()
+        b.PerformClick()
+    End Sub
+
+    Private Shared Function Editor(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    ' Answers the topmost modal window (a message box over a dialog) while act runs.
+    Private Shared Sub Reply(ByVal result As DialogResult, ByVal act As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                               If f IsNot Nothing AndAlso f.GetType().Namespace <> GetType(frmMain).Namespace Then
+                                   t.Stop()
+                                   f.DialogResult = result
+                               End If
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Grid(ByVal main As frmMain) As GridEX
+        Return DirectCast(main.ActiveView.JanusControl, GridEX)
+    End Function
+
+    Private Shared Function Shown(ByVal g As GridEX, ByVal key As String, ByVal value As Object) As Boolean
+        Return g.GetRows().Any(Function(r) r.RowType = RowType.Record AndAlso Object.Equals(r.Cells(key).Value, value))
+    End Function
+
+    ' Types a value into a table cell of the record that shows value in column find.
+    Private Shared Sub Cell(ByVal g As GridEX, ByVal find As String, ByVal value As Object, ByVal key As String, ByVal v As Object)
+        Dim d As DataGridView = g.Controls.OfType(Of DataGridView)().First()
+        Dim row As DataGridViewRow = d.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.Tag Is GridEXRow AndAlso DirectCast(x.Tag, GridEXRow).RowType = RowType.Record AndAlso Object.Equals(DirectCast(x.Tag, GridEXRow).Cells(find).Value, value))
+        For Each c As DataGridViewColumn In d.Columns
+            If c.Tag IsNot Nothing AndAlso DirectCast(c.Tag, GridEXColumn).Key = key Then
+                d.Focus()
+                d.CurrentCell = row.Cells(c.Index)
+                row.Cells(c.Index).Value = v
+                Return
+            End If
+        Next
+    End Sub
+
+    ' Types a value into field n (0 = first shown) of the current card.
+    Private Shared Sub CardField(ByVal g As GridEX, ByVal n As Integer, ByVal v As Object)
+        Dim d As DataGridView = g.Controls.OfType(Of DataGridView)().First()
+        Dim rows = d.Rows.Cast(Of DataGridViewRow)().Where(Function(x) x.Tag Is g.GetRow()).ToList()
+        d.Focus()
+        d.CurrentCell = rows(n + 1).Cells(1)
+        rows(n + 1).Cells(1).Value = v
+    End Sub
+
+    <Fact>
+    Public Sub NewCustomerFromTheFileMenuShowsInTheViewAndIsStored()
+        Dim main As frmMain = TestApp.Start()
+        Show(main, "Customers1")
+        TestApp.WhenModal(Sub(f)
+                              Type(f, "editCustomerID", "SMI01")
+                              Type(f, "editFirstName", "John")
+                              Type(f, "editLastName", "Smith")
+                              Type(f, "editPhone", "5550101")
+                              Click(f, "btnUpdate")
+                          End Sub, Sub() Menu(main, "mnuNewCustomer"))
+        Application.DoEvents()
+        Assert.Equal("5550101", Sql("SELECT Phone FROM Customers WHERE CustomerID = ?", "SMI01"))
+        Assert.True(Shown(Grid(main), "CustomerID", "SMI01"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerEditedAndDeletedFromTheViewIsStored()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('LEE01', 'Ann', 'Lee')")
+        Show(main, "Customers1")
+        TestApp.WhenModal(Sub(f)
+                              Assert.Equal("Customers - Ann Lee", f.Text)
+                              Type(f, "editLastName", "Leigh")
+                              Click(f, "btnUpdate")
+                          End Sub, Sub() main.ActiveView.Edit())
+        Assert.Equal("Leigh", Sql("SELECT LastName FROM Customers WHERE CustomerID = 'LEE01'"))
+        Assert.True(Shown(Grid(main), "LastName", "Leigh"))
+        ' With the view active the delete waits until the user leaves the view.
+        TestApp.WhenModal(Sub(f) Reply(DialogResult.Yes, Sub() Click(f, "btnDelete")),
+                          Sub() main.ActiveView.Edit())
+        Assert.False(Shown(Grid(main), "CustomerID", "LEE01"))
+        Show(main, "Home")
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM Customers"))
+    End Sub
+
+    <Fact>
+    Public Sub SupplierAddedEditedAndDeletedDirectly()
+        Dim main As frmMain = TestApp.Start()
+        Menu(main, "mnuNewSupplier")
+        Dim f As frmSuppliers = Editor(Of frmSuppliers)()
+        Type(f, "editCompanyName", "Acme")
+        Type(f, "editContactName", "Jane Doe")
+        Click(f, "btnUpdate")
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Suppliers WHERE CompanyName = 'Acme' AND ContactName = 'Jane Doe'"))
+        Show(main, "Suppliers1")
+        Assert.True(Shown(Grid(main), "CompanyName", "Acme"))
+        main.ActiveView.Edit()
+        f = Editor(Of frmSuppliers)()
+        Assert.Equal("Suppliers - Acme", f.Text)
+        ' Another view is active, so the delete goes to the database at once and the form closes
+        ' with the focus in a bound field.
+        Show(main, "Home")
+        f.Activate()
+        Type(f, "editPhone", "123")
+        Reply(DialogResult.Yes, Sub() Ctl(Of Button)(f, "btnDelete").PerformClick())
+        Application.DoEvents()
+        Assert.True(f.IsDisposed)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM Suppliers"))
+    End Sub
+
+    <Fact>
+    Public Sub ProductAddedAndEditedInTheGridIsStoredOnLeavingTheView()
+        Dim main As frmMain = TestApp.Start()
+        Show(main, "Products1")
+        main.ActiveView.AddNew()
+        Dim f As frmProducts = Editor(Of frmProducts)()
+        Type(f, "editProductName", "Shampoo")
+        Type(f, "editQuantityPerUnit", "500ml")
+        Type(f, "editUnitPrice", "12.50")
+        Type(f, "editUnitsInStock", "20")
+        Type(f, "editUnitsOnOrder", "0")
+        Type(f, "editReorderLevel", "5")
+        Click(f, "btnUpdate")
+        Assert.Equal(12.5, Convert.ToDouble(Sql("SELECT UnitPrice FROM Products WHERE ProductName = 'Shampoo'")))
+        Dim g As GridEX = Grid(main)
+        Assert.True(Shown(g, "ProductName", "Shampoo"))
+        Cell(g, "ProductName", "Shampoo", "QuantityPerUnit", "750ml")
+        main.Controls.Find("bbarMain", True)(0).Focus()
+        Show(main, "Home")
+        Assert.Equal("750ml", Sql("SELECT QuantityPerUnit FROM Products"))
+    End Sub
+
+    <Fact>
+    Public Sub NewProductCategoryTypedInTheDialogIsStoredByOK()
+        Dim main As frmMain = TestApp.Start()
+        Show(main, "Products1")
+        TestApp.WhenModal(Sub(f)
+                              Click(f, "btnAdd")
+                              CardField(Ctl(Of GridEX)(f, "jsgxProductCategories"), 0, "Hair care")
+                              Click(f, "btnOK")
+                          End Sub, Sub() Menu(main, "mnuNewProductItemCategory"))
+        Assert.Equal("Hair care", Sql("SELECT ProductCategoryName FROM ProductCategories"))
+    End Sub
+
+    <Fact>
+    Public Sub ServiceAddedThenEditOpensTheEditorAfterAPendingGridEditIsSaved()
+        Dim main As frmMain = TestApp.Start()
+        Show(main, "Services1")
+        main.ActiveView.AddNew()
+        Dim f As frmServices = Editor(Of frmServices)()
+        Type(f, "editServiceName", "Cut")
+        Type(f, "editPrice", "30")
+        Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "jsccTimeTaken").Value = New Date(2002, 1, 1, 0, 45, 0)
+        Click(f, "btnUpdate")
+        Assert.Equal(30.0, Convert.ToDouble(Sql("SELECT Price FROM Services WHERE ServiceName = 'Cut'")))
+        Assert.True(Shown(Grid(main), "ServiceName", "Cut"))
+        Cell(Grid(main), "ServiceName", "Cut", "ServiceName", "Long cut")
+        main.ActiveView.Edit()
+        f = Editor(Of frmServices)()
+        Assert.Equal("Long cut", Ctl(Of TextBox)(f, "editServiceName").Text)
+        Click(f, "btnCancel")
+    End Sub
+
+    <Fact>
+    Public Sub CancelledNewServiceCategoryIsNotSavedByTheNextOK()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO ServiceCategories (ServiceCategoryName) VALUES ('Colour')")
+        Show(main, "Services1")
+        TestApp.WhenModal(Sub(f)
+                              Click(f, "btnAdd")
+                              CardField(Ctl(Of GridEX)(f, "jsgxServiceCategories"), 0, "Cut")
+                              Click(f, "btnCancel")
+                          End Sub, Sub() Menu(main, "mnuNewServiceItemCategory"))
+        TestApp.WhenModal(Sub(f) Click(f, "btnOK"),
+                          Sub() Menu(main, "mnuNewServiceItemCategory"))
+        Assert.Equal("Colour", Sql("SELECT group_concat(ServiceCategoryName) FROM ServiceCategories"))
+    End Sub
+
+    <Fact>
+    Public Sub CustomersLayoutChosenByNameIsSavedAndLoadedBack()
+        Dim gxl As String = IO.Path.Combine(App.GetLayoutDataPath(), "Customers.gxl")
+        Try
+            Dim main As frmMain = TestApp.Start()
+            Sql("INSERT INTO Customers (CustomerID, LastName, City) VALUES ('A1', 'Ames', 'Perth')")
+            Show(main, "Customers1")
+            main.ActiveView.CurrentView = "By City"
+            Assert.Equal("By City", main.ActiveView.CurrentView)
+            Assert.Contains(Grid(main).GetRows(), Function(r) r.RowType = RowType.GroupHeader AndAlso r.GroupCaption.Contains("Perth"))
+            Show(main, "Home")
+            Show(main, "Customers1")
+            Assert.Equal("By City", main.ActiveView.CurrentView)
+            Assert.True(Shown(Grid(main), "CustomerID", "A1"))
+        Finally
+            If App.MainForm IsNot Nothing Then Show(App.MainForm, "Home")
+            IO.File.Delete(gxl)
+        End Try
+    End Sub
+
+End Class
