@@ -1101,11 +1101,18 @@ Namespace Janus.Windows.GridEX
         Private Sub mGrid_CellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mGrid.CellMouseDown
             mEditTimer.Stop()
             Dim cc As DataGridViewCell = mGrid.CurrentCell
-            If e.Button = MouseButtons.Left AndAlso e.Clicks = 1 AndAlso cc IsNot Nothing AndAlso cc.RowIndex = e.RowIndex AndAlso cc.ColumnIndex = e.ColumnIndex _
+            ' Mono moves the current cell before this event, so the last click's cell tells.
+            If e.Button = MouseButtons.Left AndAlso e.Clicks = 1 AndAlso mUpCell = New Point(e.ColumnIndex, e.RowIndex) AndAlso cc IsNot Nothing AndAlso cc.RowIndex = e.RowIndex AndAlso cc.ColumnIndex = e.ColumnIndex _
                AndAlso Not mGrid.IsCurrentCellInEditMode AndAlso CanEditCell(RowOf(e.RowIndex), ColOf(e.RowIndex, e.ColumnIndex)) Then
                 mEditTimer.Interval = SystemInformation.DoubleClickTime
                 mEditTimer.Start()
             End If
+        End Sub
+
+        Private mUpCell As New Point(-1, -1)
+
+        Private Sub mGrid_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mGrid.CellMouseUp
+            mUpCell = New Point(e.ColumnIndex, e.RowIndex)
         End Sub
 
         Private Sub mEditTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mEditTimer.Tick
@@ -1251,6 +1258,15 @@ Namespace Janus.Windows.GridEX
         Private Sub mGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles mGrid.KeyDown
             OnKeyDown(e)
         End Sub
+
+        ' Del deletes the selected records where the grid allows deleting.
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Delete AndAlso Not mGrid.IsCurrentCellInEditMode AndAlso (AllowDelete = InheritableBoolean.True OrElse (AllowDelete = InheritableBoolean.Default AndAlso RootTable.AllowDelete = InheritableBoolean.True)) Then
+                Delete()
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 #End Region
 
 #Region "Properties"
