@@ -142,6 +142,21 @@ Public Class ItemViewsTests
     End Sub
 
     <Fact>
+    Public Sub CustomerDeletedWithTheDelKeyInTheGridIsStoredOnLeavingTheView()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('A1', 'Ames'), ('B2', 'Bell')")
+        Show(main, "Customers1")
+        Dim d As DataGridView = Grid(main).Controls.OfType(Of DataGridView)().First()
+        d.Focus()
+        d.CurrentCell = d.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.Tag Is GridEXRow AndAlso Object.Equals(DirectCast(x.Tag, GridEXRow).Cells("CustomerID").Value, "B2")).Cells(2)
+        ' The Del key as the grid receives it.
+        d.PreProcessMessage(Message.Create(d.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero))
+        Application.DoEvents()
+        Show(main, "Home")
+        Assert.Equal("A1", Sql("SELECT group_concat(CustomerID) FROM Customers"))
+    End Sub
+
+    <Fact>
     Public Sub SupplierAddedEditedAndDeletedDirectly()
         Dim main As frmMain = TestApp.Start()
         Menu(main, "mnuNewSupplier")
