@@ -462,12 +462,6 @@ Namespace Janus.Windows.GridEX
             EnsureRows()
         End Sub
 
-        ' Focus leaving the grid commits the current row's pending edit.
-        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            MyBase.OnLeave(e)
-            If mEditRow IsNot Nothing Then UpdateData()
-        End Sub
-
         Friend Sub OnColumnsChanged()
             mColsDirty = True
             If Not mInit AndAlso mQuiet = 0 AndAlso Not mBuilding Then FillGrid()
@@ -999,6 +993,12 @@ Namespace Janus.Windows.GridEX
             End Try
             RaiseEvent RecordsDeleted(Me, EventArgs.Empty)
             Rebuild()
+        End Sub
+
+        ' Leaving the control commits the record being edited, as the grid does on losing focus.
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            If mEditRow IsNot Nothing Then UpdateData()
+            MyBase.OnLeave(e)
         End Sub
 
         Public Sub MoveToNewRecord()
