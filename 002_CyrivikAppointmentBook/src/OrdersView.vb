@@ -145,7 +145,7 @@ Public Class OrdersView
     Public Sub Edit() Implements IView.Edit
         If Not CanEdit Then Exit Sub
         If jsgxOrders.DataChanged Then
-            If jsgxOrders.UpdateData = True Then Exit Sub
+            If jsgxOrders.UpdateData = False Then Exit Sub
         End If
 
         App.DataManager.EditOrder(DirectCast(jsgxOrders.GetRow.DataRow, DataRowView))

@@ -37,6 +37,8 @@ Partial Public Class frmOrders
         If row Is Nothing Then
             ' It is a new order
             row = view.AddNew
+            ' The grid's Orders.OrdersOrderDetails path cannot reach a row not yet in the table.
+            jsgxDetails.SetDataBinding(row.CreateChildView("OrdersOrderDetails"), "")
 
         Else
             ' ImportRow copies the caller's row into this form's own dataset and keeps its values
@@ -429,7 +431,7 @@ Partial Public Class frmOrders
             customerID = jsmcCustomerID.Value
         End If
         customer = dsAppointmentBook.Customers.FindByCustomerID(customerID)
-        FillCustomerData(customer, True)
+        FillCustomerData(customer, False)
     End Sub
 
     Private Sub jsmcCustomerID_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsmcCustomerID.Enter

@@ -27,6 +27,7 @@ Public Class frmSales
         If row Is Nothing Then
             ' AddNew leaves the row in edit mode, so IsNew stays true until EndEdit.
             row = view.AddNew()
+            jsgxPurchaseDetails.SetDataBinding(row.CreateChildView("PurchasesPurchaseDetails"), "")
         Else
             ' ImportRow copies the caller's row into this form's dataset, so edits go to the copy.
             ' Item(0) is that copy only while Purchases here starts empty.
@@ -72,6 +73,7 @@ Public Class frmSales
         Dim view As DataView = New DataView(dsAppointmentBook.Purchases)
         'Add a new Purchase row
         row = view.AddNew()
+        jsgxPurchaseDetails.SetDataBinding(row.CreateChildView("PurchasesPurchaseDetails"), "")
         mDataRow = row
         SetBindings(mDataRow)
         Dim purchase As AppointmentBook.PurchasesRow = CType(mDataRow.Row, AppointmentBook.PurchasesRow)

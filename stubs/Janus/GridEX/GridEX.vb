@@ -953,10 +953,15 @@ Namespace Janus.Windows.GridEX
                 mQuiet -= 1
             End Try
             mEditRow = Nothing
-            If r.RowType = RowType.NewRecord Then
+            Dim added As Boolean = r.RowType = RowType.NewRecord
+            If added Then
                 r.RowType = RowType.Record
                 mCache(KeyOf(r.DataRow)) = r
                 If mNewRow Is r Then mNewRow = Nothing
+            End If
+            ' The committed record is loaded again from its data before the event, as the grid does on the list's change.
+            RaiseEvent LoadingRow(Me, New RowLoadEventArgs(r))
+            If added Then
                 RaiseEvent RecordAdded(Me, EventArgs.Empty)
             Else
                 RaiseEvent RecordUpdated(Me, EventArgs.Empty)
