@@ -4,17 +4,29 @@
 ''' </summary>
 Public Class LineTerm
     Private mPort As System.IO.Ports.SerialPort
+    Private mLine As System.IO.Stream
 
     ''' <summary>True when the port opened; False when it is not set or cannot be opened.</summary>
     Public Function Open() As Boolean
+        Dim name As String = System.Configuration.ConfigurationManager.AppSettings("Port")
         Try
-            mPort = New System.IO.Ports.SerialPort(System.Configuration.ConfigurationManager.AppSettings("Port"))
+            mPort = New System.IO.Ports.SerialPort(name)
             mPort.Open()
+            mLine = mPort.BaseStream
             Return True
-        Catch
+        Catch ex As System.IO.IOException
+            ' Mono sets the modem lines on opening, which a terminal without them (a pseudo-terminal)
+            ' refuses: such a line is written as a device file.
             mPort = Nothing
-            Return False
+            Try
+                mLine = New System.IO.FileStream(name, System.IO.FileMode.Open, System.IO.FileAccess.Write)
+                Return True
+            Catch
+            End Try
+        Catch
         End Try
+        mPort = Nothing
+        Return False
     End Function
 
     ''' <summary>Sends each character of the command as one byte.</summary>
@@ -23,11 +35,17 @@ Public Class LineTerm
         For i As Integer = 0 To command.Length - 1
             bytes(i) = CByte(Asc(command.Chars(i)) And 255)
         Next
-        mPort.Write(bytes, 0, bytes.Length)
+        mLine.Write(bytes, 0, bytes.Length)
+        mLine.Flush()
     End Sub
 
     Public Sub Close()
-        If mPort IsNot Nothing Then mPort.Close()
+        If mPort IsNot Nothing Then
+            mPort.Close()
+        ElseIf mLine IsNot Nothing Then
+            mLine.Close()
+        End If
         mPort = Nothing
+        mLine = Nothing
     End Sub
 End Class

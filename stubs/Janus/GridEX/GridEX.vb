@@ -1000,6 +1000,12 @@ Namespace Janus.Windows.GridEX
             Rebuild()
         End Sub
 
+        ' Leaving the control commits the record being edited, as the grid does on losing focus.
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            If mEditRow IsNot Nothing Then UpdateData()
+            MyBase.OnLeave(e)
+        End Sub
+
         Public Sub MoveToNewRecord()
             EnsureRows()
             If mNewRow Is Nothing Then Return
