@@ -60,6 +60,18 @@ Public Class OrdersSalesTests
     End Sub
 
     ' Picks the customer and the employee in their combos, leaving each as a user does.
+    ' Picks the item of that text in a cell's drop-down list, as a user does.
+    Private Shared Sub Pick(ByVal g As GridEX, ByVal row As Integer, ByVal key As String, ByVal text As String)
+        Dim d As DataGridView = g.Controls.OfType(Of DataGridView)().First()
+        d.Focus()
+        d.CurrentCell = d.Rows(row).Cells(d.Columns.Cast(Of DataGridViewColumn)().First(Function(x) DirectCast(x.Tag, GridEXColumn).Key = key).Index)
+        d.BeginEdit(True)
+        Dim list As ComboBox = g.Controls.OfType(Of ComboBox)().First()
+        list.SelectedIndex = list.FindStringExact(text)
+        list.DroppedDown = False
+        Application.DoEvents()
+    End Sub
+
     Private Shared Sub Choose(ByVal f As Form, ByVal customer As String, ByVal employee As Integer)
         For Each c As MultiColumnCombo In {Ctl(Of MultiColumnCombo)(f, "jsmcCustomerID"), Ctl(Of MultiColumnCombo)(f, "jsmcEmployeeID")}
             c.Focus()
@@ -181,8 +193,8 @@ Public Class OrdersSalesTests
         Cell(g, 0, "Quantity", 2)
         Assert.True(g.UpdateData())
         g.MoveToNewRecord()
-        Cell(g, g.Row, "PurchaseType", 2)
-        Cell(g, g.Row, "ItemID", 1)
+        Pick(g, g.Row, "PurchaseType", "Product")
+        Pick(g, g.Row, "ItemID", "Shampoo")
         Assert.True(g.UpdateData())
         Assert.Contains("72.50", Ctl(Of TextBox)(frm, "txtTotal").Text)
         ClickOK(frm)

@@ -1217,6 +1217,8 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Private Sub mCombo_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles mCombo.DropDownClosed
+            ' The focus goes back to the grid first, so hiding the list does not move it out of the control.
+            If mCombo.Focused Then mGrid.Focus()
             mCombo.Visible = False
             Dim r As GridEXRow = mComboRow, c As GridEXColumn = mComboCol
             If r Is Nothing Then Return
