@@ -101,6 +101,7 @@ Public Class OrdersSalesTests
         Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(frm, "jsdtOrderDate").Focus()
         Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(frm, "jsdtOrderDate").Value = Date.Today
         Choose(frm, "C1", 1)
+        Assert.Equal("Perth", Ctl(Of TextBox)(frm, "txtShipCity").Text)
         Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxDetails")
         Assert.Equal(RowType.NewRecord, g.GetRow(0).RowType)
         Cell(g, 0, "ProductName", 1)

@@ -376,6 +376,8 @@ Partial Public Class frmOrders
                 End With
 
                 Me.BindingContext(mDataRow).ResumeBinding()
+                ' Mono's ResumeBinding does not show the row again: the ship-to boxes re-read it.
+                For Each b As Control In New Control() {txtShipName, txtShipAddress, txtShipCity, txtShipState, txtShipPostCode, txtShipCountry} : b.DataBindings("Text").ReadValue() : Next
             End If
         End If
 
