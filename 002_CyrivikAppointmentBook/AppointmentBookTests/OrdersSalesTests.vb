@@ -33,14 +33,18 @@ Public Class OrdersSalesTests
         Sql("INSERT INTO [Order Details] (OrderID, ProductID, UnitPrice, Quantity) VALUES (1, 1, 12.5, 2)")
         Sql("INSERT INTO Purchases (CustomerID, EmployeeID, PurchaseDate, PaymentMethod, TotalCost, Paid) VALUES ('C1', 1, '2026-12-01', 1, 30, 1)")
         Sql("INSERT INTO PurchaseDetails (PurchaseID, PurchaseType, ItemID, Quantity, UnitPrice, PurchasePrice) VALUES (1, 1, 1, 1, 30, 30)")
+        Go(main, key)
+        Return main
+    End Function
+
+    Private Shared Sub Go(ByVal main As frmMain, ByVal key As String)
         For Each g As CatalogNode In App.RootCatalog.Catalogs
             For Each c As CatalogNode In g.Catalogs
                 If c.Key = key Then main.SelectedCatalog = c
             Next
         Next
         Application.DoEvents()
-        Return main
-    End Function
+    End Sub
 
     Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
         Return DirectCast(f.Controls.Find(name, True)(0), T)
@@ -229,6 +233,21 @@ Public Class OrdersSalesTests
         Application.DoEvents()
         main.SelectedCatalog = App.RootCatalog
         Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Purchases")))
+    End Sub
+
+    <Fact>
+    Public Sub ASaleMadeFromAnAppointmentStartsWithItsServiceAndMarksItSold()
+        Dim main As frmMain = Start("Home")
+        Sql("INSERT INTO Appointments (Subject, OwnerID, StartDate, EndDate, CustomerID, ServiceID) VALUES ('Cut', 1, ?, ?, 'C1', 1)", Date.Today.AddHours(10), Date.Today.AddHours(11))
+        Go(main, "Schedule")
+        Dim appt As Janus.Windows.Schedule.ScheduleAppointment = DirectCast(main.ActiveView, ScheduleView).ScheduleControl.Appointments(0)
+        Dim frm As New frmSales
+        frm.MakeSale(appt)
+        Assert.Equal("Sales - New Sale", frm.Text)
+        ClickOK(frm)
+        Assert.Equal("C1:1:30", Sql("SELECT CustomerID || ':' || EmployeeID || ':' || TotalCost FROM Purchases WHERE PurchaseID = 2"))
+        Assert.Equal("1/1/1/30", Sql("SELECT PurchaseType || '/' || ItemID || '/' || Quantity || '/' || PurchasePrice FROM PurchaseDetails WHERE PurchaseID = 2"))
+        Assert.NotEqual(0, CInt(Sql("SELECT SaleDone FROM Appointments")))
     End Sub
 
     Private Declare Function posix_openpt Lib "libc" (ByVal flags As Integer) As Integer
