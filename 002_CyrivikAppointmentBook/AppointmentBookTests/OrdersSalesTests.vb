@@ -250,6 +250,19 @@ Public Class OrdersSalesTests
         Assert.NotEqual(0, CInt(Sql("SELECT SaleDone FROM Appointments")))
     End Sub
 
+    <Fact>
+    Public Sub ASaleEditedInTheSalesGridIsSavedOnLeavingTheView()
+        Dim main As frmMain = Start("Sales")
+        Dim g As GridEX = DirectCast(main.ActiveView, SalesView).GridEX
+        SelectFirst(g)
+        g.Focus()
+        Cell(g, g.Row, "TotalCost", 45)
+        ' The user clicks the Home item: the focus leaves the grid, then the view changes.
+        Assert.True(Ctl(Of Control)(main, "bbarMain").Focus())
+        main.SelectedCatalog = App.RootCatalog
+        Assert.Equal(45, CInt(Sql("SELECT TotalCost FROM Purchases")))
+    End Sub
+
     Private Declare Function posix_openpt Lib "libc" (ByVal flags As Integer) As Integer
     Private Declare Function grantpt Lib "libc" (ByVal fd As Integer) As Integer
     Private Declare Function unlockpt Lib "libc" (ByVal fd As Integer) As Integer
