@@ -181,6 +181,11 @@ Public Class ScheduleTests
     Public Sub AnAppointmentBookedForAnEmployeeShowsOnItsDayAndInTheTimeline()
         Dim main As frmMain = TestApp.Start()
         Dim ids As Integer() = AddEmployees()
+        Dim services As New AppointmentBook
+        Dim category As DataRow = services.ServiceCategories.Rows.Add(Nothing, "Hair")
+        Assert.True(App.DataManager.UpdateServiceCategories(services))
+        services.Services.Rows.Add(Nothing, category("ServiceCategoryID"), "Cut")
+        Assert.True(App.DataManager.UpdateServices(services))
         Dim s As Schedule = OpenSchedule(main)
         CType(Member(main, "jsmcEmployeeID"), Janus.Windows.GridEX.EditControls.MultiColumnCombo).Value = ids(0)
         Dim day As Date = Date.Today.AddDays(2)
@@ -193,6 +198,12 @@ Public Class ScheduleTests
         CType(Member(frm, "editSubject"), TextBox).Text = "booked"
         Dim reminder As CheckBox = Member(frm, "chkReminder")
         reminder.Checked = True
+        ' No service: the appointment is not saved (a sale for it starts from its service).
+        CType(Member(frm, "btnSave"), Button).PerformClick()
+        Assert.NotEmpty(Application.OpenForms.OfType(Of frmAppointments)())
+        CType(Member(frm, "cboCategory"), ComboBox).SelectedIndex = 0
+        frm.GetType().GetMethod("LoadServices", Flags).Invoke(frm, Nothing)
+        CType(Member(frm, "cboService"), ComboBox).SelectedIndex = 0
         CType(Member(frm, "btnSave"), Button).PerformClick()
         Application.DoEvents()
         Assert.Empty(Application.OpenForms.OfType(Of frmAppointments)())
@@ -202,6 +213,9 @@ Public Class ScheduleTests
         Assert.Equal(ids(0), CInt(a.GetValue("OwnerID")))
         Dim row As AppointmentBook.AppointmentsRow = DbAppointments().Single()
         Assert.Equal(day.AddHours(9).AddMinutes(-15), row.ReminderDate)
+        Dim saved As New AppointmentBook
+        App.DataManager.SelectServices(CInt(category("ServiceCategoryID")), saved)
+        Assert.Equal(CInt(saved.Services.Rows(0)("ServiceID")), row.ServiceID)
         SelectCatalog(main, "Timeline")
         Dim tl As Janus.Windows.TimeLine.TimeLine = CType(main.ActiveView, TimeLineView).TimeLineControl
         Assert.Equal("booked", CType(tl.Items(0).DataRow, DataRowView)("Subject"))

@@ -179,6 +179,13 @@ Public Class frmAppointments
         Else
             ErrProvider.SetError(cboEmployee, "")
         End If
+        ' A sale entered for the appointment starts from its service.
+        If cboService.SelectedIndex < 0 Then
+            valid = False
+            ErrProvider.SetError(cboService, "Please choose a Service")
+        Else
+            ErrProvider.SetError(cboService, "")
+        End If
         If dtpEnd.Value <= dtpStart.Value Then
             valid = False
             ErrProvider.SetError(dtpEnd, "The appointment must end after it starts")
