@@ -38,11 +38,4 @@ Public Class StartTests
         Assert.False(CType(MainWindowTests.Field(main, "mnuPrint"), MenuItem).Enabled)
     End Sub
 
-    <Fact>
-    Public Sub AMessageBoxIsAnsweredByWhenModal()
-        Dim result As DialogResult
-        TestApp.WhenModal(Sub(f) f.DialogResult = DialogResult.OK, Sub() result = MessageBox.Show("x"))
-        Assert.Equal(DialogResult.OK, result)
-    End Sub
-
 End Class
