@@ -203,6 +203,10 @@ Public Class MainWindowTests
         Exec("INSERT INTO Customers (CustomerID, LastName) VALUES ('KLO04', 'Lowe')")
         SelectCatalog(main, "Customers1")
         Assert.Equal("4 Records", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
+        ' A customer saved by the editor comes into the view's DataSet; the count follows.
+        main.ActiveView.DataSet.Customers.LoadDataRow(New Object() {"KNE05", "Neal"}, True)
+        Application.DoEvents()
+        Assert.Equal("5 Records", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
         SelectCatalog(main, "Home")
         Assert.Equal("", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
     End Sub

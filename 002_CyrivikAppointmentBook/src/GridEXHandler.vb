@@ -9,7 +9,8 @@ Imports GX = Janus.Windows.GridEX
 Public Class GridEXHandler
     Inherits Component
 
-    Private mGridEX As GX.GridEX
+    Private WithEvents mGridEX As GX.GridEX
+    Private mShownCount As Integer = -1
     Private mRecordCount As Integer
 
     Private Shared ReadOnly ColorNames() As String = {"(None)", "Black", "White", "Red", "Green", "Blue", _
@@ -39,6 +40,17 @@ Public Class GridEXHandler
             mRecordCount = Value
         End Set
     End Property
+
+    ' The grid formats its rows again whenever its list changes. When the number of records has
+    ' changed and this grid's view is the active one, the main window is given the same view
+    ' again, which refreshes its status bar.
+    Private Sub mGridEX_FormattingRow(ByVal sender As Object, ByVal e As GX.RowLoadEventArgs) Handles mGridEX.FormattingRow
+        If mGridEX.RecordCount = mShownCount Then Return
+        mShownCount = mGridEX.RecordCount
+        If App.MainForm IsNot Nothing AndAlso App.MainForm.ActiveView IsNot Nothing AndAlso App.MainForm.ActiveView.GetGridEXHandler Is Me Then
+            App.MainForm.BeginInvoke(New MethodInvoker(Sub() App.MainForm.ActiveView = App.MainForm.ActiveView))
+        End If
+    End Sub
 
     Private ReadOnly Property Table() As GX.GridEXTable
         Get
