@@ -137,22 +137,24 @@ Namespace Janus.Windows.ExplorerBar
             Invalidate()
         End Sub
 
-        ' Lays out captions and items top-down, calling visit(rect, group, item) for each row;
-        ' item is Nothing for a caption row. Stops when visit returns True.
-        Private Sub ForEachRow(ByVal visit As Func(Of Rectangle, ExplorerBarGroup, ExplorerBarItem, Boolean))
-            Dim top As Integer = GroupSeparation
+        ' Lays out captions and items top-down (shifted by the scroll position), calling
+        ' visit(rect, group, item) for each row; item is Nothing for a caption row. Stops when
+        ' visit returns True. Returns the bottom of the rows.
+        Private Function ForEachRow(ByVal visit As Func(Of Rectangle, ExplorerBarGroup, ExplorerBarItem, Boolean)) As Integer
+            Dim top As Integer = GroupSeparation + AutoScrollPosition.Y
             For Each g As ExplorerBarGroup In Groups
-                If visit(New Rectangle(4, top, Width - 8, RowHeight), g, Nothing) Then Exit Sub
+                If visit(New Rectangle(4, top, ClientSize.Width - 8, RowHeight), g, Nothing) Then Return top
                 top += RowHeight
                 If g.Expanded Then
                     For Each it As ExplorerBarItem In g.Items
-                        If visit(New Rectangle(4, top, Width - 8, RowHeight), g, it) Then Exit Sub
+                        If visit(New Rectangle(4, top, ClientSize.Width - 8, RowHeight), g, it) Then Return top
                         top += RowHeight
                     Next
                 End If
                 top += GroupSeparation
             Next
-        End Sub
+            Return top
+        End Function
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
@@ -162,8 +164,9 @@ Namespace Janus.Windows.ExplorerBar
                 Dim sz As Size = If(wm.Size.IsEmpty, wm.Image.Size, wm.Size)
                 gr.DrawImage(wm.Image, New Rectangle(Width - sz.Width, Height - sz.Height, sz.Width, sz.Height))
             End If
+            Dim bottom As Integer
             Using bold As New Font(Font, FontStyle.Bold)
-                ForEachRow(Function(r, g, it)
+                bottom = ForEachRow(Function(r, g, it)
                            If it Is Nothing Then
                                gr.FillRectangle(SystemBrushes.ActiveCaption, r)
                                TextRenderer.DrawText(gr, If(g.Expanded, "- ", "+ ") & g.Text, bold, r, SystemColors.ActiveCaptionText, TextFormatFlags.VerticalCenter Or TextFormatFlags.Left)
@@ -176,6 +179,9 @@ Namespace Janus.Windows.ExplorerBar
                            Return False
                        End Function)
             End Using
+            ' Scrolls when the groups are taller than the bar.
+            Dim contentHeight As Integer = bottom - AutoScrollPosition.Y
+            If Groups.Count > 0 AndAlso AutoScrollMinSize.Height <> contentHeight Then AutoScrollMinSize = New Size(0, contentHeight)
         End Sub
 
         Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
