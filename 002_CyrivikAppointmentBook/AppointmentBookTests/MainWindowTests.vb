@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports GX = Janus.Windows.GridEX
 
 ' The main window's own jobs: menus, toolbar, view switching, the status bar, the View menu's

@@ -1,8 +1,6 @@
 ' The Reports view (render, page, zoom, print) and printing from the main window through the print
 ' preview window. Printing needs a printer: under Mono, PrintDocument.Print throws
 ' InvalidPrinterException when none is installed (see README: cups with the cups-pdf printer).
-Imports System.Drawing.Printing
-Imports System.Reflection
 Imports Mono.Data.Sqlite
 
 Public Class ReportsPrintingTests

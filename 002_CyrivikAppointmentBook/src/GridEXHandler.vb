@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports GX = Janus.Windows.GridEX
 
 ''' <summary>

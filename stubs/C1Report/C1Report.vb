@@ -4,10 +4,7 @@
 ' It reads <Report> definitions (Name, DataSource/RecordSource, Layout margins, the Detail section
 ' and its Fields, in twips), runs the RecordSource through OleDb and prints each record's detail
 ' fields onto the pages of a PrintDocument. Compiled into the program, beside the OleDb stand-in.
-Imports System.ComponentModel
 Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports System.Xml
 
 Namespace Global.C1.Win.C1Report
 

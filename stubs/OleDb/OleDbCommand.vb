@@ -1,7 +1,6 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand with the Jet 4 provider. Each execution hands the
 ' command to SQLite (Mono.Data.Sqlite) on the connection's open SQLite database, after JetSql has
 ' carried Jet's SQL over to SQLite and the parameters have been bound by position, as OleDb does.
-Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb

@@ -2,7 +2,6 @@
 ' It keeps Jet's connection string and opens the file named by its Data Source as a SQLite
 ' database (Mono.Data.Sqlite); a missing file is created from the schema script AppointmentBook.sql
 ' that ships in the same folder.
-Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb

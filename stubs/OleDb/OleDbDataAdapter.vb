@@ -2,7 +2,6 @@
 ' OleDbRowUpdatedEventHandler with the Jet 4 provider. DbDataAdapter does the Fill and Update work
 ' through the OleDb commands; Update keeps the connection open for all rows and raises RowUpdated
 ' after each row's command, so a handler can read SELECT @@IDENTITY on the same connection.
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

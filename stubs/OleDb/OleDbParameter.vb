@@ -1,6 +1,5 @@
 ' Stand-in for System.Data.OleDb.OleDbParameter, OleDbParameterCollection and OleDbType with the
 ' Jet 4 provider: parameters are kept in the order added and bound by that position (OleDbCommand).
-Imports System.Data.Common
 
 Namespace Global.System.Data.OleDb
 

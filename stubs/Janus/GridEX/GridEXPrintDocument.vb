@@ -1,6 +1,5 @@
 ' Stand-in for the Janus grid print document (Janus.Windows.GridEX.GridEXPrintDocument): prints
 ' the grid's shown rows, visible columns only, as lines of text over pages with header and footer.
-Imports System.Drawing.Printing
 
 Namespace Janus.Windows.GridEX
     Public Class GridEXPrintDocument

@@ -1,8 +1,6 @@
 ' Stand-in for the Janus grid layouts (Janus.Windows.GridEX.GridEXLayout and
 ' GridEXLayoutCollection): a tree of named layouts whose LayoutString is XML; a child marked
 ' Incremental="true" is applied over its parent.
-Imports System.Net
-Imports System.Text.RegularExpressions
 
 Namespace Janus.Windows.GridEX
     Public Class GridEXLayout
