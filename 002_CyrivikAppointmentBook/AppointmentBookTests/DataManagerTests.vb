@@ -1,6 +1,5 @@
 ' The database jobs through the program's DataManager, on a new database, with what they wrote read
 ' back from the database file itself.
-Imports Mono.Data.Sqlite
 
 Public Class DataManagerTests
 
@@ -12,13 +11,8 @@ Public Class DataManagerTests
 
     ' Runs sql on the database file; gives the first value, or Nothing when there is no row.
     Private Shared Function Db(sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Dim v As Object = cmd.ExecuteScalar()
-                Return If(IsDBNull(v), Nothing, v)
-            End Using
-        End Using
+        Dim v As Object = TestApp.Sql(sql)
+        Return If(IsDBNull(v), Nothing, v)
     End Function
 
     ' Runs a DataManager call; the test fails (instead of hanging) when the call shows a message.

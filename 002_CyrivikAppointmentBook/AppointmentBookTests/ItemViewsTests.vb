@@ -1,20 +1,7 @@
 ' The Customers, Suppliers, Products and Services views, their editors and the category dialogs.
-Imports Mono.Data.Sqlite
 Imports Janus.Windows.GridEX
 
 Public Class ItemViewsTests
-
-    Private Shared Function Sql(ByVal text As String, ParamArray values() As Object) As Object
-        Using c As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
-            c.Open()
-            Using cmd As New SqliteCommand(text, c)
-                For Each v As Object In values
-                    cmd.Parameters.Add(New SqliteParameter() With {.Value = v})
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
         Return DirectCast(f.Controls.Find(name, True)(0), T)

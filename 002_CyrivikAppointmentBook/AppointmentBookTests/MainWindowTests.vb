@@ -43,22 +43,9 @@ Public Class MainWindowTests
         Return Nothing
     End Function
 
-    ' Runs SQL on the program's new database, with the values as parameters.
-    Friend Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
-            cn.Open()
-            Using cmd As New Mono.Data.Sqlite.SqliteCommand(sql, cn)
-                For Each v As Object In values
-                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Sub AddCustomers()
         For Each c As String() In {New String() {"ZAD01", "Zoe", "Adams", "Perth"}, New String() {"BCL02", "Bob", "Clark", "WA"}, New String() {"MJO03", "Mia", "Jones", "NSW"}}
-            Exec("INSERT INTO Customers (CustomerID, FirstName, LastName, State) VALUES (?, ?, ?, ?)", c(0), c(1), c(2), c(3))
+            Sql("INSERT INTO Customers (CustomerID, FirstName, LastName, State) VALUES (?, ?, ?, ?)", c(0), c(1), c(2), c(3))
         Next
     End Sub
 
@@ -199,7 +186,7 @@ Public Class MainWindowTests
         ' Four, not the designer's fixed 3.
         Dim main As frmMain = TestApp.Start()
         AddCustomers()
-        Exec("INSERT INTO Customers (CustomerID, LastName) VALUES ('KLO04', 'Lowe')")
+        Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('KLO04', 'Lowe')")
         SelectCatalog(main, "Customers1")
         Assert.Equal("4 Records", CType(Field(main, "sbPanel1"), StatusBarPanel).Text)
         ' A customer saved by the editor comes into the view's DataSet; the count follows.
@@ -334,11 +321,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TheDashboardShowsTodaysAppointmentsAndTheProductsToReorder()
         Dim main As frmMain = TestApp.Start()
-        Exec("INSERT INTO Employees (FirstName, LastName) VALUES ('Ann', 'Lee')")
-        Exec("INSERT INTO Appointments (Subject, OwnerID, StartDate, EndDate) VALUES ('Cut', 1, ?, ?)", Date.Today.AddHours(10), Date.Today.AddHours(11))
-        Exec("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Wax', 'jar', 9, 10)")
-        Exec("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Gel', 'jar', 10, 10)")
-        Exec("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Balm', 'jar', 2, 10)")
+        Sql("INSERT INTO Employees (FirstName, LastName) VALUES ('Ann', 'Lee')")
+        Sql("INSERT INTO Appointments (Subject, OwnerID, StartDate, EndDate) VALUES ('Cut', 1, ?, ?)", Date.Today.AddHours(10), Date.Today.AddHours(11))
+        Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Wax', 'jar', 9, 10)")
+        Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Gel', 'jar', 10, 10)")
+        Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Balm', 'jar', 2, 10)")
         SelectCatalog(main, "Customers1")
         ' The dashboard loads with no warning box.
         Dim warned As Boolean

@@ -1,22 +1,8 @@
-Imports Mono.Data.Sqlite
 Imports Janus.Windows.GridEX
 Imports Janus.Windows.GridEX.EditControls
 
 ' The Orders and Sales views and their editors (frmOrders, frmShippers, frmSales), as a user runs them.
 Public Class OrdersSalesTests
-
-    ' Runs SQL on the program's database (test data, and reading back what the program saved).
-    Private Shared Function Sql(ByVal text As String, ParamArray values() As Object) As Object
-        Using c As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
-            c.Open()
-            Using cmd As New SqliteCommand(text, c)
-                For Each v As Object In values
-                    cmd.Parameters.Add(New SqliteParameter() With {.Value = v})
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     ' A new database with a customer, an employee, a product, a shipper and a service; shows the view of key.
     Private Shared Function Start(ByVal key As String) As frmMain

@@ -1,7 +1,6 @@
 ' The Reports view (render, page, zoom, print) and printing from the main window through the print
 ' preview window. Printing needs a printer: under Mono, PrintDocument.Print throws
 ' InvalidPrinterException when none is installed (see README: cups with the cups-pdf printer).
-Imports Mono.Data.Sqlite
 
 Public Class ReportsPrintingTests
 
@@ -12,18 +11,6 @@ Public Class ReportsPrintingTests
         Dim p As PropertyInfo = o.GetType().GetProperty(name, Flags)
         Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Flags).GetValue(o))
     End Function
-
-    Private Shared Sub Sql(ByVal text As String, ByVal ParamArray values() As Object)
-        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
-            cn.Open()
-            Using cmd As New SqliteCommand(text, cn)
-                For Each v As Object In values
-                    cmd.Parameters.Add(New SqliteParameter With {.Value = v})
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     ''' <summary>Without a printer Mono's preview fails in a message box, so stop before that.</summary>
     Private Shared Function Start() As frmMain

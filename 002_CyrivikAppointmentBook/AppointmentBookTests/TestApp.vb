@@ -20,6 +20,22 @@ Public Module TestApp
     End Function
 
     ''' <summary>
+    ''' Runs SQL on the program's database file, with the values as parameters; gives the first
+    ''' value of the first row (test data, and reading back what the program saved).
+    ''' </summary>
+    Public Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
+        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(App.GetLayoutDataPath(), "AppointmentBook.mdb"))
+            c.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(text, c)
+                For Each v As Object In values
+                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Runs act; when it waits in a modal dialog (a message box or a ShowDialog form), hands that
     ''' dialog to answer, which closes it (for example by setting its DialogResult).
     ''' </summary>
