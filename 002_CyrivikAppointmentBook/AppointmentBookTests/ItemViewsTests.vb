@@ -7,16 +7,6 @@ Public Class ItemViewsTests
         Return DirectCast(f.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Sub Show(ByVal main As frmMain, ByVal key As String)
-        If key = App.RootCatalog.Key Then main.SelectedCatalog = App.RootCatalog
-        For Each g As CatalogNode In App.RootCatalog.Catalogs
-            For Each c As CatalogNode In g.Catalogs
-                If c.Key = key Then main.SelectedCatalog = c
-            Next
-        Next
-        Application.DoEvents()
-    End Sub
-
     ' Clicks one of the main window's menu items (File > New > ...).
     Private Shared Sub Menu(ByVal main As frmMain, ByVal name As String)
         Dim p = GetType(frmMain).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -95,7 +85,7 @@ Public Class ItemViewsTests
     <Fact>
     Public Sub NewCustomerFromTheFileMenuShowsInTheViewAndIsStored()
         Dim main As frmMain = TestApp.Start()
-        Show(main, "Customers1")
+        MainWindowTests.SelectCatalog(main, "Customers1")
         TestApp.WhenModal(Sub(f)
                               Type(f, "editCustomerID", "SMI01")
                               Type(f, "editFirstName", "John")
@@ -112,7 +102,7 @@ Public Class ItemViewsTests
     Public Sub CustomerEditedAndDeletedFromTheViewIsStored()
         Dim main As frmMain = TestApp.Start()
         Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('LEE01', 'Ann', 'Lee')")
-        Show(main, "Customers1")
+        MainWindowTests.SelectCatalog(main, "Customers1")
         TestApp.WhenModal(Sub(f)
                               Assert.Equal("Customers - Ann Lee", f.Text)
                               Type(f, "editLastName", "Leigh")
@@ -124,7 +114,7 @@ Public Class ItemViewsTests
         TestApp.WhenModal(Sub(f) Reply(DialogResult.Yes, Sub() Click(f, "btnDelete")),
                           Sub() main.ActiveView.Edit())
         Assert.False(Shown(Grid(main), "CustomerID", "LEE01"))
-        Show(main, "Home")
+        MainWindowTests.SelectCatalog(main, "Home")
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM Customers"))
     End Sub
 
@@ -132,14 +122,14 @@ Public Class ItemViewsTests
     Public Sub CustomerDeletedWithTheDelKeyInTheGridIsStoredOnLeavingTheView()
         Dim main As frmMain = TestApp.Start()
         Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('A1', 'Ames'), ('B2', 'Bell')")
-        Show(main, "Customers1")
+        MainWindowTests.SelectCatalog(main, "Customers1")
         Dim d As DataGridView = Grid(main).Controls.OfType(Of DataGridView)().First()
         d.Focus()
         d.CurrentCell = d.Rows.Cast(Of DataGridViewRow)().First(Function(x) TypeOf x.Tag Is GridEXRow AndAlso Object.Equals(DirectCast(x.Tag, GridEXRow).Cells("CustomerID").Value, "B2")).Cells(2)
         ' The Del key as the grid receives it.
         d.PreProcessMessage(Message.Create(d.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero))
         Application.DoEvents()
-        Show(main, "Home")
+        MainWindowTests.SelectCatalog(main, "Home")
         Assert.Equal("A1", Sql("SELECT group_concat(CustomerID) FROM Customers"))
     End Sub
 
@@ -152,14 +142,14 @@ Public Class ItemViewsTests
         Type(f, "editContactName", "Jane Doe")
         Click(f, "btnUpdate")
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Suppliers WHERE CompanyName = 'Acme' AND ContactName = 'Jane Doe'"))
-        Show(main, "Suppliers1")
+        MainWindowTests.SelectCatalog(main, "Suppliers1")
         Assert.True(Shown(Grid(main), "CompanyName", "Acme"))
         main.ActiveView.Edit()
         f = Editor(Of frmSuppliers)()
         Assert.Equal("Suppliers - Acme", f.Text)
         ' Another view is active, so the delete goes to the database at once and the form closes
         ' with the focus in a bound field.
-        Show(main, "Home")
+        MainWindowTests.SelectCatalog(main, "Home")
         f.Activate()
         Type(f, "editPhone", "123")
         Reply(DialogResult.Yes, Sub() Ctl(Of Button)(f, "btnDelete").PerformClick())
@@ -171,7 +161,7 @@ Public Class ItemViewsTests
     <Fact>
     Public Sub ProductAddedAndEditedInTheGridIsStoredOnLeavingTheView()
         Dim main As frmMain = TestApp.Start()
-        Show(main, "Products1")
+        MainWindowTests.SelectCatalog(main, "Products1")
         main.ActiveView.AddNew()
         Dim f As frmProducts = Editor(Of frmProducts)()
         Type(f, "editProductName", "Shampoo")
@@ -186,14 +176,14 @@ Public Class ItemViewsTests
         Assert.True(Shown(g, "ProductName", "Shampoo"))
         Cell(g, "ProductName", "Shampoo", "QuantityPerUnit", "750ml")
         main.Controls.Find("bbarMain", True)(0).Focus()
-        Show(main, "Home")
+        MainWindowTests.SelectCatalog(main, "Home")
         Assert.Equal("750ml", Sql("SELECT QuantityPerUnit FROM Products"))
     End Sub
 
     <Fact>
     Public Sub NewProductCategoryTypedInTheDialogIsStoredByOK()
         Dim main As frmMain = TestApp.Start()
-        Show(main, "Products1")
+        MainWindowTests.SelectCatalog(main, "Products1")
         TestApp.WhenModal(Sub(f)
                               Click(f, "btnAdd")
                               CardField(Ctl(Of GridEX)(f, "jsgxProductCategories"), 0, "Hair care")
@@ -205,7 +195,7 @@ Public Class ItemViewsTests
     <Fact>
     Public Sub ServiceAddedThenEditOpensTheEditorAfterAPendingGridEditIsSaved()
         Dim main As frmMain = TestApp.Start()
-        Show(main, "Services1")
+        MainWindowTests.SelectCatalog(main, "Services1")
         main.ActiveView.AddNew()
         Dim f As frmServices = Editor(Of frmServices)()
         Type(f, "editServiceName", "Cut")
@@ -225,7 +215,7 @@ Public Class ItemViewsTests
     Public Sub CancelledNewServiceCategoryIsNotSavedByTheNextOK()
         Dim main As frmMain = TestApp.Start()
         Sql("INSERT INTO ServiceCategories (ServiceCategoryName) VALUES ('Colour')")
-        Show(main, "Services1")
+        MainWindowTests.SelectCatalog(main, "Services1")
         TestApp.WhenModal(Sub(f)
                               Click(f, "btnAdd")
                               CardField(Ctl(Of GridEX)(f, "jsgxServiceCategories"), 0, "Cut")
@@ -242,16 +232,16 @@ Public Class ItemViewsTests
         Try
             Dim main As frmMain = TestApp.Start()
             Sql("INSERT INTO Customers (CustomerID, LastName, City) VALUES ('A1', 'Ames', 'Perth')")
-            Show(main, "Customers1")
+            MainWindowTests.SelectCatalog(main, "Customers1")
             main.ActiveView.CurrentView = "By City"
             Assert.Equal("By City", main.ActiveView.CurrentView)
             Assert.Contains(Grid(main).GetRows(), Function(r) r.RowType = RowType.GroupHeader AndAlso r.GroupCaption.Contains("Perth"))
-            Show(main, "Home")
-            Show(main, "Customers1")
+            MainWindowTests.SelectCatalog(main, "Home")
+            MainWindowTests.SelectCatalog(main, "Customers1")
             Assert.Equal("By City", main.ActiveView.CurrentView)
             Assert.True(Shown(Grid(main), "CustomerID", "A1"))
         Finally
-            If App.MainForm IsNot Nothing Then Show(App.MainForm, "Home")
+            If App.MainForm IsNot Nothing Then MainWindowTests.SelectCatalog(App.MainForm, "Home")
             IO.File.Delete(gxl)
         End Try
     End Sub

@@ -19,18 +19,9 @@ Public Class OrdersSalesTests
         Sql("INSERT INTO [Order Details] (OrderID, ProductID, UnitPrice, Quantity) VALUES (1, 1, 12.5, 2)")
         Sql("INSERT INTO Purchases (CustomerID, EmployeeID, PurchaseDate, PaymentMethod, TotalCost, Paid) VALUES ('C1', 1, '2026-12-01', 1, 30, 1)")
         Sql("INSERT INTO PurchaseDetails (PurchaseID, PurchaseType, ItemID, Quantity, UnitPrice, PurchasePrice) VALUES (1, 1, 1, 1, 30, 30)")
-        Go(main, key)
+        MainWindowTests.SelectCatalog(main, key)
         Return main
     End Function
-
-    Private Shared Sub Go(ByVal main As frmMain, ByVal key As String)
-        For Each g As CatalogNode In App.RootCatalog.Catalogs
-            For Each c As CatalogNode In g.Catalogs
-                If c.Key = key Then main.SelectedCatalog = c
-            Next
-        Next
-        Application.DoEvents()
-    End Sub
 
     Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
         Return DirectCast(f.Controls.Find(name, True)(0), T)
@@ -225,7 +216,7 @@ Public Class OrdersSalesTests
     Public Sub ASaleMadeFromAnAppointmentStartsWithItsServiceAndMarksItSold()
         Dim main As frmMain = Start("Home")
         Sql("INSERT INTO Appointments (Subject, OwnerID, StartDate, EndDate, CustomerID, ServiceID) VALUES ('Cut', 1, ?, ?, 'C1', 1)", Date.Today.AddHours(10), Date.Today.AddHours(11))
-        Go(main, "Schedule")
+        MainWindowTests.SelectCatalog(main, "Schedule")
         Dim appt As Janus.Windows.Schedule.ScheduleAppointment = DirectCast(main.ActiveView, ScheduleView).ScheduleControl.Appointments(0)
         Dim frm As New frmSales
         frm.MakeSale(appt)

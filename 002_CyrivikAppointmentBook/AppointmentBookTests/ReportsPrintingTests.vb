@@ -6,12 +6,6 @@ Public Class ReportsPrintingTests
 
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
-    Private Shared Function Field(ByVal o As Object, ByVal name As String) As Object
-        ' A WithEvents field is a property over a field named with a leading underscore.
-        Dim p As PropertyInfo = o.GetType().GetProperty(name, Flags)
-        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Flags).GetValue(o))
-    End Function
-
     ''' <summary>Without a printer Mono's preview fails in a message box, so stop before that.</summary>
     Private Shared Function Start() As frmMain
         Assert.True(PrinterSettings.InstalledPrinters.Count > 0, "No printer is installed (see README).")
@@ -29,12 +23,12 @@ Public Class ReportsPrintingTests
     End Function
 
     Private Shared Sub Choose(ByVal view As ReportsView, ByVal index As Integer)
-        CType(Field(view, "cmbReport"), ComboBox).SelectedIndex = index
+        CType(ScheduleTests.Member(view, "cmbReport"), ComboBox).SelectedIndex = index
         Application.DoEvents()
     End Sub
 
     Private Shared Sub Click(ByVal view As ReportsView, ByVal tag As String)
-        Dim bar As ToolBar = CType(Field(view, "Toolbar1"), ToolBar)
+        Dim bar As ToolBar = CType(ScheduleTests.Member(view, "Toolbar1"), ToolBar)
         Dim button As ToolBarButton = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) tag.Equals(b.Tag))
         GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {New ToolBarButtonClickEventArgs(button)})
     End Sub
@@ -68,11 +62,11 @@ Public Class ReportsPrintingTests
     <Fact>
     Public Sub TheReportShowsTheEmployeesInThePreview()
         Dim view As ReportsView = OpenReports(9)
-        Dim combo As ComboBox = CType(Field(view, "cmbReport"), ComboBox)
+        Dim combo As ComboBox = CType(ScheduleTests.Member(view, "cmbReport"), ComboBox)
         Assert.Equal({"Employees"}, combo.Items.Cast(Of String)().ToArray())
         Choose(view, 0)
-        Assert.Equal("Ready", CType(Field(view, "status"), StatusBar).Text)
-        Dim preview As PrintPreviewControl = CType(Field(view, "PrintPreviewControl1"), PrintPreviewControl)
+        Assert.Equal("Ready", CType(ScheduleTests.Member(view, "status"), StatusBar).Text)
+        Dim preview As PrintPreviewControl = CType(ScheduleTests.Member(view, "PrintPreviewControl1"), PrintPreviewControl)
         Dim before As Bitmap = Picture(preview)
         ' Another name: the report shown again holds it.
         Sql("UPDATE Employees SET LastName = ? WHERE FirstName = ?", "Wwwwwwwwwwwwwwwwwwww", "Anna1")
@@ -97,7 +91,7 @@ Public Class ReportsPrintingTests
     Public Sub PagingZoomAndPrintActOnTheReport()
         Dim view As ReportsView = OpenReports(9)
         Choose(view, 0)
-        Dim preview As PrintPreviewControl = CType(Field(view, "PrintPreviewControl1"), PrintPreviewControl)
+        Dim preview As PrintPreviewControl = CType(ScheduleTests.Member(view, "PrintPreviewControl1"), PrintPreviewControl)
         Click(view, "Prev")
         Assert.Equal(0, preview.StartPage)
         Click(view, "Next")
@@ -117,17 +111,17 @@ Public Class ReportsPrintingTests
         main.SelectedCatalog = App.RootCatalog.Catalogs(1).Catalogs(1)
         Application.DoEvents()
         Dim doc As PrintDocument = main.ActiveView.GetPrintDocument()
-        CType(Field(main, "mnuPrintPreview"), MenuItem).PerformClick()
+        CType(ScheduleTests.Member(main, "mnuPrintPreview"), MenuItem).PerformClick()
         Dim frm As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview)().Single()
-        Dim preview As PrintPreviewControl = CType(Field(frm, "ppcPreview"), PrintPreviewControl)
+        Dim preview As PrintPreviewControl = CType(ScheduleTests.Member(frm, "ppcPreview"), PrintPreviewControl)
         Assert.Same(doc, preview.Document)
         Picture(preview)
-        Dim bar As ToolBar = CType(Field(frm, "tbrPreview"), ToolBar)
-        Dim print As New ToolBarButtonClickEventArgs(CType(Field(frm, "tbtnPrint"), ToolBarButton))
+        Dim bar As ToolBar = CType(ScheduleTests.Member(frm, "tbrPreview"), ToolBar)
+        Dim print As New ToolBarButtonClickEventArgs(CType(ScheduleTests.Member(frm, "tbtnPrint"), ToolBarButton))
         Assert.True(Printed(doc, Sub() GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {print})))
         Picture(preview)
         frm.Close()
-        Assert.True(Printed(doc, Sub() CType(Field(main, "mnuPrint"), MenuItem).PerformClick()))
+        Assert.True(Printed(doc, Sub() CType(ScheduleTests.Member(main, "mnuPrint"), MenuItem).PerformClick()))
     End Sub
 
 End Class
