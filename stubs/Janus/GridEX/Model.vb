@@ -86,8 +86,7 @@ Namespace Janus.Windows.GridEX
     End Class
 
     Public Class GridEXValueListItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridEXValueListItem)
-        Friend Changed As Action
+        Inherits GridEXList(Of GridEXValueListItem)
 
         Public Overloads Sub Add(ByVal value As Object, ByVal text As String)
             Add(New GridEXValueListItem(value, text))
@@ -114,19 +113,6 @@ Namespace Janus.Windows.GridEX
             Next
             Return Nothing
         End Function
-
-        Private Sub OnChanged()
-            If Changed IsNot Nothing Then Changed()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems() : OnChanged()
-        End Sub
-        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As GridEXValueListItem)
-            MyBase.InsertItem(index, item) : OnChanged()
-        End Sub
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index) : OnChanged()
-        End Sub
     End Class
 
     Public Class GridEXColumn
@@ -345,7 +331,7 @@ Namespace Janus.Windows.GridEX
     Public Class GridEXList(Of T)
         Inherits System.Collections.ObjectModel.Collection(Of T)
         Friend Changed As Action
-        Private Sub OnChanged()
+        Protected Sub OnChanged()
             If Changed IsNot Nothing Then Changed()
         End Sub
         Protected Overrides Sub ClearItems()
