@@ -69,7 +69,7 @@ Public Class GridEXHandler
     End Class
 
     ' The columns in display order.
-    Friend Function OrderedColumns() As GX.GridEXColumn()
+    Private Function OrderedColumns() As GX.GridEXColumn()
         Dim cols(Table.Columns.Count - 1) As GX.GridEXColumn
         Dim keys(cols.Length - 1) As Long
         Dim i As Integer
@@ -81,46 +81,7 @@ Public Class GridEXHandler
         Return cols
     End Function
 
-#Region " Apply "
-
-    Friend Sub ApplyFields(ByVal columns As IList, ByVal visible As IList)
-        Dim i As Integer
-        For i = 0 To columns.Count - 1
-            columns(i).Position = i
-            columns(i).Visible = visible(i)
-        Next
-    End Sub
-
-    ' Replaces the sort keys (or the groups) with the given columns and orders.
-    Friend Sub ApplyKeys(ByVal groups As Boolean, ByVal columns As IList, ByVal orders As IList)
-        Dim list As IList
-        If groups Then list = Table.Groups Else list = Table.SortKeys
-        list.Clear()
-        Dim i As Integer
-        For i = 0 To columns.Count - 1
-            If groups Then
-                list.Add(New GX.GridEXGroup(columns(i), orders(i)))
-            Else
-                list.Add(New GX.GridEXSortKey(columns(i), orders(i)))
-            End If
-        Next
-    End Sub
-
-    Friend Sub ApplyFormatView(ByVal view As GX.View, ByVal gridLines As GX.GridLines, ByVal fnt As Font)
-        mGridEX.View = view
-        mGridEX.GridLines = gridLines
-        If Not fnt Is Nothing Then mGridEX.Font = fnt
-    End Sub
-
-    Friend Sub ApplyFormatConditions(ByVal conditions As IList)
-        Table.FormatConditions.Clear()
-        Dim fc As GX.GridEXFormatCondition
-        For Each fc In conditions
-            Table.FormatConditions.Add(fc)
-        Next
-    End Sub
-
-    Friend Function NewCondition(ByVal column As GX.GridEXColumn, ByVal op As GX.ConditionOperator, ByVal value As Object, _
+    Private Function NewCondition(ByVal column As GX.GridEXColumn, ByVal op As GX.ConditionOperator, ByVal value As Object, _
                                  ByVal foreColor As String, ByVal backColor As String, ByVal bold As Boolean) As GX.GridEXFormatCondition
         Dim fc As New GX.GridEXFormatCondition(column, op, value)
         If foreColor <> ColorNames(0) Then fc.FormatStyle.ForeColor = Color.FromName(foreColor)
@@ -128,8 +89,6 @@ Public Class GridEXHandler
         If bold Then fc.FormatStyle.FontBold = GX.TriState.True
         Return fc
     End Function
-
-#End Region
 
 #Region " Summary "
 
@@ -153,7 +112,7 @@ Public Class GridEXHandler
         Return s
     End Function
 
-    Friend Function Summary() As String
+    Private Function Summary() As String
         Dim s As String = ""
         Dim c As GX.GridEXColumn
         For Each c In OrderedColumns()
@@ -283,13 +242,12 @@ Public Class GridEXHandler
         AddHandler up.Click, move
         AddHandler down.Click, move
         If Run(f) Then
-            Dim cols As New ArrayList, vis As New ArrayList
             Dim i As Integer
             For i = 0 To lst.Items.Count - 1
-                cols.Add(CType(lst.Items(i), ColumnItem).Column)
-                vis.Add(lst.GetItemChecked(i))
+                c = CType(lst.Items(i), ColumnItem).Column
+                c.Position = i
+                c.Visible = lst.GetItemChecked(i)
             Next
-            ApplyFields(cols, vis)
         End If
     End Sub
 
@@ -317,14 +275,19 @@ Public Class GridEXHandler
             If i < list.Count Then orders(i).SelectedItem = list(i).SortOrder.ToString()
         Next
         If Run(f) Then
-            Dim c As New ArrayList, o As New ArrayList
+            ' The chosen columns and orders replace the sort keys (or the groups).
+            list.Clear()
             For i = 0 To 2
                 If TypeOf cols(i).SelectedItem Is ColumnItem Then
-                    c.Add(CType(cols(i).SelectedItem, ColumnItem).Column)
-                    o.Add([Enum].Parse(GetType(GX.SortOrder), orders(i).SelectedItem))
+                    Dim c As GX.GridEXColumn = CType(cols(i).SelectedItem, ColumnItem).Column
+                    Dim o As GX.SortOrder = [Enum].Parse(GetType(GX.SortOrder), orders(i).SelectedItem)
+                    If groups Then
+                        list.Add(New GX.GridEXGroup(c, o))
+                    Else
+                        list.Add(New GX.GridEXSortKey(c, o))
+                    End If
                 End If
             Next
-            ApplyKeys(groups, c, o)
         End If
     End Sub
 
@@ -353,8 +316,9 @@ Public Class GridEXHandler
                 fd.Dispose()
             End Sub
         If Run(f) Then
-            ApplyFormatView([Enum].Parse(GetType(GX.View), view.SelectedItem), _
-                            [Enum].Parse(GetType(GX.GridLines), lines.SelectedItem), fnt)
+            mGridEX.View = [Enum].Parse(GetType(GX.View), view.SelectedItem)
+            mGridEX.GridLines = [Enum].Parse(GetType(GX.GridLines), lines.SelectedItem)
+            If Not fnt Is Nothing Then mGridEX.Font = fnt
         End If
     End Sub
 
@@ -399,7 +363,13 @@ Public Class GridEXHandler
                 conditions.RemoveAt(lst.SelectedIndex)
                 fill()
             End Sub
-        If Run(f) Then ApplyFormatConditions(conditions)
+        If Run(f) Then
+            Table.FormatConditions.Clear()
+            Dim fc As GX.GridEXFormatCondition
+            For Each fc In conditions
+                Table.FormatConditions.Add(fc)
+            Next
+        End If
     End Sub
 
     ''' <summary>The current view's fields, sort, groups and formats, with buttons to change them.</summary>
