@@ -746,10 +746,6 @@ Namespace Janus.Windows.GridEX
             Rebuild()
             MyBase.Refresh()
         End Sub
-
-        Public Sub Refetch()
-            Rebuild()
-        End Sub
 #End Region
 
 #Region "Current row and editing"
