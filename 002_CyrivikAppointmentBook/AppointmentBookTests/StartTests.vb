@@ -16,13 +16,8 @@ Public Class StartTests
             {"Customers1", GetType(CustomersView)}, {"Employees1", GetType(EmployeesView)}, {"Suppliers1", GetType(SuppliersView)},
             {"Products1", GetType(ProductsView)}, {"Orders1", GetType(OrdersView)}, {"Services1", GetType(ServicesView)}}
         ' A user's click on each button bar item.
-        Dim bar As Janus.Windows.ButtonBar.ButtonBar = CType(MainWindowTests.Field(main, "bbarMain"), Janus.Windows.ButtonBar.ButtonBar)
-        Dim itemAt As Reflection.MethodInfo = bar.GetType().GetMethod("ItemAt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For Each key As String In {"Schedule", "Timeline", "Sales", "Reports", "Customers1", "Employees1", "Suppliers1", "Products1", "Orders1", "Services1", "Home"}
-            Dim y As Integer = Enumerable.Range(0, 1000).First(Function(i) itemAt.Invoke(bar, New Object() {i}) IsNot Nothing AndAlso
-                                                                      CType(itemAt.Invoke(bar, New Object() {i}), Janus.Windows.ButtonBar.ButtonBarItem).Key = key)
-            MainWindowTests.Raise(bar, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 30, y, 0))
-            Application.DoEvents()
+            ScheduleTests.SelectCatalog(main, key)
             Assert.IsType(views(key), main.ActiveView)
             Assert.Equal(main.SelectedCatalog.Name, CType(MainWindowTests.Field(main, "lblCatalogName"), Label).Text)
         Next
