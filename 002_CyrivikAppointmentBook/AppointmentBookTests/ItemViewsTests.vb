@@ -3,10 +3,6 @@ Imports Janus.Windows.GridEX
 
 Public Class ItemViewsTests
 
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     ' Clicks one of the main window's menu items (File > New > ...).
     Private Shared Sub Menu(ByVal main As frmMain, ByVal name As String)
         Dim p = GetType(frmMain).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

@@ -23,10 +23,6 @@ Public Class OrdersSalesTests
         Return main
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Function Editor(Of T As Form)() As T
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()

@@ -35,6 +35,11 @@ Public Module TestApp
         End Using
     End Function
 
+    ''' <summary>The control of that name on f, at any depth.</summary>
+    Public Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
     ''' <summary>
     ''' Runs act; when it waits in a modal dialog (a message box or a ShowDialog form), hands that
     ''' dialog to answer, which closes it (for example by setting its DialogResult).
