@@ -176,7 +176,6 @@ Public Class OrdersSalesTests
         Assert.True(g.UpdateData())
         Assert.Contains("72.50", Ctl(Of TextBox)(frm, "txtTotal").Text)
         ClickOK(frm)
-        IO.File.WriteAllText("/tmp/w4/log.txt", String.Join("|", Enumerable.Range(0, 8).Select(Function(i) Convert.ToString(Sql("SELECT " & {"PurchaseID", "CustomerID", "EmployeeID", "PurchaseDate", "PaymentMethod", "Freight", "TotalCost", "Paid"}(i) & " FROM Purchases WHERE PurchaseID = 2")))))
         Assert.Equal("C1:72.5:1", Sql("SELECT CustomerID || ':' || TotalCost || ':' || Paid FROM Purchases WHERE PurchaseID = 2"))
         Assert.Equal("1/1/2/60 2/1/1/12.5", Sql("SELECT group_concat(PurchaseType || '/' || ItemID || '/' || Quantity || '/' || PurchasePrice, ' ') FROM PurchaseDetails WHERE PurchaseID = 2"))
         Assert.Equal(2, DirectCast(main.ActiveView, SalesView).GridEX.RecordCount)
