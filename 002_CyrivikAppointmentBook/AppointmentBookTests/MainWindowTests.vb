@@ -91,6 +91,11 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub HelpTopicsHasItsHelpFileBesideTheProgram()
+        Assert.True(IO.File.Exists(IO.Path.Combine(App.GetLayoutDataPath(), "ApptBook.chm")))
+    End Sub
+
+    <Fact>
     Public Sub ExplorerBarAndFoldersListShowAndHide()
         Dim main As frmMain = TestApp.Start()
         Dim tree As TreeView = CType(Field(main, "tvwCatalogs"), TreeView)

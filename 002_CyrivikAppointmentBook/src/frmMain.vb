@@ -722,7 +722,7 @@ Public Class frmMain
         ' The help file is expected beside the executable. For an executable in folder X, this
         ' opens X\ApptBook.chm.
         Dim di As IO.DirectoryInfo = New IO.DirectoryInfo(Application.ExecutablePath).Parent
-        Dim File As String = di.FullName & "\ApptBook.chm"
+        Dim File As String = IO.Path.Combine(di.FullName, "ApptBook.chm")
         Help.ShowHelp(Me, File)
     End Sub
 
