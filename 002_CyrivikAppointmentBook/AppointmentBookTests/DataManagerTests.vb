@@ -228,4 +228,17 @@ Public Class DataManagerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TwoNewProductCategoriesAreSavedTogether()
+        TestApp.Start()
+        Dim ds As New AppointmentBook
+        For Each n As String In {"Care", "Tools"}
+            Dim r As DataRow = ds.ProductCategories.NewRow()
+            r("ProductCategoryName") = n
+            ds.ProductCategories.Rows.Add(r)
+        Next
+        Assert.True(Quiet(Function() Dm.UpdateProductCategories(ds)))
+        Assert.Equal(2L, Db("SELECT COUNT(*) FROM ProductCategories"))
+    End Sub
+
 End Class

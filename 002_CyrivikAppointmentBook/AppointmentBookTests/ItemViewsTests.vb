@@ -242,4 +242,13 @@ Public Class ItemViewsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheSuppliersViewShowsThePostCode()
+        Dim main As frmMain = TestApp.Start()
+        IO.File.Delete(IO.Path.Combine(App.GetLayoutDataPath(), "Suppliers.gxl"))
+        Sql("INSERT INTO Suppliers (CompanyName, PostCode) VALUES ('Acme', '6000')")
+        MainWindowTests.SelectCatalog(main, "Suppliers1")
+        Assert.True(Shown(Grid(main), "PostalCode", "6000"))
+    End Sub
+
 End Class

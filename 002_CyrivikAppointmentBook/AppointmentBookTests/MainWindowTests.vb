@@ -325,7 +325,7 @@ Public Class MainWindowTests
         Sql("INSERT INTO Appointments (Subject, OwnerID, StartDate, EndDate) VALUES ('Cut', 1, ?, ?)", Date.Today.AddHours(10), Date.Today.AddHours(11))
         Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Wax', 'jar', 9, 10)")
         Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Gel', 'jar', 10, 10)")
-        Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Balm', 'jar', 2, 10)")
+        Sql("INSERT INTO Products (ProductName, QuantityPerUnit, UnitsInStock, ReorderLevel) VALUES ('Balm', 'jar', 10, 12)")
         SelectCatalog(main, "Customers1")
         ' The dashboard loads with no warning box.
         Dim warned As Boolean
@@ -344,6 +344,9 @@ Public Class MainWindowTests
         Raise(lst, "OnColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal(New String() {"Balm", "Wax"}, products())
         Raise(lst, "OnColumnClick", New ColumnClickEventArgs(0))
+        Assert.Equal(New String() {"Wax", "Balm"}, products())
+        ' Current Stock sorts as numbers: 9 before 10.
+        Raise(lst, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.Equal(New String() {"Wax", "Balm"}, products())
     End Sub
 

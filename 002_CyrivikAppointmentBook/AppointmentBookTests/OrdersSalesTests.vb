@@ -220,6 +220,8 @@ Public Class OrdersSalesTests
         Assert.Equal("C1:1:30", Sql("SELECT CustomerID || ':' || EmployeeID || ':' || TotalCost FROM Purchases WHERE PurchaseID = 2"))
         Assert.Equal("1/1/1/30", Sql("SELECT PurchaseType || '/' || ItemID || '/' || Quantity || '/' || PurchasePrice FROM PurchaseDetails WHERE PurchaseID = 2"))
         Assert.NotEqual(0, CInt(Sql("SELECT SaleDone FROM Appointments")))
+        ' The schedule's own copy is marked too, so "Enter sale" refuses a second sale at once.
+        Assert.True(CBool(appt.GetValue("SaleDone")))
     End Sub
 
     <Fact>
@@ -266,6 +268,19 @@ Public Class OrdersSalesTests
             For Each k As String In keys : settings.Remove(k) : Next
             close(master)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnItemPickedAfterItsQuantityIsPricedForThatQuantity()
+        Dim main As frmMain = Start("Sales")
+        main.ActiveView.AddNew()
+        Dim frm As frmSales = Editor(Of frmSales)()
+        Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxPurchaseDetails")
+        Cell(g, 0, "Quantity", 2)
+        Pick(g, 0, "ItemID", "Cut")
+        Assert.True(g.UpdateData())
+        Assert.Contains("60.00", Ctl(Of TextBox)(frm, "txtTotal").Text)
+        Ctl(Of Button)(frm, "btnCancel").PerformClick()
     End Sub
 
 End Class

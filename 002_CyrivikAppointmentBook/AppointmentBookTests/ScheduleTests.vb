@@ -343,4 +343,64 @@ Public Class ScheduleTests
         Assert.Equal("Salon", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
     End Sub
 
+    ' Clicks a toolbar button as the mouse does: the left button goes down and up over it.
+    Private Shared Sub ClickToolBar(ByVal bar As ToolBar, ByVal index As Integer)
+        Dim r As Drawing.Rectangle = bar.Buttons(index).Rectangle
+        Dim at As New IntPtr((r.Y + 5) << 16 Or (r.X + 5))
+        For Each m As Integer In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", Flags).Invoke(bar, New Object() {Message.Create(bar.Handle, m, New IntPtr(1), at)})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupTokenButtonsInsertIntoTheBoxTheUserWasIn()
+        Dim main As frmMain = TestApp.Start()
+        OpenSchedule(main)
+        TestApp.WhenModal(Sub(f)
+                              CType(Member(f, "tabPageSetup"), TabControl).SelectedTab = Member(f, "tabHeader")
+                              Assert.True(CType(Member(f, "txtCenterHeader"), TextBox).Focus())
+                              ClickToolBar(Member(f, "toolBar1"), 0)
+                              CType(Member(f, "btnOK"), Button).PerformClick()
+                          End Sub, Sub() ClickItem(main.ActiveView, "PageSetup"))
+        Assert.Equal("[Page #]", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
+    End Sub
+
+    <Fact>
+    Public Sub TheMemosToolbarButtonSavesAndCloses()
+        Dim main As frmMain = TestApp.Start()
+        AddAppointment("memo", AddEmployees()(0), Date.Today.AddHours(10))
+        Dim frm As New frmAppointmentMemo
+        frm.Edit(CType(OpenSchedule(main).Appointments(0).DataRow, DataRowView))
+        CType(Member(frm, "rtbAppointmentMemo"), RichTextBox).Text = "toolbar"
+        ClickToolBar(Member(frm, "toolBar1"), 0)
+        Assert.Equal("toolbar", DbAppointments().Single().Memo)
+        Assert.False(frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub OnAFirstStartTheCalendarsWeekBeginsOnTheSchedulesDay()
+        Dim main As frmMain = TestApp.Start()
+        Dim s As Schedule = OpenSchedule(main)
+        Assert.Equal(s.FirstDayOfWeek.ToString(), CType(Member(main.ActiveView, "calendar1"), Calendar).FirstDayOfWeek.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub TheCustomerChosenInSelectCustomerIsTakenByTheAppointment()
+        TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('A1', 'Ann', 'Ames'), ('B2', 'Bob', 'Bell')")
+        Dim frm As New frmAppointments
+        frm.Edit(Nothing)
+        Dim shown As Form = Nothing
+        TestApp.WhenModal(Sub(f)
+                              shown = f
+                              Dim g As Janus.Windows.GridEX.GridEX = Member(f, "GridEX1")
+                              g.Row = g.GetRows().First(Function(r) Object.Equals(r.Cells("CustomerID").Value, "B2")).Position
+                              CType(Member(f, "btnOK"), Button).PerformClick()
+                          End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
+        Assert.Equal("B2", CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue)
+        Assert.True(shown.IsDisposed)
+        frm.Close()
+    End Sub
+
 End Class

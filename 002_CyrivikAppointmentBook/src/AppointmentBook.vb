@@ -132,9 +132,9 @@ Partial Public Class AppointmentBook
             ' depends on that, because Rows.Find throws MissingPrimaryKeyException on a table
             ' without one.
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnProductCategoryID}, True))
-            ' AutoIncrement starts at seed 0 with step 1 by default. The first added row gets 0,
-            ' the second 1, and so on.
             Me.columnProductCategoryID.AutoIncrement = True
+            Me.columnProductCategoryID.AutoIncrementSeed = -1
+            Me.columnProductCategoryID.AutoIncrementStep = -1
             Me.columnProductCategoryID.AllowDBNull = False
             Me.columnProductCategoryID.Unique = True
         End Sub

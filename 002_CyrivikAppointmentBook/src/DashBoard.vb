@@ -242,8 +242,14 @@ Public Class DashBoard
 
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
             Dim returnVal As Integer = -1
-            ' Every column compares as text, so "10" sorts before "9".
-            returnVal = [String].Compare(CType(x, ListViewItem).SubItems(col).Text, CType(y, ListViewItem).SubItems(col).Text)
+            Dim a As String = CType(x, ListViewItem).SubItems(col).Text
+            Dim b As String = CType(y, ListViewItem).SubItems(col).Text
+            ' Numbers compare as numbers, so 9 sorts before 10; other columns compare as text.
+            If IsNumeric(a) AndAlso IsNumeric(b) Then
+                returnVal = CDec(a).CompareTo(CDec(b))
+            Else
+                returnVal = [String].Compare(a, b)
+            End If
             If order = SortOrder.Descending Then
                 ' Negating the result reverses the order for Descending.
                 returnVal = returnVal * -1

@@ -110,10 +110,9 @@ Public Class PageSetup
         Me.picPreview.Refresh()
     End Sub
     Private Sub toolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles toolBar1.ButtonClick
-        Dim textBox As System.Windows.Forms.TextBox = Nothing
-        ' The toolbar is enabled only between Enter and Leave of the six header and footer boxes,
-        ' so the active control is normally one of them.
-        If Not Me.ActiveControl Is Nothing AndAlso TypeOf Me.ActiveControl Is TextBox Then textBox = CType(Me.ActiveControl, System.Windows.Forms.TextBox)
+        ' The toolbar is enabled only while the focus is in one of the six header and footer
+        ' boxes or on the toolbar itself, so the box the user was last in takes the token.
+        Dim textBox As System.Windows.Forms.TextBox = mTextBox
         If Not textBox Is Nothing Then
             ' The cases follow the order of toolBar1.Buttons. Reordering the buttons changes which
             ' token each one inserts. Tokens are appended at the end of the text, not at the
@@ -132,11 +131,14 @@ Public Class PageSetup
             End Select
         End If
     End Sub
+    Private mTextBox As System.Windows.Forms.TextBox
     Private Sub textBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLeftFooter.Enter, txtRightFooter.Enter, txtCenterFooter.Enter, txtLeftHeader.Enter, txtRightHeader.Enter, txtCenterHeader.Enter
+        mTextBox = CType(sender, System.Windows.Forms.TextBox)
         Me.toolBar1.Enabled = True
     End Sub
-    Private Sub textBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLeftFooter.Leave, txtRightFooter.Leave, txtCenterFooter.Leave, txtLeftHeader.Leave, txtRightHeader.Leave, txtCenterHeader.Leave
-        Me.toolBar1.Enabled = False
+    ' Under Mono a click on the toolbar takes the focus, which must leave the toolbar enabled.
+    Private Sub textBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLeftFooter.Leave, txtRightFooter.Leave, txtCenterFooter.Leave, txtLeftHeader.Leave, txtRightHeader.Leave, txtCenterHeader.Leave, toolBar1.Leave
+        Me.toolBar1.Enabled = Me.ActiveControl Is Me.toolBar1
     End Sub
     Private Sub btnHeader_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHeader.Click
         Me.fontDialog1.Font = Me.HeaderFont

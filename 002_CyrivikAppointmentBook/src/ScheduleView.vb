@@ -614,6 +614,8 @@ Public Class ScheduleView
                 UpdateControlSettings()
             Catch
             End Try
+        Else
+            UpdateControlSettings()
         End If
     End Sub
 

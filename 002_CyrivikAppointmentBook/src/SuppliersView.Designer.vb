@@ -107,7 +107,7 @@ Partial Public Class SuppliersView
             "<Column5 ID=""Address""><Caption>Address</Caption><DataMember>Address</DataMember><Key>Address</Key><Position>5</Position></Column5>" & _
             "<Column6 ID=""City""><Caption>City</Caption><DataMember>City</DataMember><Key>City</Key><Position>6</Position></Column6>" & _
             "<Column7 ID=""State""><Caption>State</Caption><DataMember>Region</DataMember><Key>State</Key><Position>7</Position></Column7>" & _
-            "<Column8 ID=""PostalCode""><Caption>Postal Code</Caption><DataMember>PostalCode</DataMember><Key>PostalCode</Key><Position>8</Position></Column8>" & _
+            "<Column8 ID=""PostalCode""><Caption>Postal Code</Caption><DataMember>PostCode</DataMember><Key>PostalCode</Key><Position>8</Position></Column8>" & _
             "<Column9 ID=""Country""><Caption>Country</Caption><DataMember>Country</DataMember><Key>Country</Key><Position>9</Position></Column9>" & _
             "<Column10 ID=""Phone""><Caption>Phone</Caption><DataMember>Phone</DataMember><Key>Phone</Key><Position>10</Position></Column10>" & _
             "<Column11 ID=""Fax""><Caption>Fax</Caption><DataMember>Fax</DataMember><Key>Fax</Key><Position>11</Position></Column11>" & _

@@ -163,7 +163,7 @@ Public Class frmAppointmentMemo
         Dim sdfg As Integer
     End Sub
 
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click, toolBar1.ButtonClick
         SaveAppointment()
     End Sub
 

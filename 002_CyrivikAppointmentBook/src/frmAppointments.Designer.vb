@@ -19,6 +19,7 @@ Partial Class frmAppointments
     Friend WithEvents cboService As System.Windows.Forms.ComboBox
     Friend WithEvents cboEmployee As System.Windows.Forms.ComboBox
     Friend WithEvents cboCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents btnSelectCustomer As System.Windows.Forms.Button
     Friend WithEvents dtpStart As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpEnd As System.Windows.Forms.DateTimePicker
     Friend WithEvents chkReminder As System.Windows.Forms.CheckBox
@@ -37,6 +38,7 @@ Partial Class frmAppointments
         Me.cboService = New System.Windows.Forms.ComboBox
         Me.cboEmployee = New System.Windows.Forms.ComboBox
         Me.cboCustomer = New System.Windows.Forms.ComboBox
+        Me.btnSelectCustomer = New System.Windows.Forms.Button
         Me.dtpStart = New System.Windows.Forms.DateTimePicker
         Me.dtpEnd = New System.Windows.Forms.DateTimePicker
         Me.chkReminder = New System.Windows.Forms.CheckBox
@@ -60,7 +62,11 @@ Partial Class frmAppointments
         AddField("Category:", Me.cboCategory, 12, 3, 190)
         AddField("Service:", Me.cboService, 305, 3, 165)
         AddField("Employee:", Me.cboEmployee, 12, 4, 190)
-        AddField("Customer:", Me.cboCustomer, 305, 4, 165)
+        AddField("Customer:", Me.cboCustomer, 305, 4, 137)
+        Me.btnSelectCustomer.Text = "..."
+        Me.btnSelectCustomer.Location = New System.Drawing.Point(516, 11 + 4 * 27)
+        Me.btnSelectCustomer.Size = New System.Drawing.Size(24, 22)
+        Me.Controls.Add(Me.btnSelectCustomer)
         For Each cbo As System.Windows.Forms.ComboBox In New System.Windows.Forms.ComboBox() {Me.cboCategory, Me.cboService, Me.cboEmployee, Me.cboCustomer}
             cbo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Next

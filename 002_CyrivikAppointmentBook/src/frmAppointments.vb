@@ -146,6 +146,14 @@ Public Class frmAppointments
         If Not mLoading Then LoadServices()
     End Sub
 
+    ''' <summary>The customer can also be picked in the Select Customer dialog.</summary>
+    Private Sub btnSelectCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectCustomer.Click
+        Using dlg As New frmSelectCustomer
+            Dim customer As AppointmentBook.CustomersRow = dlg.SelectCustomer(IIf(cboCustomer.SelectedIndex < 0, "", cboCustomer.SelectedValue))
+            If customer IsNot Nothing Then cboCustomer.SelectedValue = customer("CustomerID")
+        End Using
+    End Sub
+
     Private Sub chkReminder_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkReminder.CheckedChanged
         nudReminder.Enabled = chkReminder.Checked
     End Sub

@@ -251,6 +251,7 @@ Public Class frmSales
                             jsgxPurchaseDetails.SetValue("PurchasePrice", product.UnitPrice)
                         End If
                     End If
+                    CalculatePurchaseDetailTotal()
             End Select
         End If
     End Sub
@@ -268,8 +269,8 @@ Public Class frmSales
                 Else
                     FillProductsValueList()
                 End If
-            ' Choosing an item sets both UnitPrice and PurchasePrice to the list price of one
-            ' unit.
+            ' Choosing an item sets UnitPrice to the list price of one unit and works out the
+            ' line's price for its quantity.
             Case "ItemID"
                 If jsgxPurchaseDetails.GetValue("PurchaseType") = PurchaseType.Service Then
                     service = dsAppointmentBook.ServiceList.FindByServiceID(CInt(jsgxPurchaseDetails.GetValue("ItemID")))
@@ -284,6 +285,7 @@ Public Class frmSales
                         jsgxPurchaseDetails.SetValue("PurchasePrice", product.UnitPrice)
                     End If
                 End If
+                CalculatePurchaseDetailTotal()
                 'if quantity or a discount is changed, recalculate the purchase price
             Case "Quantity", "DiscountID"
                 CalculatePurchaseDetailTotal()
@@ -347,6 +349,7 @@ Public Class frmSales
             ' made through MakeSale.
             If Not mAppointment Is Nothing Then
                 App.DataManager.UpdateAppointmentSale(CLng(mAppointment.GetValue("AppointmentID")))
+                CType(mAppointment.DataRow, DataRowView).Row("SaleDone") = True
             End If
             ' A missing HasCashDrawer setting converts to False, so the drawer stays shut.
             If Convert.ToBoolean(Configuration.ConfigurationSettings.AppSettings("HasCashDrawer")) = True Then
