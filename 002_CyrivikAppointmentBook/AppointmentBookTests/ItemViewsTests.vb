@@ -242,4 +242,37 @@ Public Class ItemViewsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub NewServiceTakesTheTimeSetInItsTimeBox()
+        Dim main As frmMain = TestApp.Start()
+        Menu(main, "mnuNewService")
+        Dim f As frmServices = Editor(Of frmServices)()
+        Type(f, "editServiceName", "Trim")
+        Dim box As Janus.Windows.CalendarCombo.CalendarCombo = Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(f, "jsccTimeTaken")
+        box.Focus()
+        ScheduleTests.Mouse(box, "MouseDown", 4, box.Height \ 2) ' on the hours
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, New Object() {New KeyEventArgs(Keys.Up)})
+        Click(f, "btnUpdate")
+        Assert.Equal(New TimeSpan(1, 0, 0), CDate(Sql("SELECT Time FROM Services")).TimeOfDay)
+    End Sub
+
+    <Fact>
+    Public Sub ABirthDatePickedInTheDropDownCalendarIsStored()
+        Dim main As frmMain = TestApp.Start()
+        Dim day As New Date(Date.Today.Year, Date.Today.Month, 10)
+        TestApp.WhenModal(Sub(f)
+                              Type(f, "editCustomerID", "SMI01")
+                              Type(f, "editFirstName", "John")
+                              Type(f, "editLastName", "Smith")
+                              Dim box As Control = Ctl(Of Control)(f, "jsdtBirthDate")
+                              ScheduleTests.Mouse(box, "MouseDown", box.Width - 5, box.Height \ 2) ' the drop-down button
+                              Dim cal As MonthCalendar = ScheduleTests.Member(box, "month_calendar")
+                              Dim p As Point = (From y In Enumerable.Range(0, cal.Height) From x In Enumerable.Range(0, cal.Width)
+                                                Where cal.HitTest(x, y).HitArea = MonthCalendar.HitArea.Date AndAlso cal.HitTest(x, y).Time = day Select New Point(x, y)).First()
+                              ScheduleTests.Mouse(cal, "MouseDown", p.X, p.Y) : ScheduleTests.Mouse(cal, "MouseUp", p.X, p.Y)
+                              Click(f, "btnUpdate")
+                          End Sub, Sub() Menu(main, "mnuNewCustomer"))
+        Assert.Equal(day, CDate(Sql("SELECT BirthDate FROM Customers")))
+    End Sub
+
 End Class

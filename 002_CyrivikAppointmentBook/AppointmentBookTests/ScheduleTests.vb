@@ -19,7 +19,7 @@ Public Class ScheduleTests
         Throw New MissingMemberException(name)
     End Function
 
-    Private Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
+    Friend Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
         GetType(Control).GetMethod("On" & what, Flags).Invoke(c, New Object() {e})
     End Sub

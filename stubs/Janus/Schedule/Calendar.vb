@@ -20,11 +20,15 @@ Namespace Janus.Windows.Schedule
 
         Public Sub New()
             MaxSelectionCount = 42
-            ' Mono draws day names and numbers in cells one Font.Height high with its
-            ' centered_format, which has LineLimit; libgdiplus measures the line a pixel taller
-            ' (e.g. 14 for 13), so no day shows. Without LineLimit they are drawn.
+            ShowDays(Me)
+        End Sub
+
+        ' Mono draws day names and numbers in cells one Font.Height high with its
+        ' centered_format, which has LineLimit; libgdiplus measures the line a pixel taller
+        ' (e.g. 14 for 13), so no day shows. Without LineLimit they are drawn.
+        Friend Shared Sub ShowDays(ByVal m As MonthCalendar)
             Dim f As Reflection.FieldInfo = GetType(MonthCalendar).GetField("centered_format", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim sf As StringFormat = If(f Is Nothing, Nothing, TryCast(f.GetValue(Me), StringFormat))
+            Dim sf As StringFormat = If(f Is Nothing OrElse m Is Nothing, Nothing, TryCast(f.GetValue(m), StringFormat))
             If sf IsNot Nothing Then sf.FormatFlags = sf.FormatFlags And Not StringFormatFlags.LineLimit
         End Sub
 

@@ -54,6 +54,9 @@ Namespace Janus.Windows.CalendarCombo
             MyBase.MinDate = DateTimePicker.MinimumDateTime
             MyBase.MaxDate = DateTimePicker.MaximumDateTime
             ApplyFormat()
+            ' Mono's drop-down calendar draws no days either (see Calendar.ShowDays).
+            Dim f As Reflection.FieldInfo = GetType(DateTimePicker).GetField("month_calendar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If f IsNot Nothing Then Janus.Windows.Schedule.Calendar.ShowDays(TryCast(f.GetValue(Me), MonthCalendar))
         End Sub
 
         Public Property BindableValue As Object
@@ -145,6 +148,7 @@ Namespace Janus.Windows.CalendarCombo
             Else
                 MyBase.CustomFormat = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
             End If
+            Refresh()
         End Sub
 
         Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
@@ -153,14 +157,15 @@ Namespace Janus.Windows.CalendarCombo
             OnBindableValueChanged()
         End Sub
 
-        ' A key or click on an empty combo shows its date first, so the user can set one.
+        ' A key or click on an empty combo shows today's date first, so the user can set one (and
+        ' its drop-down opens on today).
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            If mEmpty Then SetDate(MyBase.Value)
+            If mEmpty Then SetDate(Date.Today)
             MyBase.OnKeyDown(e)
         End Sub
 
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-            If mEmpty Then SetDate(MyBase.Value)
+            If mEmpty Then SetDate(Date.Today)
             MyBase.OnMouseDown(e)
         End Sub
 
