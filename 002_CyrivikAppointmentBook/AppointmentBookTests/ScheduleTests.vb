@@ -24,6 +24,13 @@ Public Class ScheduleTests
         GetType(Control).GetMethod("On" & what, Flags).Invoke(c, New Object() {e})
     End Sub
 
+    ' Drags with the left button from (x, y) to dy pixels below.
+    Private Shared Sub Drag(ByVal c As Control, ByVal x As Integer, ByVal y As Integer, ByVal dy As Integer)
+        Mouse(c, "MouseDown", x, y)
+        GetType(Control).GetMethod("OnMouseMove", Flags).Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, 0, x, y + dy, 0)})
+        Mouse(c, "MouseUp", x, y + dy)
+    End Sub
+
     ' Clicks the catalog's item in the main window's button bar.
     Friend Shared Sub SelectCatalog(ByVal main As frmMain, ByVal key As String)
         Dim bar As Control = Member(main, "bbarMain")
@@ -259,10 +266,8 @@ Public Class ScheduleTests
         AddAppointment("moved", ids(0), Date.Today.AddHours(10))
         Dim s As Schedule = OpenSchedule(main)
         ClickAppointment(s)
-        Dim p As Drawing.Point = CType(Member(s, "mDownPoint"), Drawing.Point) ' where the appointment was clicked
-        Mouse(s, "MouseDown", p.X, p.Y)
-        GetType(Control).GetMethod("OnMouseMove", Flags).Invoke(s, New Object() {New MouseEventArgs(MouseButtons.Left, 0, p.X, p.Y + 72, 0)})
-        Mouse(s, "MouseUp", p.X, p.Y + 72)
+        Dim p As Drawing.Point = CType(Member(s, "mDownPoint"), Drawing.Point) ' where the appointment was clicked, at its top
+        Drag(s, p.X, p.Y + 8, 72)
         Dim shift As Integer = 4 * 60 \ CInt(s.Interval) ' four slots down
         Assert.Equal(Date.Today.AddHours(10).AddMinutes(shift), DbAppointments().Single().StartDate)
     End Sub
@@ -341,6 +346,30 @@ Public Class ScheduleTests
                               CType(Member(f, "btnOK"), Button).PerformClick()
                           End Sub, Sub() ClickItem(main.ActiveView, "PageSetup"))
         Assert.Equal("Salon", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
+    End Sub
+
+    <Fact>
+    Public Sub DraggingAnAppointmentsBottomEdgeSavesItsNewEnd()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        AddAppointment("longer", ids(0), Date.Today.AddHours(10))
+        Dim s As Schedule = OpenSchedule(main)
+        ClickAppointment(s)
+        Dim p As Drawing.Point = CType(Member(s, "mDownPoint"), Drawing.Point) ' at its top; it is two slots high
+        Drag(s, p.X, p.Y + 33, 36)
+        Dim row As AppointmentBook.AppointmentsRow = DbAppointments().Single()
+        Assert.Equal(Date.Today.AddHours(10), row.StartDate)
+        Assert.Equal(Date.Today.AddHours(10).AddMinutes(30 + 2 * 60 \ CInt(s.Interval)), row.EndDate)
+    End Sub
+
+    <Fact>
+    Public Sub DraggingTheCalendarSplitterDownShowsTheNextMonthToo()
+        Dim main As frmMain = TestApp.Start()
+        OpenSchedule(main)
+        Dim cal As Calendar = Member(main.ActiveView, "calendar1")
+        Drag(Member(main.ActiveView, "splitterHeight"), 1, 1, cal.MonthSize.Height)
+        Dim months = From y In Enumerable.Range(0, cal.Height) Let hit = cal.HitTest(cal.Width \ 2, y) Where hit.HitArea = MonthCalendar.HitArea.Date Select hit.Time.Month
+        Assert.Contains(Date.Today.AddMonths(1).Month, months)
     End Sub
 
 End Class

@@ -52,6 +52,13 @@ Namespace Janus.Windows.Schedule
             End Get
         End Property
 
+        ' Mono draws CalendarDimensions months and keeps its size to them (or one month more,
+        ' left blank); this calendar shows as many months as the size it is given holds.
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+            CalendarDimensions = New Size(Math.Max(1, CInt(width / MonthSize.Width)), Math.Max(1, CInt(height / MonthSize.Height)))
+            MyBase.SetBoundsCore(x, y, width, height, specified)
+        End Sub
+
         Public Shadows Property FirstDayOfWeek As CalendarDayOfWeek
             Get
                 Return mFirstDay

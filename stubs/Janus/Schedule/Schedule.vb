@@ -7,7 +7,8 @@ Namespace Janus.Windows.Schedule
     ''' Builds one appointment per row of the bound list and follows the list's changes. Draws
     ''' the shown days as time slots (Day, WorkWeek; one column per day and owner) or as day cells
     ''' (Week, Month). Click selects, double-click on an appointment raises AppointmentDoubleClick,
-    ''' dragging an appointment moves it (copies it with Ctrl), typing on a selected cell adds one.
+    ''' dragging an appointment moves it (copies it with Ctrl) and dragging its top or bottom edge
+    ''' in the time slots resizes it, typing on a selected cell adds one.
     ''' A timer raises Reminder once per appointment when its reminder time is reached.
     ''' </summary>
     Public Class Schedule
@@ -45,6 +46,7 @@ Namespace Janus.Windows.Schedule
         Private mDownAppt As ScheduleAppointment
         Private mDownPoint As Point
         Private mDragging As Boolean
+        Private mEdge As Integer ' the edge a drag resizes: -1 top, 1 bottom; 0 moves
 
         Public Event AppointmentRead(ByVal sender As Object, ByVal e As AppointmentEventArgs)
         Public Event Reminder(ByVal sender As Object, ByVal e As AppointmentEventArgs)
@@ -665,6 +667,8 @@ Namespace Janus.Windows.Schedule
             mDownPoint = e.Location
             mDragging = False
             mDownAppt = AppointmentAt(e.Location)
+            Dim box As Rectangle = mHits.FindLast(Function(h) h.Key.Contains(e.Location)).Key
+            mEdge = If(Not SlotView OrElse mDownAppt Is Nothing, 0, If(e.Y < box.Top + 4, -1, If(e.Y >= box.Bottom - 4, 1, 0)))
             mFromNavigator = HitTest(e.X, e.Y) = Global.Janus.Windows.Schedule.HitTest.TimeNavigatorGrid
             If mDownAppt IsNot Nothing Then
                 mCurrent = mDownAppt
@@ -696,11 +700,12 @@ Namespace Janus.Windows.Schedule
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             MyBase.OnMouseMove(e)
             If mDownAppt Is Nothing OrElse e.Button <> MouseButtons.Left Then Exit Sub
-            If Math.Abs(e.X - mDownPoint.X) + Math.Abs(e.Y - mDownPoint.Y) > 4 Then mDragging = True : Cursor = Cursors.SizeAll
+            If Math.Abs(e.X - mDownPoint.X) + Math.Abs(e.Y - mDownPoint.Y) > 4 Then mDragging = True : Cursor = If(mEdge = 0, Cursors.SizeAll, Cursors.SizeNS)
         End Sub
 
         ' A drag moves the appointment by the time between the start and end cells (and to the
-        ' end cell's owner); with Ctrl it adds a copy of the row instead.
+        ' end cell's owner); with Ctrl it adds a copy of the row instead. A drag of its top or
+        ' bottom edge moves only its start or end time.
         Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
             MyBase.OnMouseUp(e)
             If Not mDragging Then Exit Sub
@@ -710,9 +715,11 @@ Namespace Janus.Windows.Schedule
             Dim c0 As Cell = CellAt(mDownPoint), c1 As Cell = CellAt(e.Location)
             If a Is Nothing OrElse c0 Is Nothing OrElse c1 Is Nothing Then Exit Sub
             Dim shift As TimeSpan = c1.Start - c0.Start
-            Dim owner As Object = If(c1.Owner IsNot Nothing AndAlso c1.Owner IsNot c0.Owner, c1.Owner.Value, a.Owner)
+            Dim owner As Object = If(mEdge = 0 AndAlso c1.Owner IsNot Nothing AndAlso c1.Owner IsNot c0.Owner, c1.Owner.Value, a.Owner)
             If shift = TimeSpan.Zero AndAlso ScheduleAppointmentOwnerCollection.SameValue(owner, a.Owner) Then Exit Sub
-            Dim copy As Boolean = (ModifierKeys And Keys.Control) = Keys.Control
+            Dim copy As Boolean = mEdge = 0 AndAlso (ModifierKeys And Keys.Control) = Keys.Control
+            Dim start As Date = a.StartTime + If(mEdge <= 0, shift, TimeSpan.Zero), finish As Date = a.EndTime + If(mEdge >= 0, shift, TimeSpan.Zero)
+            If finish <= start Then Exit Sub
             If copy AndAlso (AllowAppointmentDrag And AllowAppointmentDrag.Copy) = 0 Then Exit Sub
             If Not copy AndAlso (AllowAppointmentDrag And AllowAppointmentDrag.Move) = 0 Then Exit Sub
             Dim row As DataRow = a.Row
@@ -726,8 +733,8 @@ Namespace Janus.Windows.Schedule
                 RaiseEvent AppointmentChanging(Me, args)
                 If args.Cancel Then Exit Sub
             End If
-            row(StartTimeMember) = a.StartTime + shift
-            row(EndTimeMember) = a.EndTime + shift
+            row(StartTimeMember) = start
+            row(EndTimeMember) = finish
             If OwnerMember <> "" Then row(OwnerMember) = If(owner, DBNull.Value)
             If copy Then
                 row.Table.Rows.Add(row)
