@@ -228,4 +228,18 @@ Public Class DataManagerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SavingTheShippersLeavesTheOtherTablesChangesPending()
+        TestApp.Start()
+        Dim ds As New AppointmentBook
+        Dim shipper As DataRow = ds.Tables("Shippers").NewRow()
+        shipper("CompanyName") = "DHL"
+        ds.Tables("Shippers").Rows.Add(shipper)
+        Dim order As DataRow = ds.Tables("Orders").NewRow()
+        ds.Tables("Orders").Rows.Add(order)
+        Assert.True(Quiet(Function() Dm.UpdateShippers(ds)))
+        Assert.Equal("DHL", Db("SELECT CompanyName FROM Shippers"))
+        Assert.Equal(DataRowState.Added, order.RowState)
+    End Sub
+
 End Class

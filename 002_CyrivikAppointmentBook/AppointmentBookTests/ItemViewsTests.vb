@@ -242,4 +242,16 @@ Public Class ItemViewsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CancelOnANewProductClosesTheEditor()
+        Dim main As frmMain = TestApp.Start()
+        MainWindowTests.SelectCatalog(main, "Products1")
+        main.ActiveView.AddNew()
+        Dim f As frmProducts = Editor(Of frmProducts)()
+        Type(f, "editProductName", "Gel")
+        Click(f, "btnCancel")
+        Application.DoEvents()
+        Assert.False(f.Visible)
+    End Sub
+
 End Class

@@ -347,4 +347,27 @@ Public Class MainWindowTests
         Assert.Equal(New String() {"Wax", "Balm"}, products())
     End Sub
 
+    <Fact>
+    Public Sub DialogsOfTheMenusAreDisposedOnceClosed()
+        Dim main As frmMain = TestApp.Start()
+        For Each item As String In {"mnuAbout", "mnuNewProductItemCategory", "mnuNewServiceItemCategory", "mnuNewCustomer"}
+            Dim shown As Form = Nothing
+            TestApp.WhenModal(Sub(f)
+                                  shown = f
+                                  f.DialogResult = DialogResult.Cancel
+                              End Sub, Sub() CType(Field(main, item), MenuItem).PerformClick())
+            Assert.True(shown.IsDisposed, item)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FileExitSavesTheDeleteMadeInTheView()
+        Dim g As GX.GridEX = Customers(Nothing)
+        g.Row = g.GetRows().First(Function(r) r.RowType = GX.RowType.Record).Position
+        g.Delete()
+        CType(Field(App.MainForm, "mnuExit"), MenuItem).PerformClick()
+        IO.File.Delete(IO.Path.Combine(App.GetLayoutDataPath(), "Customers.gxl"))
+        Assert.Equal(2L, Sql("SELECT COUNT(*) FROM Customers"))
+    End Sub
+
 End Class

@@ -268,4 +268,18 @@ Public Class OrdersSalesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CancelOnAnEmptyNewOrderAndNewSaleClosesThem()
+        Dim main As frmMain = Start("Orders1")
+        main.ActiveView.AddNew()
+        Dim order As frmOrders = Editor(Of frmOrders)()
+        Ctl(Of Button)(order, "btnCancel").PerformClick()
+        Assert.False(order.Visible)
+        MainWindowTests.SelectCatalog(main, "Sales")
+        main.ActiveView.AddNew()
+        Dim sale As frmSales = Editor(Of frmSales)()
+        Ctl(Of Button)(sale, "btnCancel").PerformClick()
+        Assert.False(sale.Visible)
+    End Sub
+
 End Class

@@ -124,4 +124,21 @@ Public Class ReportsPrintingTests
         Assert.True(Printed(doc, Sub() CType(ScheduleTests.Member(main, "mnuPrint"), MenuItem).PerformClick()))
     End Sub
 
+    <Fact>
+    Public Sub ZoomInAndOutInThePreviewWindowChangeTheZoom()
+        Dim main As frmMain = Start()
+        MainWindowTests.SelectCatalog(main, "Customers1")
+        CType(ScheduleTests.Member(main, "mnuPrintPreview"), MenuItem).PerformClick()
+        Dim frm As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview)().Single()
+        Dim preview As PrintPreviewControl = CType(ScheduleTests.Member(frm, "ppcPreview"), PrintPreviewControl)
+        Picture(preview)
+        Dim bar As ToolBar = CType(ScheduleTests.Member(frm, "tbrPreview"), ToolBar)
+        For Each b As String In {"tbtnZoomIn", "tbtnZoomOut"}
+            GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {New ToolBarButtonClickEventArgs(CType(ScheduleTests.Member(frm, b), ToolBarButton))})
+            Picture(preview)
+        Next
+        Assert.Equal(1.0, preview.Zoom, 3)
+        frm.Close()
+    End Sub
+
 End Class

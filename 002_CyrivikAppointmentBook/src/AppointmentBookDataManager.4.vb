@@ -82,6 +82,7 @@ Partial Public Class AppointmentBookDataManager
         ' The form works directly on the caller's row view. Edits made in it change the row in the
         ' caller's dataset.
         edit.Edit(dataRow)
+        edit.Dispose()
     End Sub
 
     Public Sub FillCustomersList(ByVal ds As AppointmentBook)

@@ -95,7 +95,7 @@ Partial Public Class AppointmentBookDataManager
             ' The rows of ds itself are saved, so a new shipper takes its database key in place
             ' (a merged copy would come in beside the row with the temporary key).
             daShippers.Update(ds.Shippers)
-            ds.AcceptChanges()
+            ds.Shippers.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)

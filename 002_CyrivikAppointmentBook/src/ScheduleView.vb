@@ -252,6 +252,7 @@ Public Class ScheduleView
         pg.schedulePrintDocument = SchedulePrintDocument1
         pg.currentView = schedule1.View
         pg.ShowDialog()
+        pg.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub OpenCalendarOptions()

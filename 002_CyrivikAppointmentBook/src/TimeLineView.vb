@@ -261,6 +261,7 @@ Partial Public Class TimeLineView
     Private Sub ShowSettingsForm()
         Dim fmrOptions As New fmrTimeLineSettings
         fmrOptions.ShowDialog(Me.TimeLine1)
+        fmrOptions.Dispose()
     End Sub
     Private Sub ExplorerBar1_ItemClick(ByVal sender As Object, ByVal e As Janus.Windows.ExplorerBar.ItemEventArgs) Handles ExplorerBar1.ItemClick
         Dim timeLineitem As Janus.Windows.TimeLine.TimeLineItem

@@ -716,6 +716,7 @@ Public Class frmMain
         Dim f As frmAbout = New frmAbout
         f.btnClose.Visible = True
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub MenuHelpTopics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpTopics.Click
@@ -727,6 +728,8 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        ' Like leaving a view, leaving the program saves the active view's pending edits.
+        ActiveView.UpdateData()
         Me.Close()
         Application.Exit()
     End Sub
@@ -789,6 +792,7 @@ Public Class frmMain
         frm.Data = New DataView(dsAppointmentBook.ProductCategories)
         App.DataManager.FillProductCategories(dsAppointmentBook)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub mnuNewServiceItemCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewServiceItemCategory.Click
@@ -796,6 +800,7 @@ Public Class frmMain
         frm.Data = New DataView(dsAppointmentBook.ServiceCategories)
         App.DataManager.FillServiceCategories(dsAppointmentBook)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 #End Region

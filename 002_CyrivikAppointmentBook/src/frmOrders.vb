@@ -429,7 +429,7 @@ Partial Public Class frmOrders
         ' while the row's CustomerID is null.
         If Not IsDBNull(mDataRow("CustomerID")) Then
             customerID = mDataRow("CustomerID")
-        Else
+        ElseIf Not IsDBNull(jsmcCustomerID.Value) Then
             customerID = jsmcCustomerID.Value
         End If
         customer = dsAppointmentBook.Customers.FindByCustomerID(customerID)
@@ -501,6 +501,7 @@ Partial Public Class frmOrders
             jsudShipVia.ValueList.Clear()
             jsudShipVia.ValueList.PopulateValueList(dsAppointmentBook.Shippers.DefaultView, "ShipperID", "CompanyName", "SmallIcon", Color.Magenta, New Size(16, 16))
         End If
+        frm.Dispose()
     End Sub
 
     ''' ---------------------------------------------------------------------

@@ -52,9 +52,10 @@ Public Class frmPrintPreview
         ElseIf e.Button Is tbtnNext Then
             ppcPreview.StartPage += 1
         ElseIf e.Button Is tbtnZoomIn Then
-            ppcPreview.Zoom *= 1.25
+            ' Mono reports Zoom 0 while the control fits the page itself: zoom from 100% then.
+            ppcPreview.Zoom = If(ppcPreview.Zoom = 0, 1, ppcPreview.Zoom) * 1.25
         ElseIf e.Button Is tbtnZoomOut Then
-            ppcPreview.Zoom /= 1.25
+            ppcPreview.Zoom = If(ppcPreview.Zoom = 0, 1, ppcPreview.Zoom) / 1.25
         ElseIf e.Button Is tbtnClose Then
             Me.Close()
         End If

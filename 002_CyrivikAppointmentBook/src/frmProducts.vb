@@ -124,7 +124,8 @@ Partial Public Class frmProducts
 
         ' This discards every bound edit. For a new product it also drops the pending added row.
         mDataRow.CancelEdit()
-        Me.Close()
+        ' Dispose closes without Close's validation, which the empty number boxes would refuse.
+        Me.Dispose()
 
     End Sub
 
@@ -162,6 +163,7 @@ Partial Public Class frmProducts
         Dim f As New frmProductCategories
         f.Data = New DataView(dsAppointmentBook.ProductCategories)
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub DecimalToCurrencyString(ByVal sender As Object, ByVal cevent As System.Windows.Forms.ConvertEventArgs)

@@ -483,7 +483,7 @@ Public Class frmSales
         ' The customer already on the row takes precedence over the combo value.
         If Not Convert.IsDBNull(mDataRow("CustomerID")) Then
             customerID = mDataRow("CustomerID")
-        Else
+        ElseIf Not Convert.IsDBNull(jsmcCustomerID.Value) Then
             customerID = jsmcCustomerID.Value
         End If
         customer = dsAppointmentBook.Customers.FindByCustomerID(customerID)

@@ -140,6 +140,7 @@ Public Class frmServices
         Dim frm As New frmServiceCategories
         frm.Data = New DataView(dsAppointmentBook.ServiceCategories)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub DecimalToCurrencyString(ByVal sender As Object, ByVal cevent As System.Windows.Forms.ConvertEventArgs)
