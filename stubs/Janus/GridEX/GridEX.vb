@@ -37,7 +37,7 @@ Namespace Janus.Windows.GridEX
         Private mCache As New Dictionary(Of Object, GridEXRow)
         Private mNewRow As GridEXRow, mEditRow As GridEXRow
         Private mRow As Integer = -1, mQuiet As Integer, mSelDepth As Integer
-        Private mInit, mBuilding, mPending, mCollapseAll As Boolean
+        Private mInit, mBuilding, mPending, mCollapseAll, mMoving As Boolean
         Private mColsDirty As Boolean = True
         Private mCollapsed As New HashSet(Of String)
         Private mView As View, mGridLines As GridLines = GridLines.Both, mGroupBox As Boolean
@@ -439,6 +439,7 @@ Namespace Janus.Windows.GridEX
                 mRows = rows
                 mRow = If(cur Is Nothing, -1, rows.IndexOf(cur))
                 If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.DataRow IsNot Nothing Then mRow = IndexOfItem(cur.DataRow)
+                If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.GroupPath IsNot Nothing Then mRow = rows.FindIndex(Function(x) x.GroupPath = cur.GroupPath)
             Finally
                 mBuilding = False
             End Try
@@ -453,8 +454,9 @@ Namespace Janus.Windows.GridEX
             If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf EnsureRows))
         End Sub
 
+        ' Not while the inner grid moves its current cell: it still uses its rows.
         Private Sub EnsureRows()
-            If mPending Then Rebuild()
+            If mPending AndAlso Not mMoving Then Rebuild()
         End Sub
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
@@ -1085,7 +1087,12 @@ Namespace Janus.Windows.GridEX
         Private Sub mGrid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mGrid.CurrentCellChanged
             If mQuiet > 0 OrElse mBuilding Then Return
             Dim r As GridEXRow = RowOf(If(mGrid.CurrentCell Is Nothing, -1, mGrid.CurrentCell.RowIndex))
-            SetCurrent(If(r Is Nothing, -1, r.Position), False)
+            mMoving = True
+            Try
+                SetCurrent(If(r Is Nothing, -1, r.Position), False)
+            Finally
+                mMoving = False
+            End Try
         End Sub
 
         Private Sub mGrid_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mGrid.CellClick

@@ -1,0 +1,36 @@
+' The grid (GridEX) and its edit controls as a user drives them with the mouse and keys.
+Imports Janus.Windows.GridEX
+
+Public Class GridTests
+
+    ' The DataGridView the grid shows its rows in.
+    Private Shared Function Inner(ByVal g As GridEX) As DataGridView
+        Return g.Controls.OfType(Of DataGridView)().First()
+    End Function
+
+    ' A key pressed in c, as the window receives it.
+    Private Shared Sub Press(ByVal c As Control, ByVal k As Keys)
+        c.PreProcessMessage(Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero))
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub EnterAfterTypingInACellKeepsTheEditAndMovesToTheNextRow()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('A1', 'Ames'), ('B2', 'Bell')")
+        MainWindowTests.SelectCatalog(main, "Customers1")
+        Dim g As GridEX = main.ActiveView.GetGridEXHandler.GridEX
+        Dim d As DataGridView = Inner(g)
+        Dim rec As GridEXRow = g.GetRows().First(Function(r) r.RowType = RowType.Record)
+        Dim row As DataGridViewRow = d.Rows.Cast(Of DataGridViewRow)().First(Function(x) x.Tag Is rec)
+        d.Focus()
+        d.CurrentCell = row.Cells(d.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText = "Title").Index)
+        d.BeginEdit(True)
+        d.EditingControl.Text = "Mr"
+        Press(d.EditingControl, Keys.Enter)
+        Assert.Equal(rec.Position + 1, g.Row)
+        MainWindowTests.SelectCatalog(main, "Home")
+        Assert.Equal("Mr", Sql("SELECT Title FROM Customers WHERE CustomerID = 'A1'"))
+    End Sub
+
+End Class
