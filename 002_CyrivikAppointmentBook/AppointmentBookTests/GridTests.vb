@@ -33,4 +33,23 @@ Public Class GridTests
         Assert.Equal("Mr", Sql("SELECT Title FROM Customers WHERE CustomerID = 'A1'"))
     End Sub
 
+    <Fact>
+    Public Sub EditOpensTheRowWhoseHeaderWasClicked()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('A1', 'Ann', 'Ames'), ('B2', 'Bob', 'Bell')")
+        MainWindowTests.SelectCatalog(main, "Customers1")
+        Dim g As GridEX = main.ActiveView.GetGridEXHandler.GridEX
+        Dim d As DataGridView = Inner(g)
+        Dim rc As Rectangle = d.GetRowDisplayRectangle(d.Rows.Cast(Of DataGridViewRow)().Last().Index, False)
+        For Each m As String In {"OnMouseDown", "OnMouseUp"}
+            MainWindowTests.Raise(d, m, New MouseEventArgs(MouseButtons.Left, 1, 5, rc.Top + 5, 0))
+        Next
+        Dim title As String = Nothing
+        TestApp.WhenModal(Sub(f)
+                              title = f.Text
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub, Sub() main.ActiveView.Edit())
+        Assert.Equal("Customers - Bob Bell", title)
+    End Sub
+
 End Class

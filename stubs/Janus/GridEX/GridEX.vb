@@ -1258,6 +1258,9 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Private Sub mGrid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mGrid.MouseDown
+            ' A click on a row header makes that row current (Mono's grid only selects it).
+            Dim h As DataGridView.HitTestInfo = mGrid.HitTest(e.X, e.Y)
+            If h.Type = DataGridViewHitTestType.RowHeader AndAlso RowOf(h.RowIndex) IsNot Nothing Then SetCurrent(RowOf(h.RowIndex).Position, True)
             OnMouseDown(New MouseEventArgs(e.Button, e.Clicks, e.X + mGrid.Left, e.Y + mGrid.Top, e.Delta))
         End Sub
 
