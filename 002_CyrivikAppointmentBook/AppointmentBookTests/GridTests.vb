@@ -1,5 +1,6 @@
 ' The grid (GridEX) and its edit controls as a user drives them with the mouse and keys.
 Imports Janus.Windows.GridEX
+Imports O = Cyrivik.AppointmentBook.Tests.OrdersSalesTests
 
 Public Class GridTests
 
@@ -50,6 +51,22 @@ Public Class GridTests
                               f.DialogResult = DialogResult.Cancel
                           End Sub, Sub() main.ActiveView.Edit())
         Assert.Equal("Customers - Bob Bell", title)
+    End Sub
+
+    <Fact>
+    Public Sub DelInAnOrdersDetailGridDeletesTheLineAndTheTotalsFollow()
+        Dim main As frmMain = O.Start("Orders1")
+        Inner(main.ActiveView.GetGridEXHandler.GridEX).Focus()
+        main.ActiveView.Edit()
+        Dim frm As frmOrders = O.Editor(Of frmOrders)()
+        Dim d As DataGridView = Inner(Ctl(Of GridEX)(frm, "jsgxDetails"))
+        Dim rc As Rectangle = d.GetCellDisplayRectangle(1, 0, False)
+        MainWindowTests.Raise(d, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, rc.X + 5, rc.Y + 5, 0))
+        Assert.True(d.Focused)
+        Press(d, Keys.Delete)
+        Assert.DoesNotContain("25", Ctl(Of TextBox)(frm, "txtSubTotal").Text)
+        O.ClickOK(frm)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM [Order Details]"))
     End Sub
 
 End Class

@@ -5,7 +5,7 @@ Imports Janus.Windows.GridEX.EditControls
 Public Class OrdersSalesTests
 
     ' A new database with a customer, an employee, a product, a shipper and a service; shows the view of key.
-    Private Shared Function Start(ByVal key As String) As frmMain
+    Friend Shared Function Start(ByVal key As String) As frmMain
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmOrders OrElse TypeOf x Is frmSales).ToArray()
             f.Close()
         Next
@@ -23,7 +23,7 @@ Public Class OrdersSalesTests
         Return main
     End Function
 
-    Private Shared Function Editor(Of T As Form)() As T
+    Friend Shared Function Editor(Of T As Form)() As T
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
     End Function
@@ -38,7 +38,7 @@ Public Class OrdersSalesTests
 
     ' Picks the customer and the employee in their combos, leaving each as a user does.
     ' Picks the item of that text in a cell's drop-down list, as a user does.
-    Private Shared Sub Pick(ByVal g As GridEX, ByVal row As Integer, ByVal key As String, ByVal text As String)
+    Friend Shared Sub Pick(ByVal g As GridEX, ByVal row As Integer, ByVal key As String, ByVal text As String)
         Dim d As DataGridView = g.Controls.OfType(Of DataGridView)().First()
         d.Focus()
         d.CurrentCell = d.Rows(row).Cells(d.Columns.Cast(Of DataGridViewColumn)().First(Function(x) DirectCast(x.Tag, GridEXColumn).Key = key).Index)
@@ -59,12 +59,12 @@ Public Class OrdersSalesTests
     End Sub
 
     ' Makes the first record (not a group row) of a list view current, as a user's click does.
-    Private Shared Sub SelectFirst(ByVal g As GridEX)
+    Friend Shared Sub SelectFirst(ByVal g As GridEX)
         g.ExpandGroups()
         g.Row = g.GetRows().First(Function(r) r.RowType = RowType.Record).Position
     End Sub
 
-    Private Shared Sub ClickOK(ByVal f As Form)
+    Friend Shared Sub ClickOK(ByVal f As Form)
         TestApp.WhenModal(Sub(m) m.DialogResult = DialogResult.OK, Sub() Ctl(Of Button)(f, "btnUpdate").PerformClick())
         Application.DoEvents()
     End Sub

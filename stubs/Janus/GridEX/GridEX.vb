@@ -1258,6 +1258,8 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Private Sub mGrid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mGrid.MouseDown
+            ' A click gives the grid the focus, as on the real grid (Mono's grid does not take it from another form's control).
+            If Not mGrid.Focused Then mGrid.Focus()
             ' A click on a row header makes that row current (Mono's grid only selects it).
             Dim h As DataGridView.HitTestInfo = mGrid.HitTest(e.X, e.Y)
             If h.Type = DataGridViewHitTestType.RowHeader AndAlso RowOf(h.RowIndex) IsNot Nothing Then SetCurrent(RowOf(h.RowIndex).Position, True)
