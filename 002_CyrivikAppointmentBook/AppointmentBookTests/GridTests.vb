@@ -69,4 +69,21 @@ Public Class GridTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM [Order Details]"))
     End Sub
 
+    <Fact>
+    Public Sub EscInAnOpenDropDownClosesOnlyTheList()
+        Dim main As frmMain = O.Start("Sales")
+        main.ActiveView.AddNew()
+        Dim frm As frmSales = O.Editor(Of frmSales)()
+        Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxPurchaseDetails")
+        Dim d As DataGridView = Inner(g)
+        d.Focus()
+        d.CurrentCell = d.Rows(0).Cells(d.Columns.Cast(Of DataGridViewColumn)().First(Function(c) DirectCast(c.Tag, GridEXColumn).Key = "PurchaseType").Index)
+        d.BeginEdit(True)
+        Dim list As ComboBox = g.Controls.OfType(Of ComboBox)().First()
+        Press(list, Keys.Escape)
+        Assert.False(list.DroppedDown)
+        Assert.True(frm.Visible)
+        frm.Close()
+    End Sub
+
 End Class

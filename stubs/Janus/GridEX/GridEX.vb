@@ -1275,7 +1275,12 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         ' Del deletes the selected records where the grid allows deleting.
+        ' Esc with a drop-down list open closes only the list.
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Escape AndAlso mCombo IsNot Nothing AndAlso mCombo.DroppedDown Then
+                mCombo.DroppedDown = False
+                Return True
+            End If
             If keyData = Keys.Delete AndAlso Not mGrid.IsCurrentCellInEditMode AndAlso (AllowDelete = InheritableBoolean.True OrElse (AllowDelete = InheritableBoolean.Default AndAlso RootTable.AllowDelete = InheritableBoolean.True)) Then
                 Delete()
                 Return True
