@@ -86,4 +86,16 @@ Public Class GridTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub AProductChosenAsTheNewSaleLinesTypeListsTheProductsAsItems()
+        Dim main As frmMain = O.Start("Sales")
+        main.ActiveView.AddNew()
+        Dim frm As frmSales = O.Editor(Of frmSales)()
+        Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxPurchaseDetails")
+        O.Pick(g, 0, "PurchaseType", "Product")
+        O.Pick(g, 0, "ItemID", "Shampoo")
+        Assert.Equal("Shampoo", g.GetRow().Cells("ItemID").Text)
+        frm.Close()
+    End Sub
+
 End Class

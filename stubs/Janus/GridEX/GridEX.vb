@@ -1000,8 +1000,19 @@ Namespace Janus.Windows.GridEX
 
         ' Leaving the control commits the record being edited, as the grid does on losing focus.
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            mEntered = False
             If mEditRow IsNot Nothing Then UpdateData()
             MyBase.OnLeave(e)
+        End Sub
+
+        ' Enter once on entering the control: Mono raises it again each time the focus moves
+        ' between the grid and its drop-down list (frmSales then put the services list back).
+        Private mEntered As Boolean
+
+        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+            If mEntered Then Return
+            mEntered = True
+            MyBase.OnEnter(e)
         End Sub
 
         Public Sub MoveToNewRecord()
