@@ -1,5 +1,6 @@
 ' The grid (GridEX) and its edit controls as a user drives them with the mouse and keys.
 Imports Janus.Windows.GridEX
+Imports Janus.Windows.GridEX.EditControls
 Imports O = Cyrivik.AppointmentBook.Tests.OrdersSalesTests
 
 Public Class GridTests
@@ -95,6 +96,27 @@ Public Class GridTests
         O.Pick(g, 0, "PurchaseType", "Product")
         O.Pick(g, 0, "ItemID", "Shampoo")
         Assert.Equal("Shampoo", g.GetRow().Cells("ItemID").Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACustomerTypedThatMatchesNoRowGivesNoValueAndTheProgramsMessage()
+        Dim main As frmMain = O.Start("Orders1")
+        main.ActiveView.Edit()
+        Dim frm As frmOrders = O.Editor(Of frmOrders)()
+        Dim combo As MultiColumnCombo = Ctl(Of MultiColumnCombo)(frm, "jsmcCustomerID")
+        combo.Controls(0).Focus()
+        Application.DoEvents()
+        combo.Text = "ZZZ"
+        Dim shown As Boolean = False
+        TestApp.WhenModal(Sub(m)
+                              shown = True
+                              m.DialogResult = DialogResult.OK
+                          End Sub, Sub() Ctl(Of TextBox)(frm, "txtFreight").Focus())
+        Assert.True(shown)
+        Assert.Null(combo.Value)
+        Assert.True(combo.NotInList)
+        combo.Text = ""
         frm.Close()
     End Sub
 

@@ -160,10 +160,11 @@ Namespace Janus.Windows.GridEX.EditControls
             OnTextChanged(e)
         End Sub
 
-        ' Typed text that names a row selects it.
+        ' Typed text that names a row selects it; text that names none leaves no value.
         Private Sub mBox_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles mBox.Leave
             Dim i As Integer = mBox.FindStringExact(mBox.Text)
             If i >= 0 AndAlso i <> mBox.SelectedIndex Then mBox.SelectedIndex = i
+            If i < 0 AndAlso mBox.Text <> "" AndAlso mValue IsNot Nothing Then mValue = Nothing : RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
     End Class
 
