@@ -120,4 +120,19 @@ Public Class GridTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub ShipViaChangedWithTheArrowsAloneIsSaved()
+        Dim main As frmMain = O.Start("Orders1")
+        main.ActiveView.Edit()
+        Dim frm As frmOrders = O.Editor(Of frmOrders)()
+        Ctl(Of TextBox)(frm, "txtFreight").Focus()
+        Dim spin As DomainUpDown = Ctl(Of ValueListUpDown)(frm, "jsudShipVia").Controls.OfType(Of DomainUpDown)().First()
+        Dim arrows As Control = spin.Controls.Cast(Of Control)().First(Function(c) TypeOf c IsNot TextBox)
+        MainWindowTests.Raise(arrows, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, arrows.Height - 2, 0))
+        MainWindowTests.Raise(arrows, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, arrows.Height - 2, 0))
+        Ctl(Of Button)(frm, "btnUpdate").Focus()
+        O.ClickOK(frm)
+        Assert.Equal(1L, Sql("SELECT ShipVia FROM Orders"))
+    End Sub
+
 End Class

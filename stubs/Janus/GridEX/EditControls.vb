@@ -171,7 +171,7 @@ Namespace Janus.Windows.GridEX.EditControls
     Public Class IntegerUpDown
         Inherits Control
         Public Event ValueChanged As EventHandler
-        Private WithEvents mBox As New NumericUpDown With {.Dock = DockStyle.Fill, .Minimum = Integer.MinValue, .Maximum = Integer.MaxValue}
+        Private WithEvents mBox As New Spin With {.Dock = DockStyle.Fill, .Minimum = Integer.MinValue, .Maximum = Integer.MaxValue}
 
         Public Sub New()
             Controls.Add(mBox)
@@ -217,13 +217,24 @@ Namespace Janus.Windows.GridEX.EditControls
         Private Sub mBox_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mBox.ValueChanged
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
+
+        ' The arrows give the box the focus, as on the real control, so that its binding writes the value.
+        Private Class Spin
+            Inherits NumericUpDown
+            Public Overrides Sub UpButton()
+                Focus() : MyBase.UpButton()
+            End Sub
+            Public Overrides Sub DownButton()
+                Focus() : MyBase.DownButton()
+            End Sub
+        End Class
     End Class
 
     ' Steps through the items of its ValueList; Value is the shown item's value.
     Public Class ValueListUpDown
         Inherits Control
         Public Event ValueChanged As EventHandler
-        Private WithEvents mBox As New DomainUpDown With {.Dock = DockStyle.Fill, .ReadOnly = True}
+        Private WithEvents mBox As New ListSpin With {.Dock = DockStyle.Fill, .ReadOnly = True}
         Private mValue As Object, mSetting As Boolean
 
         Public Sub New()
@@ -276,5 +287,15 @@ Namespace Janus.Windows.GridEX.EditControls
             If mSetting OrElse mBox.SelectedIndex < 0 Then Return
             Value = ValueList(mBox.SelectedIndex).Value
         End Sub
+
+        Private Class ListSpin
+            Inherits DomainUpDown
+            Public Overrides Sub UpButton()
+                Focus() : MyBase.UpButton()
+            End Sub
+            Public Overrides Sub DownButton()
+                Focus() : MyBase.DownButton()
+            End Sub
+        End Class
     End Class
 End Namespace
