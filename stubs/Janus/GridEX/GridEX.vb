@@ -37,7 +37,7 @@ Namespace Janus.Windows.GridEX
         Private mCache As New Dictionary(Of Object, GridEXRow)
         Private mNewRow As GridEXRow, mEditRow As GridEXRow
         Private mRow As Integer = -1, mQuiet As Integer, mSelDepth As Integer
-        Private mInit, mBuilding, mPending, mCollapseAll As Boolean
+        Private mInit, mBuilding, mPending, mCollapseAll, mMoving As Boolean
         Private mColsDirty As Boolean = True
         Private mCollapsed As New HashSet(Of String)
         Private mView As View, mGridLines As GridLines = GridLines.Both, mGroupBox As Boolean
@@ -439,6 +439,7 @@ Namespace Janus.Windows.GridEX
                 mRows = rows
                 mRow = If(cur Is Nothing, -1, rows.IndexOf(cur))
                 If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.DataRow IsNot Nothing Then mRow = IndexOfItem(cur.DataRow)
+                If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.GroupPath IsNot Nothing Then mRow = rows.FindIndex(Function(x) x.GroupPath = cur.GroupPath)
             Finally
                 mBuilding = False
             End Try
@@ -453,8 +454,9 @@ Namespace Janus.Windows.GridEX
             If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf EnsureRows))
         End Sub
 
+        ' Not while the inner grid moves its current cell: it still uses its rows.
         Private Sub EnsureRows()
-            If mPending Then Rebuild()
+            If mPending AndAlso Not mMoving Then Rebuild()
         End Sub
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
@@ -998,8 +1000,19 @@ Namespace Janus.Windows.GridEX
 
         ' Leaving the control commits the record being edited, as the grid does on losing focus.
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            mEntered = False
             If mEditRow IsNot Nothing Then UpdateData()
             MyBase.OnLeave(e)
+        End Sub
+
+        ' Enter once on entering the control: Mono raises it again each time the focus moves
+        ' between the grid and its drop-down list (frmSales then put the services list back).
+        Private mEntered As Boolean
+
+        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+            If mEntered Then Return
+            mEntered = True
+            MyBase.OnEnter(e)
         End Sub
 
         Public Sub MoveToNewRecord()
@@ -1085,7 +1098,12 @@ Namespace Janus.Windows.GridEX
         Private Sub mGrid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mGrid.CurrentCellChanged
             If mQuiet > 0 OrElse mBuilding Then Return
             Dim r As GridEXRow = RowOf(If(mGrid.CurrentCell Is Nothing, -1, mGrid.CurrentCell.RowIndex))
-            SetCurrent(If(r Is Nothing, -1, r.Position), False)
+            mMoving = True
+            Try
+                SetCurrent(If(r Is Nothing, -1, r.Position), False)
+            Finally
+                mMoving = False
+            End Try
         End Sub
 
         Private Sub mGrid_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mGrid.CellClick
@@ -1251,6 +1269,11 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Private Sub mGrid_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mGrid.MouseDown
+            ' A click gives the grid the focus, as on the real grid (Mono's grid does not take it from another form's control).
+            If Not mGrid.Focused Then mGrid.Focus()
+            ' A click on a row header makes that row current (Mono's grid only selects it).
+            Dim h As DataGridView.HitTestInfo = mGrid.HitTest(e.X, e.Y)
+            If h.Type = DataGridViewHitTestType.RowHeader AndAlso RowOf(h.RowIndex) IsNot Nothing Then SetCurrent(RowOf(h.RowIndex).Position, True)
             OnMouseDown(New MouseEventArgs(e.Button, e.Clicks, e.X + mGrid.Left, e.Y + mGrid.Top, e.Delta))
         End Sub
 
@@ -1263,7 +1286,12 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         ' Del deletes the selected records where the grid allows deleting.
+        ' Esc with a drop-down list open closes only the list.
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Escape AndAlso mCombo IsNot Nothing AndAlso mCombo.DroppedDown Then
+                mCombo.DroppedDown = False
+                Return True
+            End If
             If keyData = Keys.Delete AndAlso Not mGrid.IsCurrentCellInEditMode AndAlso (AllowDelete = InheritableBoolean.True OrElse (AllowDelete = InheritableBoolean.Default AndAlso RootTable.AllowDelete = InheritableBoolean.True)) Then
                 Delete()
                 Return True
