@@ -135,4 +135,33 @@ Public Class GridTests
         Assert.Equal(1L, Sql("SELECT ShipVia FROM Orders"))
     End Sub
 
+    <Fact>
+    Public Sub TheCategoryCardsIconButtonsAreWithinTheGridsWidth()
+        Dim main As frmMain = TestApp.Start()
+        Dim whole As Boolean
+        TestApp.WhenModal(Sub(f)
+                              Dim d As DataGridView = Inner(Ctl(Of GridEX)(f, "jsgxProductCategories"))
+                              whole = d.RowHeadersWidth + d.Columns.Cast(Of DataGridViewColumn)().Sum(Function(c) c.Width) <= d.DisplayRectangle.Width
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub, Sub() CType(MainWindowTests.Field(main, "mnuNewProductItemCategory"), MenuItem).PerformClick())
+        Assert.True(whole)
+    End Sub
+
+    <Fact>
+    Public Sub TheGroupByBoxNamesTheGroupedColumnsWhileItIsShown()
+        Dim main As frmMain = TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('A1', 'Ames')")
+        MainWindowTests.SelectCatalog(main, "Customers1")
+        Dim g As GridEX = main.ActiveView.GetGridEXHandler.GridEX
+        g.RootTable.Groups.Clear()
+        g.RootTable.Groups.Add(New GridEXGroup(g.RootTable.Columns("City"), SortOrder.Ascending))
+        Dim box As Label = g.Controls.OfType(Of Label)().Single()
+        MainWindowTests.ClickMenu(main, "mnuView", "mnuGroupByboxVisibility")
+        Assert.True(box.Visible)
+        Assert.Equal("City", box.Text)
+        MainWindowTests.ClickMenu(main, "mnuView", "mnuGroupByboxVisibility")
+        Assert.False(box.Visible)
+        IO.File.Delete(IO.Path.Combine(App.GetLayoutDataPath(), "Customers.gxl"))
+    End Sub
+
 End Class

@@ -24,6 +24,8 @@ Namespace Janus.Windows.GridEX
         Public Event DropDownHide As DropDownHideEventHandler
 
         Private WithEvents mGrid As New DataGridView
+        ' The Group By box: a plain strip above the rows naming the grouped columns.
+        Private mGroupStrip As New Label With {.Dock = DockStyle.Top, .Visible = False, .BackColor = SystemColors.ControlDark, .ForeColor = SystemColors.ControlLightLight, .TextAlign = ContentAlignment.MiddleLeft}
         Private WithEvents mCombo As ComboBox
         Private WithEvents mEditTimer As New Timer()
         Private WithEvents mCM As CurrencyManager
@@ -60,6 +62,7 @@ Namespace Janus.Windows.GridEX
             mGrid.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             mGrid.BackgroundColor = SystemColors.Window
             Controls.Add(mGrid)
+            Controls.Add(mGroupStrip)
         End Sub
 
 #Region "Binding and layouts"
@@ -437,6 +440,7 @@ Namespace Janus.Windows.GridEX
                     RaiseEvent FormattingRow(Me, New RowLoadEventArgs(rows(i)))
                 Next
                 mRows = rows
+                ShowGroupBox()
                 mRow = If(cur Is Nothing, -1, rows.IndexOf(cur))
                 If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.DataRow IsNot Nothing Then mRow = IndexOfItem(cur.DataRow)
                 If mRow < 0 AndAlso cur IsNot Nothing AndAlso cur.GroupPath IsNot Nothing Then mRow = rows.FindIndex(Function(x) x.GroupPath = cur.GroupPath)
@@ -444,6 +448,12 @@ Namespace Janus.Windows.GridEX
                 mBuilding = False
             End Try
             FillGrid()
+        End Sub
+
+        Private Sub ShowGroupBox()
+            mGroupStrip.Text = String.Join(", ", RootTable.Groups.Where(Function(g) g.Column IsNot Nothing).Select(Function(g) g.Column.Caption))
+            mGroupStrip.Height = Font.Height + 10
+            mGroupStrip.Visible = mGroupBox
         End Sub
 
         ' Rebuilds now, or after the current grid event when the control is on screen.
@@ -581,7 +591,9 @@ Namespace Janus.Windows.GridEX
             mCardCols = VisibleColumns()
             If IsCards Then
                 mGrid.Columns.Add(New DataGridViewTextBoxColumn() With {.Width = 140, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
-                mGrid.Columns.Add(New DataGridViewTextBoxColumn() With {.Width = Math.Max(CardWidth - 140, 200), .SortMode = DataGridViewColumnSortMode.NotSortable})
+                ' The value column fills the rest of the visible width, so the cards (and the
+                ' buttons at the right of their cells) stay within the grid.
+                mGrid.Columns.Add(New DataGridViewTextBoxColumn() With {.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill, .SortMode = DataGridViewColumnSortMode.NotSortable})
                 mGrid.ColumnHeadersVisible = False
             Else
                 mGrid.ColumnHeadersVisible = True
@@ -1324,7 +1336,7 @@ Namespace Janus.Windows.GridEX
                 Return mGroupBox
             End Get
             Set(ByVal value As Boolean)
-                mGroupBox = value
+                mGroupBox = value : ShowGroupBox()
             End Set
         End Property
 
