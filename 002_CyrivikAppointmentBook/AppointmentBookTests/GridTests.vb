@@ -149,10 +149,8 @@ Public Class GridTests
 
     <Fact>
     Public Sub TheGroupByBoxNamesTheGroupedColumnsWhileItIsShown()
-        Dim main As frmMain = TestApp.Start()
-        Sql("INSERT INTO Customers (CustomerID, LastName) VALUES ('A1', 'Ames')")
-        MainWindowTests.SelectCatalog(main, "Customers1")
-        Dim g As GridEX = main.ActiveView.GetGridEXHandler.GridEX
+        Dim main As frmMain = Nothing
+        Dim g As GridEX = MainWindowTests.Customers(main)
         g.RootTable.Groups.Clear()
         g.RootTable.Groups.Add(New GridEXGroup(g.RootTable.Columns("City"), SortOrder.Ascending))
         Dim box As Label = g.Controls.OfType(Of Label)().Single()

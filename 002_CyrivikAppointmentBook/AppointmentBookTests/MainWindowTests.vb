@@ -50,7 +50,7 @@ Public Class MainWindowTests
     End Sub
 
     ' The Customers view with three customers; its saved layout is removed when the test ends.
-    Private Shared Function Customers(ByRef main As frmMain) As GX.GridEX
+    Friend Shared Function Customers(ByRef main As frmMain) As GX.GridEX
         main = TestApp.Start()
         AddCustomers()
         SelectCatalog(main, "Customers1")
