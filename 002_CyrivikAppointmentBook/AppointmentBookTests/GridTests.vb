@@ -96,6 +96,11 @@ Public Class GridTests
         O.Pick(g, 0, "PurchaseType", "Product")
         O.Pick(g, 0, "ItemID", "Shampoo")
         Assert.Equal("Shampoo", g.GetRow().Cells("ItemID").Text)
+        ' Once saved, the line still shows the product, though the new line put the services back.
+        Assert.True(g.UpdateData())
+        Application.DoEvents()
+        Dim d As DataGridView = Inner(g)
+        Assert.Equal("Shampoo", d.Rows(0).Cells(d.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText = "Item").Index).Value)
         frm.Close()
     End Sub
 

@@ -330,6 +330,12 @@ Namespace Janus.Windows.GridEX
             r.DataRow = item
             If cache IsNot Nothing Then cache(KeyOf(item)) = r
             RaiseEvent LoadingRow(Me, New RowLoadEventArgs(r))
+            ' A value list may be refilled for each row in LoadingRow: the row shows the text of
+            ' its value in the list as it was then.
+            r.Loaded.Clear()
+            For Each c As GridEXColumn In RootTable.Columns
+                If c.ValueList.Count > 0 Then r.Loaded(c) = New KeyValuePair(Of Object, String)(r.GetValue(c), CellText(c, r.GetValue(c)))
+            Next
             Return r
         End Function
 
@@ -551,6 +557,8 @@ Namespace Janus.Windows.GridEX
                 Dim v As Object = r.GetValue(c)
                 Return Not Util.IsEmpty(v) AndAlso Convert.ToBoolean(v)
             End If
+            Dim loaded As KeyValuePair(Of Object, String)
+            If r.Loaded.TryGetValue(c, loaded) AndAlso Util.SameValue(loaded.Key, r.GetValue(c)) Then Return loaded.Value
             Return CellText(c, r.GetValue(c))
         End Function
 

@@ -503,6 +503,8 @@ Namespace Janus.Windows.GridEX
         Friend Grid As GridEX
         Friend ReadOnly Unbound As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Friend ReadOnly Pending As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        ' The value-list columns' values and texts when the row was loaded (see GridEX.RowFor).
+        Friend ReadOnly Loaded As New Dictionary(Of GridEXColumn, KeyValuePair(Of Object, String))
 
         Friend Sub New(ByVal grid As GridEX, ByVal type As RowType, ByVal item As Object)
             Me.Grid = grid : RowType = type : DataRow = item
