@@ -138,6 +138,35 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
+    Public Sub ANewAppointmentFromASlotInAnEmployeesColumnIsForThatEmployee()
+        Dim main As frmMain = TestApp.Start()
+        Dim ids As Integer() = AddEmployees()
+        Dim s As Schedule = OpenSchedule(main)
+        s.Refresh()
+        Dim y As Integer = Enumerable.Range(0, s.Height).First(Function(i) s.HitTest(s.Width \ 2, i) = HitTest.Cell)
+        Mouse(s, "MouseDown", s.Width \ 2, y) : Mouse(s, "MouseUp", s.Width \ 2, y)
+        ClickItem(main.ActiveView, "NewAppointment")
+        Dim frm As frmAppointments = Application.OpenForms.OfType(Of frmAppointments)().Single()
+        Assert.Equal(ids(0), CInt(CType(Member(frm, "cboEmployee"), ComboBox).SelectedValue))
+        frm.Close()
+        s.MultiOwner = False
+        Assert.Null(s.CurrentOwner) ' the employee combo still says (All)
+    End Sub
+
+    <Fact>
+    Public Sub OKOnAnEmptyAppointmentMarksEachMissingFieldWithinTheForm()
+        TestApp.Start()
+        Dim frm As New frmAppointments
+        frm.AddNew(Date.Today, Date.Today, Nothing)
+        CType(Member(frm, "btnSave"), Button).PerformClick()
+        Application.DoEvents()
+        Dim marks As Control() = frm.Controls.Cast(Of Control)().Where(Function(c) c.GetType().DeclaringType Is GetType(ErrorProvider) AndAlso c.Visible).ToArray()
+        Assert.Equal(3, marks.Length) ' Employee, Service and End
+        Assert.All(marks, Sub(m) Assert.True(frm.ClientRectangle.Contains(m.Bounds), m.Bounds.ToString()))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeletingTheSelectedAppointmentDeletesItsRow()
         Dim main As frmMain = TestApp.Start()
         Dim ids As Integer() = AddEmployees()
@@ -365,10 +394,13 @@ Public Class ScheduleTests
         TestApp.WhenModal(Sub(f)
                               CType(Member(f, "tabPageSetup"), TabControl).SelectedTab = Member(f, "tabHeader")
                               Assert.True(CType(Member(f, "txtCenterHeader"), TextBox).Focus())
-                              ClickToolBar(Member(f, "toolBar1"), 0)
+                              Dim bar As ToolBar = Member(f, "toolBar1")
+                              Assert.Equal(bar.Buttons(0).Rectangle.Top, bar.Buttons(4).Rectangle.Top) ' all five on one line, none wrapped out of view
+                              ClickToolBar(bar, 0)
+                              ClickToolBar(bar, 4)
                               CType(Member(f, "btnOK"), Button).PerformClick()
                           End Sub, Sub() ClickItem(main.ActiveView, "PageSetup"))
-        Assert.Equal("[Page #]", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
+        Assert.Equal("[Page #][User Name]", CType(Member(main.ActiveView, "SchedulePrintDocument1"), SchedulePrintDocument).HeaderCenter)
     End Sub
 
     <Fact>
@@ -405,6 +437,35 @@ Public Class ScheduleTests
                           End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
         Assert.Equal("B2", CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue)
         Assert.True(shown.IsDisposed)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SelectCustomerOpensOnTheCurrentCustomerAndRefusesOKWithNone()
+        TestApp.Start()
+        Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('A1', 'Ann', 'Ames'), ('B2', 'Bob', 'Bell')")
+        Dim frm As New frmAppointments
+        frm.Edit(Nothing)
+        Dim row As Integer = -2, refused As String = Nothing
+        TestApp.WhenModal(Sub(f)
+                              TestApp.WhenModal(Sub(x)
+                                                    Dim m As Form = Application.OpenForms.Cast(Of Form)().Last(Function(o) o.Modal)
+                                                    refused = m.Text
+                                                    m.DialogResult = DialogResult.OK
+                                                End Sub, Sub() CType(Member(f, "btnOK"), Button).PerformClick())
+                              row = CType(Member(f, "GridEX1"), Janus.Windows.GridEX.GridEX).Row
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
+        Assert.Equal("AppointmentBook", refused)
+        Assert.Equal(-1, row)
+        CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue = "B2"
+        Dim current As String = Nothing
+        TestApp.WhenModal(Sub(f)
+                              current = CType(Member(f, "GridEX1"), Janus.Windows.GridEX.GridEX).GetRow().Cells("CustomerID").Value
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
+        Assert.Equal("B2", current)
+        Assert.Equal("B2", CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue)
         frm.Close()
     End Sub
 

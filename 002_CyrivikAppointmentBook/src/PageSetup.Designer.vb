@@ -554,7 +554,7 @@ Partial Class PageSetup
         Me.toolBar1.Location = New System.Drawing.Point(232, 336)
         Me.toolBar1.Name = "toolBar1"
         Me.toolBar1.ShowToolTips = True
-        Me.toolBar1.Size = New System.Drawing.Size(120, 28)
+        Me.toolBar1.Size = New System.Drawing.Size(124, 28)
         Me.toolBar1.TabIndex = 2
         '
         'toolBarButton1

@@ -99,7 +99,7 @@ Partial Class frmAppointments
 
         Me.AcceptButton = Me.btnSave
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(545, 240)
+        Me.ClientSize = New System.Drawing.Size(560, 240)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -480,6 +480,12 @@ Namespace Janus.Windows.GridEX
             EnsureRows()
         End Sub
 
+        ' A row set before the grid was shown stays current, or stays none.
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            MoveGridTo(mRow)
+        End Sub
+
         Friend Sub OnColumnsChanged()
             mColsDirty = True
             If Not mInit AndAlso mQuiet = 0 AndAlso Not mBuilding Then FillGrid()
@@ -1115,8 +1121,9 @@ Namespace Janus.Windows.GridEX
             Return AllowEdit <> InheritableBoolean.False AndAlso RootTable.AllowEdit <> InheritableBoolean.False
         End Function
 
+        ' Not while the inner grid is being created: it then moves to its first row on its own.
         Private Sub mGrid_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mGrid.CurrentCellChanged
-            If mQuiet > 0 OrElse mBuilding Then Return
+            If mQuiet > 0 OrElse mBuilding OrElse Not mGrid.Created Then Return
             Dim r As GridEXRow = RowOf(If(mGrid.CurrentCell Is Nothing, -1, mGrid.CurrentCell.RowIndex))
             mMoving = True
             Try

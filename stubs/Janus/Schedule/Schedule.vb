@@ -160,8 +160,10 @@ Namespace Janus.Windows.Schedule
             End Set
         End Property
 
+        ''' <summary>With MultiOwner, the owner of the selected column; else the owner shown.</summary>
         Public Property CurrentOwner As ScheduleAppointmentOwner
             Get
+                If mMultiOwner AndAlso mSelOwner IsNot Nothing Then Return mSelOwner
                 Return mCurrentOwner
             End Get
             Set(ByVal value As ScheduleAppointmentOwner)
