@@ -423,11 +423,22 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub TheCustomerChosenInSelectCustomerIsTakenByTheAppointment()
+    Public Sub SelectCustomerRefusesOKWithNoneGivesThePickedOneAndOpensOnIt()
         TestApp.Start()
         Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('A1', 'Ann', 'Ames'), ('B2', 'Bob', 'Bell')")
         Dim frm As New frmAppointments
         frm.Edit(Nothing)
+        Dim row As Integer = -2, refused As String = Nothing
+        TestApp.WhenModal(Sub(f)
+                              TestApp.WhenModal(Sub(m)
+                                                    refused = m.Text
+                                                    m.DialogResult = DialogResult.OK
+                                                End Sub, Sub() CType(Member(f, "btnOK"), Button).PerformClick())
+                              row = CType(Member(f, "GridEX1"), Janus.Windows.GridEX.GridEX).Row
+                              f.DialogResult = DialogResult.Cancel
+                          End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
+        Assert.Equal("AppointmentBook", refused)
+        Assert.Equal(-1, row)
         Dim shown As Form = Nothing
         TestApp.WhenModal(Sub(f)
                               shown = f
@@ -437,28 +448,6 @@ Public Class ScheduleTests
                           End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
         Assert.Equal("B2", CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue)
         Assert.True(shown.IsDisposed)
-        frm.Close()
-    End Sub
-
-    <Fact>
-    Public Sub SelectCustomerOpensOnTheCurrentCustomerAndRefusesOKWithNone()
-        TestApp.Start()
-        Sql("INSERT INTO Customers (CustomerID, FirstName, LastName) VALUES ('A1', 'Ann', 'Ames'), ('B2', 'Bob', 'Bell')")
-        Dim frm As New frmAppointments
-        frm.Edit(Nothing)
-        Dim row As Integer = -2, refused As String = Nothing
-        TestApp.WhenModal(Sub(f)
-                              TestApp.WhenModal(Sub(x)
-                                                    Dim m As Form = Application.OpenForms.Cast(Of Form)().Last(Function(o) o.Modal)
-                                                    refused = m.Text
-                                                    m.DialogResult = DialogResult.OK
-                                                End Sub, Sub() CType(Member(f, "btnOK"), Button).PerformClick())
-                              row = CType(Member(f, "GridEX1"), Janus.Windows.GridEX.GridEX).Row
-                              f.DialogResult = DialogResult.Cancel
-                          End Sub, Sub() CType(Member(frm, "btnSelectCustomer"), Button).PerformClick())
-        Assert.Equal("AppointmentBook", refused)
-        Assert.Equal(-1, row)
-        CType(Member(frm, "cboCustomer"), ComboBox).SelectedValue = "B2"
         Dim current As String = Nothing
         TestApp.WhenModal(Sub(f)
                               current = CType(Member(f, "GridEX1"), Janus.Windows.GridEX.GridEX).GetRow().Cells("CustomerID").Value

@@ -48,13 +48,12 @@ Public Module TestApp
         Dim t As New Timer
         t.Interval = 200
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.Modal Then
-                                       t.Stop()
-                                       answer(f)
-                                       Exit For
-                                   End If
-                               Next
+                               ' The newest modal form: the one act waits in, also when act runs in another's answer.
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                               If f IsNot Nothing Then
+                                   t.Stop()
+                                   answer(f)
+                               End If
                            End Sub
         t.Start()
         Try

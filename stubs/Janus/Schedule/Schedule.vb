@@ -767,7 +767,7 @@ Namespace Janus.Windows.Schedule
             drv(StartTimeMember) = mSelStart
             drv(EndTimeMember) = mSelEnd
             If TextMember <> "" Then drv(TextMember) = e.KeyChar.ToString()
-            Dim owner As ScheduleAppointmentOwner = If(mSelOwner, mCurrentOwner)
+            Dim owner As ScheduleAppointmentOwner = CurrentOwner
             If OwnerMember <> "" AndAlso owner IsNot Nothing Then drv(OwnerMember) = owner.Value
             drv.EndEdit()
             Dim a As ScheduleAppointment = mAppts.Find(Function(x) x.Row Is drv.Row)
