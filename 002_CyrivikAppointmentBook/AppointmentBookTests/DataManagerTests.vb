@@ -241,18 +241,55 @@ Public Class DataManagerTests
         Assert.Equal(2L, Db("SELECT COUNT(*) FROM ProductCategories"))
     End Sub
 
+    ' Saving one table leaves the other tables' changes pending (an order's new line is saved after
+    ' the order, under its new number); a table with no changes of its own saves nothing; a new row
+    ' saved with its table takes its database key in place, once.
     <Fact>
-    Public Sub SavingTheShippersLeavesTheOtherTablesChangesPending()
+    Public Sub SavingOneTableLeavesTheOtherTablesChangesPendingAndANewRowTakesItsKeyInPlace()
         TestApp.Start()
+        Seed()
         Dim ds As New AppointmentBook
         Dim shipper As DataRow = ds.Tables("Shippers").NewRow()
         shipper("CompanyName") = "DHL"
         ds.Tables("Shippers").Rows.Add(shipper)
+        Dim supplier As DataRow = ds.Suppliers.NewRow()
+        supplier("CompanyName") = "Acme"
+        ds.Suppliers.Rows.Add(supplier)
         Dim order As DataRow = ds.Tables("Orders").NewRow()
         ds.Tables("Orders").Rows.Add(order)
+        Dim line As DataRow = ds.Order_Details.NewRow()
+        line("OrderID") = order("OrderID")
+        line("ProductID") = 8
+        line("Quantity") = 2
+        line("UnitPrice") = 10
+        line("Discount") = 0
+        ds.Order_Details.Rows.Add(line)
+        Assert.True(Quiet(Function() Dm.UpdateCustomers(ds)))
         Assert.True(Quiet(Function() Dm.UpdateShippers(ds)))
-        Assert.Equal("DHL", Db("SELECT CompanyName FROM Shippers"))
+        Assert.Equal("DHL", Db("SELECT CompanyName FROM Shippers WHERE ShipperID = 4"))
         Assert.Equal(DataRowState.Added, order.RowState)
+        Assert.True(Quiet(Function() Dm.UpdateSuppliers(ds)))
+        Assert.Equal(1, ds.Suppliers.Rows.Count)
+        Assert.Equal(Db("SELECT SupplierID FROM Suppliers WHERE CompanyName = 'Acme'"), CLng(supplier("SupplierID")))
+        Assert.True(Quiet(Function() Dm.UpdateOrders(ds)))
+        Assert.Equal(DataRowState.Added, line.RowState)
+        Assert.True(Quiet(Function() Dm.UpdateOrderDetails(ds)))
+        Assert.Equal(Db("SELECT OrderID FROM Orders"), Db("SELECT OrderID FROM [Order Details] WHERE Quantity = 2"))
+    End Sub
+
+    ' A row deleted in an editor while its own view is active is saved, and the save reports success.
+    <Fact>
+    Public Sub ARowDeletedWhileItsViewIsActiveIsSavedWithoutAnError()
+        Dim main As frmMain = TestApp.Start()
+        MainWindowTests.SelectCatalog(main, "Customers1")
+        Dim r As DataRowView = New DataView(New AppointmentBook().Customers).AddNew()
+        r("CustomerID") = "K9"
+        r("LastName") = "Roe"
+        r.EndEdit()
+        Assert.True(Quiet(Function() Dm.UpdateCustomer(r)))
+        r.Delete()
+        Assert.True(Quiet(Function() Dm.UpdateCustomer(r)))
+        Assert.Equal(0L, Db("SELECT count(*) FROM Customers"))
     End Sub
 
 End Class

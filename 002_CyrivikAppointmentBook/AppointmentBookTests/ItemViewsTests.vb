@@ -207,19 +207,28 @@ Public Class ItemViewsTests
         Click(f, "btnCancel")
     End Sub
 
+    ' Also: the colour swatch shows the selected category's colour.
     <Fact>
     Public Sub CancelledNewServiceCategoryIsNotSavedByTheNextOK()
         Dim main As frmMain = TestApp.Start()
-        Sql("INSERT INTO ServiceCategories (ServiceCategoryName) VALUES ('Colour')")
+        Sql("INSERT INTO ServiceCategories (ServiceCategoryName, BackColour) VALUES ('Colour', ?), ('Nails', ?)", Color.Red.ToArgb(), Color.Blue.ToArgb())
         MainWindowTests.SelectCatalog(main, "Services1")
         TestApp.WhenModal(Sub(f)
                               Click(f, "btnAdd")
                               CardField(Ctl(Of GridEX)(f, "jsgxServiceCategories"), 0, "Cut")
                               Click(f, "btnCancel")
                           End Sub, Sub() Menu(main, "mnuNewServiceItemCategory"))
-        TestApp.WhenModal(Sub(f) Click(f, "btnOK"),
-                          Sub() Menu(main, "mnuNewServiceItemCategory"))
-        Assert.Equal("Colour", Sql("SELECT group_concat(ServiceCategoryName) FROM ServiceCategories"))
+        Dim swatches As New List(Of Color)
+        TestApp.WhenModal(Sub(f)
+                              Dim g As GridEX = Ctl(Of GridEX)(f, "jsgxServiceCategories")
+                              g.Row = 0
+                              swatches.Add(Ctl(Of TextBox)(f, "txtBackColour").BackColor)
+                              g.Row = 1
+                              swatches.Add(Ctl(Of TextBox)(f, "txtBackColour").BackColor)
+                              Click(f, "btnOK")
+                          End Sub, Sub() Menu(main, "mnuNewServiceItemCategory"))
+        Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, swatches.Select(Function(c) c.ToArgb()))
+        Assert.Equal("Colour,Nails", Sql("SELECT group_concat(ServiceCategoryName) FROM ServiceCategories"))
     End Sub
 
     <Fact>

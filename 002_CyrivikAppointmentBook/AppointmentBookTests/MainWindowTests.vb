@@ -353,6 +353,10 @@ Public Class MainWindowTests
         ' Current Stock sorts as numbers: 9 before 10.
         Raise(lst, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.Equal(New String() {"Wax", "Balm"}, products())
+        ' Loading again refreshes the list and the text without repeating them.
+        home.LoadData()
+        Assert.Equal(2, lst.Items.Count)
+        Assert.Equal(2, CType(Field(home, "txtStockReport"), TextBox).Lines.Count(Function(l) l <> ""))
     End Sub
 
     <Fact>

@@ -72,13 +72,16 @@ Public Class OrdersSalesTests
     <Fact>
     Public Sub NewOrderWithAProductLineIsSavedAndListed()
         Dim main As frmMain = Start("Orders1")
+        ' A customer with no first name.
+        Sql("INSERT INTO Customers (CustomerID, LastName, City) VALUES ('C2', 'Poe', 'Perth')")
         main.ActiveView.AddNew()
         Dim frm As frmOrders = Editor(Of frmOrders)()
         Assert.Equal("Orders - New Order", frm.Text)
         Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(frm, "jsdtOrderDate").Focus()
         Ctl(Of Janus.Windows.CalendarCombo.CalendarCombo)(frm, "jsdtOrderDate").Value = Date.Today
-        Choose(frm, "C1", 1)
+        Choose(frm, "C2", 1)
         Assert.Equal("Perth", Ctl(Of TextBox)(frm, "txtShipCity").Text)
+        Assert.Equal("Poe", Ctl(Of TextBox)(frm, "txtShipName").Text.Trim())
         Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxDetails")
         Assert.Equal(RowType.NewRecord, g.GetRow(0).RowType)
         Cell(g, 0, "ProductName", 1)
@@ -89,7 +92,7 @@ Public Class OrdersSalesTests
         Assert.Contains("37.50", Ctl(Of TextBox)(frm, "txtSubTotal").Text)
         ClickOK(frm)
         Assert.False(frm.Visible)
-        Assert.Equal("C1:Perth", Sql("SELECT CustomerID || ':' || ShipCity FROM Orders WHERE OrderID = 2"))
+        Assert.Equal("C2:Perth", Sql("SELECT CustomerID || ':' || ShipCity FROM Orders WHERE OrderID = 2"))
         Assert.Equal("1:3:12.5", Sql("SELECT ProductID || ':' || Quantity || ':' || UnitPrice FROM [Order Details] WHERE OrderID = 2"))
         Assert.Equal(2, DirectCast(main.ActiveView, OrdersView).GridEX.RecordCount)
     End Sub
@@ -184,12 +187,17 @@ Public Class OrdersSalesTests
     <Fact>
     Public Sub ASaleEditedFromTheSalesViewSavesItsChangedLine()
         Dim main As frmMain = Start("Sales")
+        Sql("INSERT INTO Discounts (DiscountID, Discount, CalcType, Rate) VALUES (2, 'Other', 'X', 0.5)")
         SelectFirst(DirectCast(main.ActiveView, SalesView).GridEX)
         main.ActiveView.Edit()
         Dim frm As frmSales = Editor(Of frmSales)()
         Assert.Equal("Sales - Sale # 1", frm.Text)
         Dim g As GridEX = Ctl(Of GridEX)(frm, "jsgxPurchaseDetails")
+        ' With no discount, and with a discount of a kind it does not know, the line keeps its price.
+        Cell(g, 0, "DiscountID", DBNull.Value)
         Cell(g, 0, "Quantity", 3)
+        Assert.Equal(90D, CDec(g.GetValue("PurchasePrice")))
+        Cell(g, 0, "DiscountID", 2)
         ClickOK(frm)
         Assert.Equal("3:90", Sql("SELECT Quantity || ':' || PurchasePrice FROM PurchaseDetails"))
         Assert.Equal(90, CInt(Sql("SELECT TotalCost FROM Purchases")))

@@ -102,6 +102,17 @@ Public Class ReportsPrintingTests
         Assert.Equal(1.0, preview.Zoom)
         Picture(preview)
         Assert.True(Printed(preview.Document, Sub() Click(view, "Print")))
+        ' Save As (no toolbar button carries it) writes the report's records to the user's
+        ' documents folder.
+        Dim saved As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt")
+        IO.File.Delete(saved)
+        Try
+            Dim bar As ToolBar = CType(ScheduleTests.Member(view, "Toolbar1"), ToolBar)
+            GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(bar, {New ToolBarButtonClickEventArgs(New ToolBarButton() With {.Tag = "SaveAs"})})
+            Assert.Equal(9, IO.File.ReadAllLines(saved).Length)
+        Finally
+            IO.File.Delete(saved)
+        End Try
     End Sub
 
     <Fact>

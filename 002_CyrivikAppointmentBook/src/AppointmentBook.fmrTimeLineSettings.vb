@@ -58,7 +58,10 @@ Partial Public Class fmrTimeLineSettings
         ' Keeps the text box's own size and takes only family and style, so a 24 pt pick still
         ' fits the box while its text reads "24 pt. Arial".
         Dim newFont As Font = New Font(font.FontFamily, textBox.Font.Size, font.Style)
+        Dim oldFont As Font = textBox.Font
         textBox.Font = newFont
+        ' The first font is the one the box inherits from its parent, which stays in use.
+        If Not oldFont Is textBox.Parent.Font Then oldFont.Dispose()
     End Sub
 
     Private Property UpperScaleFont() As Font

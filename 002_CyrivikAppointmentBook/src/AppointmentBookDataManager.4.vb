@@ -35,11 +35,12 @@ Partial Public Class AppointmentBookDataManager
         Try
             If ds.HasChanges = False Then Return True
             Dim dt As DataTable = ds.Customers.GetChanges()
+            ' Changes only in other tables leave nothing to save here.
+            If dt Is Nothing Then Return True
             daCustomers.Update(dt)
-            ' AcceptChanges applies to every table in ds, so pending edits in other tables are
-            ' marked unchanged here as well. Merge then copies back what the adapter wrote into
-            ' the copied rows in dt.
-            ds.AcceptChanges()
+            ' Only this table is accepted, so pending edits in other tables stay to be saved. Merge
+            ' then copies back what the adapter wrote into the copied rows in dt.
+            ds.Customers.AcceptChanges()
             'The errors columns needs to be merged with the dataset
             ds.Merge(dt)
             Return True
@@ -58,7 +59,8 @@ Partial Public Class AppointmentBookDataManager
             'If the view being edited currently is the customer view
             'then reload the changes since this is a shared dataset
             If TypeOf App.MainForm.ActiveView Is CustomersView Then
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                ' A deleted row leaves its table once saved, so it is Detached here.
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     ' LoadDataRow with True finds the row by primary key and overwrites it, or
                     ' adds it if there is no match. Either way the row is left Unchanged, so the
                     ' active view does not treat the refreshed values as its own edits.
@@ -245,12 +247,11 @@ Partial Public Class AppointmentBookDataManager
             ' GetChanges returns Nothing when the table has no added, modified or deleted rows,
             ' and Update cannot take Nothing.
             If dt Is Nothing Then Return True
-            ' Update works on the copy returned by GetChanges. Keys set by the RowUpdated handler
-            ' and any row errors land on those copies, not on the rows in ds.
-            daSuppliers.Update(dt)
-            ds.AcceptChanges()
-            'Necessary to merge the rows with errors caused by DataAdapter
-            ds.Merge(dt)
+            ' The rows of ds itself are saved, so a new supplier takes its database key from the
+            ' RowUpdated handler in place (a merged copy would come in beside the row with the
+            ' temporary key).
+            daSuppliers.Update(ds.Suppliers)
+            ds.Suppliers.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -269,7 +270,7 @@ Partial Public Class AppointmentBookDataManager
             'If the view being edited currently is the supplier view
             'then reload the changes since this is a shared dataset
             If TypeOf App.MainForm.ActiveView Is SuppliersView Then
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Suppliers.LoadDataRow(dr(0).ItemArray, True)
                 End If
             End If
@@ -302,8 +303,8 @@ Partial Public Class AppointmentBookDataManager
         If e.StatementType = StatementType.Insert Then
             dc = New OleDbCommand("SELECT @@IDENTITY", ApptBookConnection)
             newID = dc.ExecuteScalar
-            ' Writing the new key into the row lets the later Merge carry the database key back
-            ' into the dataset. Without it the row keeps its client-side key.
+            ' Writing the new key into the row gives the row in the dataset its database key.
+            ' Without it the row keeps its client-side key.
             e.Row("SupplierID") = newID
             dc.Dispose()
         End If
@@ -335,10 +336,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim dt As DataTable = ds.Employees.GetChanges()
             If dt Is Nothing Then Return True
-            daEmployees.Update(dt)
-            ds.AcceptChanges()
-            'The above accepts all changes so the errors can be lost unless merged
-            ds.Merge(dt)
+            ' The rows of ds itself are saved, so a new employee takes its database key in place.
+            daEmployees.Update(ds.Employees)
+            ds.Employees.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -355,7 +355,7 @@ Partial Public Class AppointmentBookDataManager
             'If the view being edited currently is the employee view
             'then reload the changes since this is a shared dataset
             If TypeOf App.MainForm.ActiveView Is EmployeesView Then
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Employees.LoadDataRow(dr(0).ItemArray, True)
                 End If
             End If
@@ -436,7 +436,7 @@ Partial Public Class AppointmentBookDataManager
             If dt Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new row takes its database key in place.
             daProductCategories.Update(ds.ProductCategories)
-            ds.AcceptChanges()
+            ds.ProductCategories.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -475,10 +475,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim dt As DataTable = ds.Products.GetChanges()
             If dt Is Nothing Then Return True
-            daProducts.Update(dt)
-            ds.AcceptChanges()
-            'The above accepts all changes so the errors can be lost unless merged
-            ds.Merge(dt)
+            ' The rows of ds itself are saved, so a new product takes its database key in place.
+            daProducts.Update(ds.Products)
+            ds.Products.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -494,7 +493,7 @@ Partial Public Class AppointmentBookDataManager
             'If the view being edited currently is the products view
             'then reload the changes since this is a shared dataset
             If TypeOf App.MainForm.ActiveView Is ProductsView Then
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Products.LoadDataRow(dr(0).ItemArray, True)
                 End If
             End If
@@ -603,7 +602,7 @@ Partial Public Class AppointmentBookDataManager
             If dt Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new row takes its database key in place.
             daServiceCategories.Update(ds.ServiceCategories)
-            ds.AcceptChanges()
+            ds.ServiceCategories.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)

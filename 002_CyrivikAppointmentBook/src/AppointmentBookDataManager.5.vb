@@ -10,12 +10,10 @@ Partial Public Class AppointmentBookDataManager
             ' GetChanges returns Nothing when the table has no added, modified or deleted rows,
             ' and that counts as success.
             If appDT Is Nothing Then Return True
-            daServices.Update(appDT)
-            ds.AcceptChanges()
-            ' Update writes only to the copy returned by GetChanges, so the ids set in RowUpdated
-            ' are only in appDT. AcceptChanges marks every table of ds as saved, and then Merge
-            ' brings the saved rows and their new ids back into ds.
-            ds.Merge(appDT)
+            ' The rows of ds itself are saved, so the ids set in RowUpdated land in ds in place.
+            ' Only this table is accepted; pending edits in other tables stay to be saved.
+            daServices.Update(ds.Services)
+            ds.Services.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -34,7 +32,7 @@ Partial Public Class AppointmentBookDataManager
             ' copy.
             If TypeOf App.MainForm.ActiveView Is ServicesView Then
                 ' Update the source view if needed.
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     ' LoadDataRow finds this row in the active view's own dataset by primary key
                     ' and overwrites it, or adds it if it is absent. Passing True leaves that copy
                     ' Unchanged, so it is not saved a second time.
@@ -135,11 +133,10 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim appDT As DataTable = ds.Orders.GetChanges()
             If appDT Is Nothing Then Return True
-            daOrders.Update(appDT)
-            ' The same sequence applies: ids set in RowUpdated come back into ds through the
-            ' merge.
-            ds.AcceptChanges()
-            ds.Merge(appDT)
+            ' The same in-place save applies: a new order takes its id in ds, and its loaded
+            ' detail rows follow it through the relation. The details' own changes stay pending.
+            daOrders.Update(ds.Orders)
+            ds.Orders.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -159,7 +156,7 @@ Partial Public Class AppointmentBookDataManager
             ' update the opener view
             If TypeOf App.MainForm.ActiveView Is OrdersView Then
                 ' Update the source view if needed.
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Orders.LoadDataRow(rows(0).ItemArray, True)
                 End If
             End If
@@ -238,8 +235,8 @@ Partial Public Class AppointmentBookDataManager
             Dim appDT As DataTable = ds.Order_Details.GetChanges()
             If appDT Is Nothing Then Return True
             daOrderDetails.Update(appDT)
-            ' The same save, accept and merge sequence applies to order details.
-            ds.AcceptChanges()
+            ' Order details have no autonumber key, so the saved copy is merged back by key.
+            ds.Order_Details.AcceptChanges()
             ds.Merge(appDT)
             Return True
         Catch ex As Exception
@@ -264,10 +261,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim appDT As DataTable = ds.Purchases.GetChanges()
             If appDT Is Nothing Then Return True
-            daPurchases.Update(appDT)
-            ' The same save, accept and merge sequence applies to purchases.
-            ds.AcceptChanges()
-            ds.Merge(appDT)
+            ' The same in-place save as for services applies to purchases.
+            daPurchases.Update(ds.Purchases)
+            ds.Purchases.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -282,7 +278,7 @@ Partial Public Class AppointmentBookDataManager
             daPurchases.Update(rows)
             If TypeOf App.MainForm.ActiveView Is SalesView Then
                 ' Update the source view if needed.
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Purchases.LoadDataRow(rows(0).ItemArray, True)
                 End If
             End If
@@ -374,8 +370,8 @@ Partial Public Class AppointmentBookDataManager
             Dim appDT As DataTable = ds.PurchaseDetails.GetChanges()
             If appDT Is Nothing Then Return True
             daPurchaseDetails.Update(appDT)
-            ' The same save, accept and merge sequence applies to purchase details.
-            ds.AcceptChanges()
+            ' As with order details, the saved copy is merged back by key.
+            ds.PurchaseDetails.AcceptChanges()
             ds.Merge(appDT)
             Return True
         Catch ex As Exception
@@ -436,10 +432,9 @@ Partial Public Class AppointmentBookDataManager
         Try
             Dim appDT As DataTable = ds.Appointments.GetChanges()
             If appDT Is Nothing Then Return True
-            daAppointments.Update(appDT)
-            ' The same save, accept and merge sequence applies to appointments.
-            ds.AcceptChanges()
-            ds.Merge(appDT)
+            ' The same in-place save as for services applies to appointments.
+            daAppointments.Update(ds.Appointments)
+            ds.Appointments.AcceptChanges()
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -459,7 +454,7 @@ Partial Public Class AppointmentBookDataManager
             If TypeOf App.MainForm.ActiveView Is ScheduleView OrElse _
             TypeOf App.MainForm.ActiveView Is TimeLineView Then
                 ' Update the source view if needed.
-                If dataRow.Row.RowState <> DataRowState.Deleted Then
+                If dataRow.Row.RowState <> DataRowState.Detached Then
                     App.MainForm.ActiveView.DataSet.Appointments.LoadDataRow(rows(0).ItemArray, True)
                 End If
             End If

@@ -67,9 +67,10 @@ Partial Public Class CustomersView
         Try
             ' FileMode.Create overwrites any previous layout file. Errors are swallowed because
             ' this runs from Dispose.
-            Dim s As New System.IO.FileStream(layoutDirectory & "\Customers.gxl", IO.FileMode.Create)
-            Me.jsgCustomers.SaveLayoutFile(s)
-            s.Close()
+            Using s As New System.IO.FileStream(layoutDirectory & "\Customers.gxl", IO.FileMode.Create)
+                Me.jsgCustomers.SaveLayoutFile(s)
+                s.Close()
+            End Using
         Catch
             'ignore errors
         End Try
@@ -88,9 +89,10 @@ Partial Public Class CustomersView
                 If Not Me.jsgCustomers.CurrentLayout Is Nothing Then
                     Me.jsgCustomers.Update()
                 End If
-                Dim s As New System.IO.FileStream(layoutFile.FullName, IO.FileMode.Open)
-                Me.jsgCustomers.LoadLayoutFile(s)  'apply the layout
-                s.Close()
+                Using s As New System.IO.FileStream(layoutFile.FullName, IO.FileMode.Open)
+                    Me.jsgCustomers.LoadLayoutFile(s)  'apply the layout
+                    s.Close()
+                End Using
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
             End Try

@@ -123,6 +123,9 @@ Public Class DashBoard
         ' This is a separate Try so a failure above still lets the stock report load.
         Try
             App.DataManager.FillProducts(dsAppointmentBook)
+            ' Cleared first, so a refresh lists each product to reorder once.
+            Me.lstStockReport.Items.Clear()
+            Me.txtStockReport.Text = ""
             For Each item As AppointmentBook.ProductsRow In dsAppointmentBook.Products.Rows
                 ' Strictly below: a product with 5 in stock and a reorder level of 5 is not
                 ' listed.

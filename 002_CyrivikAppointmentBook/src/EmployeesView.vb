@@ -80,9 +80,10 @@ Public Class EmployeesView
         Dim CyrivikPath As String = App.GetLayoutDataPath()
         Try
             ' FileMode.Create overwrites any earlier layout file.
-            Dim oFileStream As New FileStream(CyrivikPath + "\Employees.gxl", FileMode.Create)
-            jsgxEmployees.SaveLayoutFile(oFileStream)
-            oFileStream.Close()
+            Using oFileStream As New FileStream(CyrivikPath + "\Employees.gxl", FileMode.Create)
+                jsgxEmployees.SaveLayoutFile(oFileStream)
+                oFileStream.Close()
+            End Using
         Catch
         End Try
     End Sub
@@ -94,9 +95,10 @@ Public Class EmployeesView
         If Not oFI.Exists Then Return
         Try
             If jsgxEmployees.CurrentLayout IsNot Nothing Then jsgxEmployees.Update()
-            Dim oFileStream As New FileStream(oFI.FullName, FileMode.Open)
-            jsgxEmployees.LoadLayoutFile(oFileStream)
-            oFileStream.Close()
+            Using oFileStream As New FileStream(oFI.FullName, FileMode.Open)
+                jsgxEmployees.LoadLayoutFile(oFileStream)
+                oFileStream.Close()
+            End Using
         Catch
         End Try
     End Sub

@@ -101,10 +101,11 @@ Public Class OrdersView
         ' Overwrites Orders.gxl with every layout; any write failure is ignored and the previous
         ' file may be left truncated.
         Try
-            Dim ss As New System.IO.FileStream(layoutDataPath & _
-            "\Orders.gxl", IO.FileMode.Create)
-            jsgxOrders.SaveLayoutFile(ss)
-            ss.Close()
+            Using ss As New System.IO.FileStream(layoutDataPath & _
+                "\Orders.gxl", IO.FileMode.Create)
+                jsgxOrders.SaveLayoutFile(ss)
+                ss.Close()
+            End Using
         Catch
         End Try
     End Sub
@@ -116,9 +117,10 @@ Public Class OrdersView
             Try
                 If Not jsgxOrders.CurrentLayout Is Nothing Then _
                  Me.jsgxOrders.Update()
-                Dim ss As New System.IO.FileStream(f.FullName, IO.FileMode.Open)
-                jsgxOrders.LoadLayoutFile(ss)
-                ss.Close()
+                Using ss As New System.IO.FileStream(f.FullName, IO.FileMode.Open)
+                    jsgxOrders.LoadLayoutFile(ss)
+                    ss.Close()
+                End Using
             Catch
             End Try
         End If

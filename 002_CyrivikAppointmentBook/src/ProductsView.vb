@@ -70,9 +70,10 @@ Public Class ProductsView
         Try
             ' FileMode.Create overwrites any earlier file. A failed save leaves the layouts of
             ' this session unsaved.
-            Dim fs As New IO.FileStream(path & "\Products.gxl", IO.FileMode.Create)
-            jsgxProducts.SaveLayoutFile(fs)
-            fs.Close()
+            Using fs As New IO.FileStream(path & "\Products.gxl", IO.FileMode.Create)
+                jsgxProducts.SaveLayoutFile(fs)
+                fs.Close()
+            End Using
         Catch
             ' intentional ... probably got written by someone else.
         End Try
@@ -86,9 +87,10 @@ Public Class ProductsView
                 If Not jsgxProducts.CurrentLayout Is Nothing Then
                     jsgxProducts.Update()
                 End If
-                Dim fs As New IO.FileStream(fi.FullName, IO.FileMode.Open)
-                jsgxProducts.LoadLayoutFile(fs)
-                fs.Close()
+                Using fs As New IO.FileStream(fi.FullName, IO.FileMode.Open)
+                    jsgxProducts.LoadLayoutFile(fs)
+                    fs.Close()
+                End Using
             Catch
                 ' intentional - no saved layout to load.
             End Try

@@ -69,17 +69,24 @@ Public Class ReportsView
                         PrintPreviewControl1.Document = prt
                         PrintPreviewControl1.InvalidatePreview()
                     End If
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
             Case "Print"
                 Try
                     ' Mono's preview leaves its own print controller on the document.
                     PrintPreviewControl1.Document.PrintController = New StandardPrintController
                     PrintPreviewControl1.Document.Print()
-                Catch
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
             Case "SaveAs"
-                C1Report1.RenderToFile("C:\Report.txt", CType(5, C1.Win.C1Report.FileFormatEnum))
+                ' The report goes to the user's documents folder, which the user may write to.
+                Try
+                    C1Report1.RenderToFile(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt"), CType(5, C1.Win.C1Report.FileFormatEnum))
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End Try
         End Select
     End Sub
 

@@ -68,9 +68,10 @@ Public Class SalesView
         Dim strLayoutDataPath As String = App.GetLayoutDataPath()
         Try
             ' FileMode.Create overwrites the previous layout file each time.
-            Dim fs As New FileStream(strLayoutDataPath & "\Sales.gxl", FileMode.Create)
-            Me.jsgxSales.SaveLayoutFile(fs)
-            fs.Close()
+            Using fs As New FileStream(strLayoutDataPath & "\Sales.gxl", FileMode.Create)
+                Me.jsgxSales.SaveLayoutFile(fs)
+                fs.Close()
+            End Using
         Catch
             ' Ignore any errors - can occur if there is no write permissions for the file
         End Try
@@ -88,9 +89,10 @@ Public Class SalesView
         If fiSalesView.Exists Then
             Try
                 If Not Me.jsgxSales.CurrentLayout Is Nothing Then Me.jsgxSales.Update()
-                Dim fs As New FileStream(fiSalesView.FullName, FileMode.Open)
-                Me.jsgxSales.LoadLayoutFile(fs)
-                fs.Close()
+                Using fs As New FileStream(fiSalesView.FullName, FileMode.Open)
+                    Me.jsgxSales.LoadLayoutFile(fs)
+                    fs.Close()
+                End Using
             Catch
                 ' Ignore any errors - can occur if there is no read permissions for the file
             End Try

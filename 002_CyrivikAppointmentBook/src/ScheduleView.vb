@@ -191,14 +191,16 @@ Public Class ScheduleView
     End Sub
 
     Private Sub ContextMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctmDate.Click, ctmRefresh.Click, fiveminutes.Click, fifteenminutes.Click, tenminutes.Click, sixminutes.Click, thirtyminutes.Click, sixtyminutes.Click, ctmToday.Click
-        ' The six interval items act as one group. All checks are cleared first so that after
-        ' an interval click exactly one is checked.
-        Me.sixtyminutes.Checked = False
-        Me.thirtyminutes.Checked = False
-        Me.fifteenminutes.Checked = False
-        Me.tenminutes.Checked = False
-        Me.sixminutes.Checked = False
-        Me.fiveminutes.Checked = False
+        ' The six interval items act as one group. On an interval click all checks are cleared
+        ' first so that exactly one is checked; the other items keep the current check.
+        If Not (sender Is ctmDate OrElse sender Is ctmToday OrElse sender Is ctmRefresh) Then
+            Me.sixtyminutes.Checked = False
+            Me.thirtyminutes.Checked = False
+            Me.fifteenminutes.Checked = False
+            Me.tenminutes.Checked = False
+            Me.sixminutes.Checked = False
+            Me.fiveminutes.Checked = False
+        End If
 
         If sender Is sixtyminutes Then
             schedule1.Interval = Janus.Windows.Schedule.Interval.Sixty
@@ -588,10 +590,11 @@ Public Class ScheduleView
     Private Sub SaveLayout()
         Dim LayoutFilePath As String = App.GetLayoutDataPath()
         Try
-            Dim layoutStream As New IO.FileStream(LayoutFilePath & "\Schedule.gxl", IO.FileMode.Create)
-            schedule1.ResetBackColor()
-            schedule1.SaveLayoutFile(layoutStream)
-            layoutStream.Close()
+            Using layoutStream As New IO.FileStream(LayoutFilePath & "\Schedule.gxl", IO.FileMode.Create)
+                schedule1.ResetBackColor()
+                schedule1.SaveLayoutFile(layoutStream)
+                layoutStream.Close()
+            End Using
         Catch
         End Try
     End Sub
@@ -607,9 +610,10 @@ Public Class ScheduleView
         If layoutfile.Exists Then
             Try
                 If Me.schedule1.CurrentLayout IsNot Nothing Then Me.schedule1.Update()
-                Dim loadStream As New IO.FileStream(layoutfile.FullName, IO.FileMode.Open)
-                schedule1.LoadLayoutFile(loadStream)
-                loadStream.Close()
+                Using loadStream As New IO.FileStream(layoutfile.FullName, IO.FileMode.Open)
+                    schedule1.LoadLayoutFile(loadStream)
+                    loadStream.Close()
+                End Using
                 ' After a load, the menu checks and the calendar's first day are brought into
                 ' line with the loaded schedule.
                 UpdateControlSettings()

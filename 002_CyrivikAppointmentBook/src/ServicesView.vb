@@ -83,9 +83,10 @@ Partial Public Class ServicesView
 
             ' FileMode.Create overwrites any earlier layout file. Errors are swallowed because
             ' this runs while the control is being disposed.
-            Dim strm As New System.IO.FileStream(path + "\Services.gxl", IO.FileMode.Create)
-            jsgxServices.SaveLayoutFile(strm)
-            strm.Close()
+            Using strm As New System.IO.FileStream(path + "\Services.gxl", IO.FileMode.Create)
+                jsgxServices.SaveLayoutFile(strm)
+                strm.Close()
+            End Using
         Catch
         End Try
 
@@ -100,9 +101,10 @@ Partial Public Class ServicesView
                 If Not jsgxServices.CurrentLayout Is Nothing Then
                     jsgxServices.Update()
                 End If
-                Dim strm As New System.IO.FileStream(filinfo.FullName, IO.FileMode.Open)
-                jsgxServices.LoadLayoutFile(strm)
-                strm.Close()
+                Using strm As New System.IO.FileStream(filinfo.FullName, IO.FileMode.Open)
+                    jsgxServices.LoadLayoutFile(strm)
+                    strm.Close()
+                End Using
             Catch
             End Try
         End If

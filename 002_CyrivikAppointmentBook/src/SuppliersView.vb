@@ -27,7 +27,7 @@ Partial Public Class SuppliersView
         End Get
     End Property
     Public Sub SetDataBinding(ByVal dataSource As Object, ByVal dataMember As String)
-        jsgxSuppliers.SetDataBinding(mData, "")
+        jsgxSuppliers.SetDataBinding(dataSource, dataMember)
     End Sub
 
 #End Region
@@ -92,9 +92,10 @@ Partial Public Class SuppliersView
         Try
             ' FileMode.Create overwrites the previous file. Errors are swallowed because this runs
             ' from Dispose.
-            Dim dataStream As New FileStream(FolderName & "\Suppliers.gxl", FileMode.Create)
-            jsgxSuppliers.SaveLayoutFile(dataStream)
-            dataStream.Close()
+            Using dataStream As New FileStream(FolderName & "\Suppliers.gxl", FileMode.Create)
+                jsgxSuppliers.SaveLayoutFile(dataStream)
+                dataStream.Close()
+            End Using
         Catch
         End Try
     End Sub
@@ -108,9 +109,10 @@ Partial Public Class SuppliersView
                 If Not jsgxSuppliers.CurrentLayout Is Nothing Then
                     jsgxSuppliers.Update()
                 End If
-                Dim dataStream As New FileStream(FileInfo.FullName, FileMode.Open)
-                jsgxSuppliers.LoadLayoutFile(dataStream)
-                dataStream.Close()
+                Using dataStream As New FileStream(FileInfo.FullName, FileMode.Open)
+                    jsgxSuppliers.LoadLayoutFile(dataStream)
+                    dataStream.Close()
+                End Using
             Catch
             End Try
         End If

@@ -202,15 +202,17 @@ Partial Public Class TimeLineView
     End Property
 
     Private Sub ContextMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu5min.Click, mnu30min.Click, mnu15min.Click, mnu10min.Click, mnuYearInterval.Click, mnuWeekInterval.Click, mnuToday.Click, mnuSettings.Click, mnuNewEntry.Click, mnuMonthInterval.Click, mnuDate.Click
-        ' Every click clears all scale check marks, including clicks that do not change the scale,
-        ' such as Today or New Appointment.
-        mnuYearInterval.Checked = False
-        mnuWeekInterval.Checked = False
-        mnuMonthInterval.Checked = False
-        mnu30min.Checked = False
-        mnu15min.Checked = False
-        mnu10min.Checked = False
-        mnu5min.Checked = False
+        ' A scale click clears all scale check marks before checking its own. Clicks that do not
+        ' change the scale, such as Today or New Appointment, keep the current check.
+        If Not (sender Is mnuToday OrElse sender Is mnuNewEntry OrElse sender Is mnuSettings OrElse sender Is mnuDate) Then
+            mnuYearInterval.Checked = False
+            mnuWeekInterval.Checked = False
+            mnuMonthInterval.Checked = False
+            mnu30min.Checked = False
+            mnu15min.Checked = False
+            mnu10min.Checked = False
+            mnu5min.Checked = False
+        End If
         Dim dateNav As DateNavigator
         Dim mItem As System.Windows.Forms.MenuItem
         mItem = CType(sender, System.Windows.Forms.MenuItem)
@@ -274,10 +276,13 @@ Partial Public Class TimeLineView
                 ' The default button is No, so pressing Enter does not delete.
                 If MessageBox.Show("Are you sure you want to delete this Appointment?", "AppointmentBook", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     Try
-                        ' An error stops the loop partway, so earlier items stay removed and later
-                        ' ones remain. The message is shown as a warning.
-                        For Each timeLineitem In Me.TimeLine1.SelectedItems
-                            Me.TimeLine1.Items.Remove(timeLineitem)
+                        ' The loop runs over a copy of the selection, which removing items changes,
+                        ' and skips selected entries that are not items. An error stops the loop
+                        ' partway, so earlier items stay removed and later ones remain. The message is
+                        ' shown as a warning.
+                        For Each selected As Janus.Windows.TimeLine.ITimeLineObject In New ArrayList(Me.TimeLine1.SelectedItems)
+                            timeLineitem = selected.Item
+                            If Not timeLineitem Is Nothing Then Me.TimeLine1.Items.Remove(timeLineitem)
                         Next
                     Catch exc As Exception
                         MessageBox.Show(exc.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)

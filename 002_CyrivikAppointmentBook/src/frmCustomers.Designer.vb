@@ -289,7 +289,7 @@ Partial Class frmCustomers
         Me.jsdtBirthDate.DropDownCalendar.Size = New System.Drawing.Size(164, 167)
         Me.jsdtBirthDate.DropDownCalendar.TabIndex = 0
         Me.jsdtBirthDate.Location = New System.Drawing.Point(429, 49)
-        Me.jsdtBirthDate.MaxDate = New Date(2009, 12, 31, 0, 0, 0, 0)
+        Me.jsdtBirthDate.MaxDate = New Date(2099, 12, 31, 0, 0, 0, 0)
         Me.jsdtBirthDate.MinDate = New Date(1900, 1, 1, 0, 0, 0, 0)
         Me.jsdtBirthDate.Name = "jsdtBirthDate"
         Me.jsdtBirthDate.Size = New System.Drawing.Size(106, 21)

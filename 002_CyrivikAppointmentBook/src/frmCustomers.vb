@@ -231,7 +231,8 @@ Public Class frmCustomers
                 btnDelete.Hide()
 
             Case Else
-                btnDelete.Show()
+                ' A new customer has nothing to delete.
+                btnDelete.Visible = Not mDataRow.IsNew()
         End Select
 
     End Sub

@@ -622,8 +622,7 @@ Partial Class frmMain
         '
         'hlpApplication
         '
-        Me.hlpApplication.HelpNamespace = "C:\Documents and Settings\AppUser\My Documents\Visual Studio Projects\AppointmentB" & _
-            "ook (Project Files)\Help\ApptBook\ApptBook.chm"
+        Me.hlpApplication.HelpNamespace = System.IO.Path.Combine(Application.StartupPath, "ApptBook.chm")
         '
         'ctmProductFormSelect
         '

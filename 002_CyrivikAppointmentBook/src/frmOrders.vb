@@ -341,7 +341,7 @@ Partial Public Class frmOrders
                 txtCustCity.Text = ""
             End If
             If Not customer.IsLastNameNull Then
-                txtCustCompanyName.Text = customer.FirstName & " " & customer.LastName
+                txtCustCompanyName.Text = customer("FirstName") & " " & customer.LastName
             Else
                 txtCustCompanyName.Text = ""
             End If
@@ -370,7 +370,7 @@ Partial Public Class frmOrders
                     .Item("ShipAddress") = customer("Address")
                     .Item("ShipCity") = customer("City")
                     .Item("ShipCountry") = customer("Country")
-                    .Item("ShipName") = customer.FirstName & " " & customer.LastName
+                    .Item("ShipName") = customer("FirstName") & " " & customer("LastName")
                     .Item("ShipState") = customer("State")
                     .Item("ShipPostCode") = customer("PostCode")
                 End With

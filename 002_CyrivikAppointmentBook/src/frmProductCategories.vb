@@ -37,11 +37,14 @@ Public Class frmProductCategories
         If dlgOpenImageFile.ShowDialog(Me) = DialogResult.OK Then
             ' set the icon
             Try
-                Dim img As Bitmap = CType(Image.FromFile(dlgOpenImageFile.FileName), Bitmap)
-                ' Only SmallIcon and LargeIcon have ellipsis buttons, so e.Column is one of them.
-                ' UpdateData commits the cell to the data row.
-                jsgxProductCategories.SetValue(e.Column, img)
-                jsgxProductCategories.UpdateData()
+                ' The grid stores the picture's bytes, so the file's image is released after.
+                Using file As Image = Image.FromFile(dlgOpenImageFile.FileName)
+                    Dim img As Bitmap = CType(file, Bitmap)
+                    ' Only SmallIcon and LargeIcon have ellipsis buttons, so e.Column is one of them.
+                    ' UpdateData commits the cell to the data row.
+                    jsgxProductCategories.SetValue(e.Column, img)
+                    jsgxProductCategories.UpdateData()
+                End Using
             Catch
                 MessageBox.Show("Invalid Picture.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -76,9 +79,11 @@ Public Class frmProductCategories
         If dlgOpenImageFile.ShowDialog(Me) = DialogResult.OK Then
             ' set the picture
             Try
-                Dim img As Bitmap = CType(Bitmap.FromFile(dlgOpenImageFile.FileName), Bitmap)
-                jsgxProductCategories.SetValue("Picture", img)
-                jsgxProductCategories.UpdateData()
+                Using file As Image = Bitmap.FromFile(dlgOpenImageFile.FileName)
+                    Dim img As Bitmap = CType(file, Bitmap)
+                    jsgxProductCategories.SetValue("Picture", img)
+                    jsgxProductCategories.UpdateData()
+                End Using
             Catch
                 MessageBox.Show("Invalid Picture.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

@@ -206,7 +206,7 @@ Partial Class frmSales
         Me.jsdtSaleDate.DropDownCalendar.Size = New System.Drawing.Size(184, 178)
         Me.jsdtSaleDate.DropDownCalendar.TabIndex = 0
         Me.jsdtSaleDate.Location = New System.Drawing.Point(488, 39)
-        Me.jsdtSaleDate.MaxDate = New Date(2009, 12, 31, 0, 0, 0, 0)
+        Me.jsdtSaleDate.MaxDate = New Date(2099, 12, 31, 0, 0, 0, 0)
         Me.jsdtSaleDate.MinDate = New Date(2000, 1, 1, 0, 0, 0, 0)
         Me.jsdtSaleDate.Name = "jsdtSaleDate"
         Me.jsdtSaleDate.Size = New System.Drawing.Size(108, 21)

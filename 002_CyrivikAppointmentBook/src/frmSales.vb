@@ -415,9 +415,10 @@ Public Class frmSales
             Dim price As Decimal
             Try
                 ' The line price is Quantity × UnitPrice before the discount, so 2 × 25.00 gives
-                ' 50.00. Any failure here, such as an empty cell, sets PurchasePrice to 0.
+                ' 50.00. A line with no discount keeps that price. Any failure here, such as an
+                ' empty quantity, sets PurchasePrice to 0.
                 price = jsgxPurchaseDetails.GetValue("Quantity") * jsgxPurchaseDetails.GetValue("UnitPrice")
-                price = ApplyDiscount(CInt(jsgxPurchaseDetails.GetValue("DiscountID")), price)
+                If Not IsDBNull(jsgxPurchaseDetails.GetValue("DiscountID")) Then price = ApplyDiscount(CInt(jsgxPurchaseDetails.GetValue("DiscountID")), price)
                 jsgxPurchaseDetails.SetValue("PurchasePrice", price)
             Catch
                 jsgxPurchaseDetails.SetValue("PurchasePrice", 0)
@@ -466,16 +467,18 @@ Public Class frmSales
         If Not discount Is Nothing Then
             ' For "P" the Rate is a fraction taken off the amount, so 50.00 at 0.1 gives 45.00.
             ' For "S" the Rate is subtracted, so 50.00 less 5 gives 45.00. Any other CalcType
-            ' reaches the end without a Return and yields zero.
+            ' leaves the amount undiscounted.
             Select Case discount.CalcType
                 Case "P"    ' Percentage
                     Return CType(CType(Amount, Double) * (1 - discount.Rate), Decimal)
                 Case "S"    ' Subtraction
                     Return CType(CType(Amount, Double) - discount.Rate, Decimal)
+                Case Else
+                    Return Amount
             End Select
         Else
-            ' An unknown DiscountID prices the line at zero.
-            Return Decimal.Zero
+            ' An unknown DiscountID leaves the amount undiscounted.
+            Return Amount
         End If
     End Function
 

@@ -35,10 +35,12 @@ Public Class frmServiceCategories
         ' Sets the SmallIcon in the ServiceCategory with the selected file.
         If dlgOpenImageFile.ShowDialog(Me) = DialogResult.OK Then
             Try
-                Dim myNewImage As Bitmap = Bitmap.FromFile(dlgOpenImageFile.FileName)
-                jsgxServiceCategories.SetValue(e.Column, myNewImage)
-                ' UpdateData pushes the cell value into the bound row now, so OK can save it.
-                jsgxServiceCategories.UpdateData()
+                ' The grid stores the picture's bytes, so the file's image is released after.
+                Using myNewImage As Bitmap = Bitmap.FromFile(dlgOpenImageFile.FileName)
+                    jsgxServiceCategories.SetValue(e.Column, myNewImage)
+                    ' UpdateData pushes the cell value into the bound row now, so OK can save it.
+                    jsgxServiceCategories.UpdateData()
+                End Using
             Catch eX As Exception
                 ' Any failure to load the file as an image lands here, and the cell keeps its
                 ' previous icon.
@@ -103,7 +105,13 @@ Public Class frmServiceCategories
         End If
     End Sub
 
-    Private Sub Set_BackColour(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles jsgxServiceCategories.LoadingRow
+    ' The swatch shows the colour of the selected category, so it follows the selection and not
+    ' each row as the grid loads it.
+    Private Sub jsgxServiceCategories_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxServiceCategories.SelectionChanged
+        Set_BackColour(sender, New Janus.Windows.GridEX.RowLoadEventArgs(jsgxServiceCategories.GetRow()))
+    End Sub
+
+    Private Sub Set_BackColour(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs)
         If Not e.Row Is Nothing Then
             Try
                 ' A DBNull colour leaves the swatch as it was.

@@ -58,11 +58,13 @@ Public Class frmShippers
         If OpenFileDialog1.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             Try
                 ' A file that loads as a non-bitmap image fails this cast and is reported as
-                ' invalid.
-                Dim bitmap As Bitmap = CType(Image.FromFile(OpenFileDialog1.FileName), Bitmap)
-                GridEX1.SetValue("SmallIcon", bitmap)
-                ' Commits the picture to the bound row, so the row holds it when OK saves.
-                GridEX1.UpdateData()
+                ' invalid. Either way the file's image is released.
+                Using file As Image = Image.FromFile(OpenFileDialog1.FileName)
+                    Dim bitmap As Bitmap = CType(file, Bitmap)
+                    GridEX1.SetValue("SmallIcon", bitmap)
+                    ' Commits the picture to the bound row, so the row holds it when OK saves.
+                    GridEX1.UpdateData()
+                End Using
             Catch
                 MessageBox.Show("Invalid Picture.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
