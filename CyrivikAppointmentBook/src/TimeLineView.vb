@@ -114,8 +114,8 @@ Partial Public Class TimeLineView
     End Sub
 
     Public Sub AddNew() Implements IView.AddNew
-        Dim fmrAppointments As New frmAppointments
-        fmrAppointments.Edit(Nothing)
+        Dim frm As New frmAppointments
+        frm.Edit(Nothing)
     End Sub
 
     Public Sub LoadData() Implements IView.LoadData
@@ -261,9 +261,9 @@ Partial Public Class TimeLineView
     End Sub
 
     Private Sub ShowSettingsForm()
-        Dim fmrOptions As New fmrTimeLineSettings
-        fmrOptions.ShowDialog(Me.TimeLine1)
-        fmrOptions.Dispose()
+        Dim frmOptions As New frmTimeLineSettings
+        frmOptions.ShowDialog(Me.TimeLine1)
+        frmOptions.Dispose()
     End Sub
     Private Sub ExplorerBar1_ItemClick(ByVal sender As Object, ByVal e As Janus.Windows.ExplorerBar.ItemEventArgs) Handles ExplorerBar1.ItemClick
         Dim timeLineitem As Janus.Windows.TimeLine.TimeLineItem

@@ -1,6 +1,6 @@
 Imports Janus.Windows.TimeLine
 
-Partial Public Class fmrTimeLineSettings
+Partial Public Class frmTimeLineSettings
 	Inherits System.Windows.Forms.Form
     Private mTimeLine As Janus.Windows.TimeLine.TimeLine
 

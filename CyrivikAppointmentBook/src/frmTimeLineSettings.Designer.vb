@@ -1,6 +1,6 @@
 Imports Janus.Windows.GridEX.EditControls
 
-Partial Public Class fmrTimeLineSettings
+Partial Public Class frmTimeLineSettings
 	Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -242,7 +242,7 @@ Partial Public Class fmrTimeLineSettings
         Me.chbWeekNumbers.TabIndex = 0
         Me.chbWeekNumbers.Text = "Show week numbers"
         '
-        'fmrTimeLineSettings
+        'frmTimeLineSettings
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
         Me.ClientSize = New System.Drawing.Size(476, 382)
@@ -251,7 +251,7 @@ Partial Public Class fmrTimeLineSettings
         Me.Controls.Add(Me.groupBox1)
         Me.Controls.Add(Me.groupBox2)
         Me.Controls.Add(Me.btnCancel)
-        Me.Name = "fmrTimeLineSettings"
+        Me.Name = "frmTimeLineSettings"
         Me.Text = "Format Timeline View"
         Me.groupBox3.ResumeLayout(False)
         Me.groupBox1.ResumeLayout(False)
