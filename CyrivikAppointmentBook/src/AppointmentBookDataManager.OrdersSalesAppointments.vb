@@ -466,12 +466,12 @@ Partial Public Class AppointmentBookDataManager
     End Function
 
     Private Sub daAppointments_RowUpdated(ByVal sender As Object, ByVal e As System.Data.OleDb.OleDbRowUpdatedEventArgs) Handles daAppointments.RowUpdated
-        Dim newOrderID As Integer = 0
+        Dim newAppointmentID As Integer = 0
         If e.StatementType = StatementType.Insert Then
             ' The identity of the inserted appointment goes into AppointmentID.
             Dim IDcmd As New OleDbCommand("SELECT @@IDENTITY", ApptBookConnection)
-            newOrderID = CInt(IDcmd.ExecuteScalar)
-            e.Row("AppointmentID") = newOrderID
+            newAppointmentID = CInt(IDcmd.ExecuteScalar)
+            e.Row("AppointmentID") = newAppointmentID
             IDcmd.Dispose()
         End If
     End Sub
