@@ -24,7 +24,6 @@ Partial Public Class AppointmentBookDataManager
         Try
             ' A row with no pending change is not sent to the database.
             If dataRow.Row.RowState = DataRowState.Unchanged Then Return True
-            Dim ds As DataSet = dataRow.Row.Table.DataSet
             Dim rows() As DataRow = New DataRow() {dataRow.Row}
             ' Update this record.
             daServices.Update(rows)

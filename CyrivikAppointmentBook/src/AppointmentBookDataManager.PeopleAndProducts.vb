@@ -264,7 +264,6 @@ Partial Public Class AppointmentBookDataManager
             ' An unchanged row needs no database call. Returning True keeps "nothing to save" the
             ' same as a successful save.
             If dataRow.Row.RowState = DataRowState.Unchanged Then Return True
-            Dim ds As DataSet = dataRow.Row.Table.DataSet
             Dim dr() As DataRow = New DataRow() {dataRow.Row}
             daSuppliers.Update(dr)
             'If the view being edited currently is the supplier view
@@ -349,7 +348,6 @@ Partial Public Class AppointmentBookDataManager
     Public Function UpdateEmployee(ByVal dataRow As DataRowView) As Boolean
         Try
             If dataRow.Row.RowState = DataRowState.Unchanged Then Return True
-            Dim ds As DataSet = dataRow.Row.Table.DataSet
             Dim dr() As DataRow = New DataRow() {dataRow.Row}
             daEmployees.Update(dr)
             'If the view being edited currently is the employee view
@@ -487,7 +485,6 @@ Partial Public Class AppointmentBookDataManager
     Public Function UpdateProduct(ByVal dataRow As DataRowView) As Boolean
         Try
             If dataRow.Row.RowState = DataRowState.Unchanged Then Return True
-            Dim ds As DataSet = dataRow.Row.Table.DataSet
             Dim dr() As DataRow = New DataRow() {dataRow.Row}
             daProducts.Update(dr)
             'If the view being edited currently is the products view
