@@ -6,10 +6,9 @@ Partial Public Class AppointmentBookDataManager
     ' Services
     Public Function UpdateServices(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Services.GetChanges()
             ' GetChanges returns Nothing when the table has no added, modified or deleted rows,
             ' and that counts as success.
-            If appDT Is Nothing Then Return True
+            If ds.Services.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so the ids set in RowUpdated land in ds in place.
             ' Only this table is accepted; pending edits in other tables stay to be saved.
             daServices.Update(ds.Services)
@@ -87,8 +86,7 @@ Partial Public Class AppointmentBookDataManager
     End Function
     Public Function UpdateShippers(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Shippers.GetChanges()
-            If appDT Is Nothing Then Return True
+            If ds.Shippers.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new shipper takes its database key in place
             ' (a merged copy would come in beside the row with the temporary key).
             daShippers.Update(ds.Shippers)
@@ -130,8 +128,7 @@ Partial Public Class AppointmentBookDataManager
     ''//--->> Update Orders Table <<--<<
     Public Function UpdateOrders(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Orders.GetChanges()
-            If appDT Is Nothing Then Return True
+            If ds.Orders.GetChanges() Is Nothing Then Return True
             ' The same in-place save applies: a new order takes its id in ds, and its loaded
             ' detail rows follow it through the relation. The details' own changes stay pending.
             daOrders.Update(ds.Orders)
@@ -258,8 +255,7 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdatePurchases(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Purchases.GetChanges()
-            If appDT Is Nothing Then Return True
+            If ds.Purchases.GetChanges() Is Nothing Then Return True
             ' The same in-place save as for services applies to purchases.
             daPurchases.Update(ds.Purchases)
             ds.Purchases.AcceptChanges()
@@ -429,8 +425,7 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateAppointments(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Appointments.GetChanges()
-            If appDT Is Nothing Then Return True
+            If ds.Appointments.GetChanges() Is Nothing Then Return True
             ' The same in-place save as for services applies to appointments.
             daAppointments.Update(ds.Appointments)
             ds.Appointments.AcceptChanges()

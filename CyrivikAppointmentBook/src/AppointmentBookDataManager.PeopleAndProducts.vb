@@ -243,10 +243,9 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateSuppliers(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim dt As DataTable = ds.Suppliers.GetChanges()
             ' GetChanges returns Nothing when the table has no added, modified or deleted rows,
-            ' and Update cannot take Nothing.
-            If dt Is Nothing Then Return True
+            ' and then there is nothing to save.
+            If ds.Suppliers.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new supplier takes its database key from the
             ' RowUpdated handler in place (a merged copy would come in beside the row with the
             ' temporary key).
@@ -333,8 +332,7 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateEmployees(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim dt As DataTable = ds.Employees.GetChanges()
-            If dt Is Nothing Then Return True
+            If ds.Employees.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new employee takes its database key in place.
             daEmployees.Update(ds.Employees)
             ds.Employees.AcceptChanges()
@@ -430,8 +428,7 @@ Partial Public Class AppointmentBookDataManager
     End Function
     Public Function UpdateProductCategories(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim dt As DataTable = ds.ProductCategories.GetChanges()
-            If dt Is Nothing Then Return True
+            If ds.ProductCategories.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new row takes its database key in place.
             daProductCategories.Update(ds.ProductCategories)
             ds.ProductCategories.AcceptChanges()
@@ -471,8 +468,7 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateProducts(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim dt As DataTable = ds.Products.GetChanges()
-            If dt Is Nothing Then Return True
+            If ds.Products.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new product takes its database key in place.
             daProducts.Update(ds.Products)
             ds.Products.AcceptChanges()
@@ -595,8 +591,7 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateServiceCategories(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim dt As DataTable = ds.ServiceCategories.GetChanges()
-            If dt Is Nothing Then Return True
+            If ds.ServiceCategories.GetChanges() Is Nothing Then Return True
             ' The rows of ds itself are saved, so a new row takes its database key in place.
             daServiceCategories.Update(ds.ServiceCategories)
             ds.ServiceCategories.AcceptChanges()
