@@ -66,8 +66,8 @@ Partial Public Class AppointmentBook
 
         Public Overloads Function AddProductCategoriesRow(ByVal Description As String, ByVal Picture As Byte(), ByVal SmallIcon As Byte(), ByVal LargeIcon As Byte(), ByVal ProductCategoryName As String) As ProductCategoriesRow
             Dim rowProductCategoriesRow As ProductCategoriesRow = CType(Me.NewRow, ProductCategoriesRow)
-            ' The leading Nothing leaves ProductCategoryID empty so AutoIncrement assigns the key
-            ' when the row is added. The array order must match the column order in InitClass:
+            ' The leading Nothing leaves ProductCategoryID at the AutoIncrement key that NewRow
+            ' already gave it. The array order must match the column order in InitClass:
             ' Description, Picture, SmallIcon, LargeIcon, ProductCategoryName.
             rowProductCategoriesRow.ItemArray = New Object() {Nothing, Description, Picture, SmallIcon, LargeIcon, ProductCategoryName}
             Me.Rows.Add(rowProductCategoriesRow)

@@ -36,8 +36,8 @@ Partial Public Class AppointmentBookDataManager
         ' explicit Dispose. On the finalizer path they may already be finalized and must not be
         ' touched.
         If disposing Then
-            ' components stays Nothing when nothing was registered in it, so it is checked before
-            ' use.
+            ' InitializeComponent always creates components, so the check for Nothing here is
+            ' only a guard.
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
