@@ -296,13 +296,13 @@ Partial Public Class TimeLineView
                     Cursor = Cursors.Default
                 End If
             Case "DayInterval"
-                Me.TimeLine1.Interval = janus.Windows.TimeLine.TimeLineInterval.Day
+                Me.TimeLine1.Interval = Janus.Windows.TimeLine.TimeLineInterval.Day
             Case "WeekInterval"
-                Me.TimeLine1.Interval = janus.Windows.TimeLine.TimeLineInterval.Week
+                Me.TimeLine1.Interval = Janus.Windows.TimeLine.TimeLineInterval.Week
             Case "MonthInterval"
-                Me.TimeLine1.Interval = janus.Windows.TimeLine.TimeLineInterval.Month
+                Me.TimeLine1.Interval = Janus.Windows.TimeLine.TimeLineInterval.Month
             Case "YearInterval"
-                Me.TimeLine1.Interval = janus.Windows.TimeLine.TimeLineInterval.Year
+                Me.TimeLine1.Interval = Janus.Windows.TimeLine.TimeLineInterval.Year
             Case "Today"
                 Me.TimeLine1.FirstDate = Today
             Case "GotoDate"

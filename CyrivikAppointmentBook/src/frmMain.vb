@@ -105,7 +105,7 @@ Public Class frmMain
     ''' key, and a catalog with no button is skipped.
     ''' </summary>
     Private Sub SetButtonBarCatalogs(ByVal parentNode As CatalogNode)
-        Dim bbi As Janus.Windows.ButtonBar.ButtonBarItem = FindButtonBarItem(parentNode.key)
+        Dim bbi As Janus.Windows.ButtonBar.ButtonBarItem = FindButtonBarItem(parentNode.Key)
         If Not bbi Is Nothing Then bbi.Tag = parentNode
         Dim childNode As CatalogNode
         For Each childNode In parentNode.Catalogs
@@ -189,7 +189,7 @@ Public Class frmMain
         Try
             ' If no item matches, the selection is cleared. Any failure is shown as a warning
             ' instead of stopping the catalog change.
-            bbarMain.SelectedItem = FindButtonBarItem(catalog.key)
+            bbarMain.SelectedItem = FindButtonBarItem(catalog.Key)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
