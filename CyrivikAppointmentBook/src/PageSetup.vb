@@ -77,8 +77,7 @@ Public Class PageSetup
     ''' </summary>
     Private Sub ChangeTextBox(ByVal textBox As System.Windows.Forms.TextBox, ByVal font As Font)
         textBox.Text = font.Size.ToString & " pt. " & font.FontFamily.Name
-        Dim fnt As Font = New Font(font.FontFamily, textBox.Font.Size, font.Style)
-        textBox.Font = fnt
+        textBox.Font = New Font(font.FontFamily, textBox.Font.Size, font.Style)
     End Sub
     ''' <summary>
     ''' The image list order is 0/1 for a day page break or continuous, 2/3 for one or two week

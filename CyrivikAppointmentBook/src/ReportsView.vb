@@ -120,7 +120,7 @@ Public Class ReportsView
     Private Sub C1Report1_EndPage(ByVal sender As System.Object, ByVal e As C1.Win.C1Report.ReportEventArgs) Handles C1Report1.EndPage
         ' EndPage fires once for each page during Render, so the status counts pages as they are
         ' produced.
-        status.Text = "Rendering page " + CStr(e.Page) + " of " + CStr(cmbReport.Text)
+        status.Text = "Rendering page " + CStr(e.Page) + " of " + cmbReport.Text
     End Sub
 
     Private Sub C1Report1_EndReport(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Report1.EndReport
@@ -129,19 +129,18 @@ Public Class ReportsView
 
     Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
         Dim str As String
-        Dim connectionString As String = App.ConnectionString
-        str &= connectionString
+        str &= App.ConnectionString
         str &= ";Persist Security Info=False"
         Try
             Cursor = Cursors.WaitCursor
-            status.Text = "Loading " + CStr(cmbReport.Text)
+            status.Text = "Loading " + cmbReport.Text
             ' Load before setting the connection string, because it replaces the data source from
             ' the definition file.
             C1Report1.Load(m_ReportDefinitionFile, cmbReport.Text)
             ' Every report runs against the application's database, whatever connection the
             ' definition file holds.
             C1Report1.DataSource.ConnectionString = str
-            status.Text = "Rendering " + CStr(cmbReport.Text)
+            status.Text = "Rendering " + cmbReport.Text
             C1Report1.Render()
             ' The whole report is rendered before the preview gets it.
             PrintPreviewControl1.Document = C1Report1.Document
@@ -230,7 +229,6 @@ Public Class ReportsView
     End Sub
 
     Public Function UpdateData() As Boolean Implements IView.UpdateData
-        UpdateData = UpdateData
     End Function
 
     Public ReadOnly Property ViewControl() As System.Windows.Forms.Control Implements IView.ViewControl

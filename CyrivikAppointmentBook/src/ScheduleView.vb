@@ -428,8 +428,7 @@ Public Class ScheduleView
 
     Public ReadOnly Property DefinedViews() As String() Implements Cyrivik.AppointmentBook.IView.DefinedViews
         Get
-            Dim s() As String = {}
-            Return s
+            Return New String() {}
         End Get
     End Property
 
@@ -688,8 +687,7 @@ Public Class ScheduleView
                 ' the Catch. Either way each category row appends exactly one image, using a
                 ' copy of image 1 when its own icon cannot be used.
                 If Not IsDBNull(catRow.SmallIcon) Then
-                    Dim b As Byte() = catRow.SmallIcon
-                    Dim ms As New System.IO.MemoryStream(b)
+                    Dim ms As New System.IO.MemoryStream(catRow.SmallIcon)
                     Me.imgDBIcons.Images.Add(System.Drawing.Image.FromStream(ms))
                 End If
             Catch

@@ -214,9 +214,8 @@ Public Class frmMain
                 Me.ActiveControl = panRight
                 panRight.Controls.Clear()
                 If Not mActiveView Is Nothing Then
-                    ' The old view's control is disposed only after it has left panRight. It must
-                    ' implement IComponent, or this cast throws.
-                    DirectCast(mActiveView.ViewControl, System.ComponentModel.IComponent).Dispose()
+                    ' The old view's control is disposed only after it has left panRight.
+                    mActiveView.ViewControl.Dispose()
                 End If
                 mActiveView = Value
                 If Not mActiveView Is Nothing Then
