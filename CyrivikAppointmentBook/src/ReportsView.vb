@@ -83,7 +83,7 @@ Public Class ReportsView
             Case "SaveAs"
                 ' The report goes to the user's documents folder, which the user may write to.
                 Try
-                    C1Report1.RenderToFile(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt"), CType(5, C1.Win.C1Report.FileFormatEnum))
+                    C1Report1.RenderToFile(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt"), C1.Win.C1Report.FileFormatEnum.Text)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try

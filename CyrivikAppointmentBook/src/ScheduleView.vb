@@ -635,17 +635,17 @@ Public Class ScheduleView
         ' Interval holds slots per hour, that is 60 divided by the minutes: 12 is 5 minutes, 4
         ' is 15, 1 is 60. Any other value leaves every interval item unchecked.
         Select Case nInterval
-            Case 12
+            Case Janus.Windows.Schedule.Interval.Five
                 Me.fiveminutes.Checked = True
-            Case 10
+            Case Janus.Windows.Schedule.Interval.Six
                 Me.sixminutes.Checked = True
-            Case 6
+            Case Janus.Windows.Schedule.Interval.Ten
                 Me.tenminutes.Checked = True
-            Case 4
+            Case Janus.Windows.Schedule.Interval.Fifteen
                 Me.fifteenminutes.Checked = True
-            Case 2
+            Case Janus.Windows.Schedule.Interval.Thirty
                 Me.thirtyminutes.Checked = True
-            Case 1
+            Case Janus.Windows.Schedule.Interval.Sixty
                 Me.sixtyminutes.Checked = True
         End Select
         Me.calendar1.FirstDayOfWeek = GetCalendarDayOfWeek(Me.schedule1.FirstDayOfWeek)
