@@ -126,20 +126,20 @@ Public Class DashBoard
             ' Cleared first, so a refresh lists each product to reorder once.
             Me.lstStockReport.Items.Clear()
             Me.txtStockReport.Text = ""
-            For Each item As AppointmentBook.ProductsRow In dsAppointmentBook.Products.Rows
+            For Each product As AppointmentBook.ProductsRow In dsAppointmentBook.Products.Rows
                 ' Strictly below: a product with 5 in stock and a reorder level of 5 is not
                 ' listed.
-                If item.UnitsInStock < item.ReorderLevel Then
-                    Dim i1 As New System.Windows.Forms.ListViewItem(item.ProductName)
-                    Me.txtStockReport.Text = Me.txtStockReport.Text & item.ProductName & ": " & item.UnitsInStock & vbCrLf
+                If product.UnitsInStock < product.ReorderLevel Then
+                    Dim listItem As New System.Windows.Forms.ListViewItem(product.ProductName)
+                    Me.txtStockReport.Text = Me.txtStockReport.Text & product.ProductName & ": " & product.UnitsInStock & vbCrLf
 
                     ' Subitem order must match the column order (Product, Unit, Current Stock,
                     ' Reorder Level, On Order), because the comparer indexes SubItems by column.
-                    i1.SubItems.Add(item.QuantityPerUnit)
-                    i1.SubItems.Add(item.UnitsInStock)
-                    i1.SubItems.Add(item.ReorderLevel)
-                    i1.SubItems.Add(item.UnitsOnOrder)
-                    Me.lstStockReport.Items.Add(i1)
+                    listItem.SubItems.Add(product.QuantityPerUnit)
+                    listItem.SubItems.Add(product.UnitsInStock)
+                    listItem.SubItems.Add(product.ReorderLevel)
+                    listItem.SubItems.Add(product.UnitsOnOrder)
+                    Me.lstStockReport.Items.Add(listItem)
                 End If
             Next
         Catch exp As Exception

@@ -24,7 +24,7 @@ Public Class ReportsView
     Private Const DataFileName As String = "\Reports.xml"
     Private m_ReportDefinitionFile As String
 
-    Private Sub frmReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ReportsView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim LayoutPath As String = App.GetLayoutDataPath()
         m_ReportDefinitionFile = LayoutPath & DataFileName
         Dim ReportsArray() As String = C1Report1.GetReportInfo(m_ReportDefinitionFile)
@@ -128,9 +128,9 @@ Public Class ReportsView
     End Sub
 
     Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
-        Dim str As String
-        str &= App.ConnectionString
-        str &= ";Persist Security Info=False"
+        Dim connectionString As String
+        connectionString &= App.ConnectionString
+        connectionString &= ";Persist Security Info=False"
         Try
             Cursor = Cursors.WaitCursor
             status.Text = "Loading " + cmbReport.Text
@@ -139,7 +139,7 @@ Public Class ReportsView
             C1Report1.Load(m_ReportDefinitionFile, cmbReport.Text)
             ' Every report runs against the application's database, whatever connection the
             ' definition file holds.
-            C1Report1.DataSource.ConnectionString = str
+            C1Report1.DataSource.ConnectionString = connectionString
             status.Text = "Rendering " + cmbReport.Text
             C1Report1.Render()
             ' The whole report is rendered before the preview gets it.

@@ -58,13 +58,13 @@ Partial Public Class TimeLineView
         Get
             Dim list As New System.Collections.ArrayList
             Me.AddViews(Me.TimeLine1.Layouts, list)
-            ' With no listed layouts, ans(-1) gives an empty array rather than Nothing.
-            Dim ans(list.Count - 1) As String
+            ' With no listed layouts, views(-1) gives an empty array rather than Nothing.
+            Dim views(list.Count - 1) As String
             Dim i As Integer
             For i = 0 To list.Count - 1
-                ans(i) = CType(list(i), String)
+                views(i) = CType(list(i), String)
             Next
-            Return ans
+            Return views
         End Get
     End Property
 
@@ -214,11 +214,11 @@ Partial Public Class TimeLineView
             mnu5min.Checked = False
         End If
         Dim dateNav As DateNavigator
-        Dim mItem As System.Windows.Forms.MenuItem
-        mItem = CType(sender, System.Windows.Forms.MenuItem)
+        Dim item As System.Windows.Forms.MenuItem
+        item = CType(sender, System.Windows.Forms.MenuItem)
         ' Branches on the caption text, so each case must match the designer's Text exactly. A
         ' renamed menu item falls through and does nothing.
-        Select Case mItem.Text
+        Select Case item.Text
             Case "New Appointment"
                 AddNew()
             Case "Thirty Minutes"

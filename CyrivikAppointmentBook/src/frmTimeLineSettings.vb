@@ -6,7 +6,7 @@ Partial Public Class frmTimeLineSettings
 
     Private upperFont As Font = Nothing
     Private lowerFont As Font = Nothing
-    Private iFont As Font = Nothing
+    Private itemFont As Font = Nothing
 
     Public Sub New()
         InitializeComponent()
@@ -106,19 +106,19 @@ Partial Public Class frmTimeLineSettings
 
     Private Property ItemsFont() As Font
         Get
-            Return iFont
+            Return itemFont
         End Get
         Set(ByVal Value As Font)
-            If iFont Is Nothing OrElse (Not iFont.Equals(Value)) Then
+            If itemFont Is Nothing OrElse (Not itemFont.Equals(Value)) Then
 
-                If Not (iFont Is Nothing) Then
-                    iFont.Dispose()
-                    iFont = Nothing
+                If Not (itemFont Is Nothing) Then
+                    itemFont.Dispose()
+                    itemFont = Nothing
                 End If
 
-                iFont = Value
+                itemFont = Value
 
-                ChangeTextBox(Me.txtItemsFont, iFont)
+                ChangeTextBox(Me.txtItemsFont, itemFont)
             End If
         End Set
     End Property
