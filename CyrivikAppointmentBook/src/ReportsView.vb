@@ -24,7 +24,7 @@ Public Class ReportsView
     Private Const DataFileName As String = "\Reports.xml"
     Private m_ReportDefinitionFile As String
 
-    Private Sub frmReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ReportsView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim LayoutPath As String = App.GetLayoutDataPath()
         m_ReportDefinitionFile = LayoutPath & DataFileName
         Dim ReportsArray() As String = C1Report1.GetReportInfo(m_ReportDefinitionFile)
@@ -83,7 +83,7 @@ Public Class ReportsView
             Case "SaveAs"
                 ' The report goes to the user's documents folder, which the user may write to.
                 Try
-                    C1Report1.RenderToFile(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt"), CType(5, C1.Win.C1Report.FileFormatEnum))
+                    C1Report1.RenderToFile(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Report.txt"), C1.Win.C1Report.FileFormatEnum.Text)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
@@ -120,7 +120,7 @@ Public Class ReportsView
     Private Sub C1Report1_EndPage(ByVal sender As System.Object, ByVal e As C1.Win.C1Report.ReportEventArgs) Handles C1Report1.EndPage
         ' EndPage fires once for each page during Render, so the status counts pages as they are
         ' produced.
-        status.Text = "Rendering page " + CStr(e.Page) + " of " + CStr(cmbReport.Text)
+        status.Text = "Rendering page " + CStr(e.Page) + " of " + cmbReport.Text
     End Sub
 
     Private Sub C1Report1_EndReport(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Report1.EndReport
@@ -128,20 +128,19 @@ Public Class ReportsView
     End Sub
 
     Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
-        Dim str As String
-        Dim connectionString As String = App.ConnectionString
-        str &= connectionString
-        str &= ";Persist Security Info=False"
+        Dim connectionString As String
+        connectionString &= App.ConnectionString
+        connectionString &= ";Persist Security Info=False"
         Try
             Cursor = Cursors.WaitCursor
-            status.Text = "Loading " + CStr(cmbReport.Text)
+            status.Text = "Loading " + cmbReport.Text
             ' Load before setting the connection string, because it replaces the data source from
             ' the definition file.
             C1Report1.Load(m_ReportDefinitionFile, cmbReport.Text)
             ' Every report runs against the application's database, whatever connection the
             ' definition file holds.
-            C1Report1.DataSource.ConnectionString = str
-            status.Text = "Rendering " + CStr(cmbReport.Text)
+            C1Report1.DataSource.ConnectionString = connectionString
+            status.Text = "Rendering " + cmbReport.Text
             C1Report1.Render()
             ' The whole report is rendered before the preview gets it.
             PrintPreviewControl1.Document = C1Report1.Document
@@ -230,7 +229,6 @@ Public Class ReportsView
     End Sub
 
     Public Function UpdateData() As Boolean Implements IView.UpdateData
-        UpdateData = UpdateData
     End Function
 
     Public ReadOnly Property ViewControl() As System.Windows.Forms.Control Implements IView.ViewControl
