@@ -62,8 +62,8 @@ Public Class EmployeesView
         Dim area As GridArea = jsgxEmployees.HitTest()
         ' Only the listed hit-test areas open the editor; a double-click anywhere else does
         ' nothing.
-        If area = CType(9, GridArea) Or area = CType(6, GridArea) Or area = CType(7, GridArea) Or _
-           area = CType(16, GridArea) Or area = CType(3, GridArea) Then
+        If area = GridArea.Cell Or area = GridArea.Row Or area = GridArea.GroupRow Or _
+           area = GridArea.Card Or area = GridArea.CardCaption Then
             Edit()
         End If
 

@@ -66,11 +66,11 @@ Partial Public Class SuppliersView
 
     Private Sub GridEX1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxSuppliers.DoubleClick
         Dim area As GridArea = jsgxSuppliers.HitTest()
-        If area = CType(9, GridArea) _
-           Or area = CType(6, GridArea) _
-           Or area = CType(7, GridArea) _
-           Or area = CType(16, GridArea) _
-           Or area = CType(3, GridArea) Then
+        If area = GridArea.Cell _
+           Or area = GridArea.Row _
+           Or area = GridArea.GroupRow _
+           Or area = GridArea.Card _
+           Or area = GridArea.CardCaption Then
             Edit()
         End If
     End Sub
