@@ -40,7 +40,7 @@ Partial Public Class CustomersView
         End Set
     End Property
 
-    Private Sub GridEX1_CurrentLayoutChanged(ByVal sender As Object, _
+    Private Sub jsgCustomers_CurrentLayoutChanged(ByVal sender As Object, _
                                              ByVal e As System.EventArgs) _
                                              Handles jsgCustomers.CurrentLayoutChanged
         ' Rebinds to the same DataView after every layout switch; while LoadData has not run,
@@ -48,7 +48,7 @@ Partial Public Class CustomersView
         Me.jsgCustomers.SetDataBinding(Me.mData, "")
     End Sub
 
-    Private Sub GridEX1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgCustomers.DoubleClick
+    Private Sub jsgCustomers_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgCustomers.DoubleClick
         Dim area As GridArea
         area = Me.jsgCustomers.HitTest()
         ' Only double-clicks on records, group rows or cards open the editor; headers and empty

@@ -55,7 +55,7 @@ Partial Public Class SuppliersView
         End Set
     End Property
 
-    Private Sub GridEX1_CurrentLayoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxSuppliers.CurrentLayoutChanged
+    Private Sub jsgxSuppliers_CurrentLayoutChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxSuppliers.CurrentLayoutChanged
         ' Rebinds after every layout switch so the new layout shows the rows of mData.
         jsgxSuppliers.SetDataBinding(mData, "")
     End Sub
@@ -64,7 +64,7 @@ Partial Public Class SuppliersView
 
 #Region " Edit Mode Region "
 
-    Private Sub GridEX1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxSuppliers.DoubleClick
+    Private Sub jsgxSuppliers_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxSuppliers.DoubleClick
         Dim area As GridArea = jsgxSuppliers.HitTest()
         If area = GridArea.Cell _
            Or area = GridArea.Row _
