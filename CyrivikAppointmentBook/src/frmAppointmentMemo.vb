@@ -40,11 +40,11 @@ Public Class frmAppointmentMemo
     End Property
 
     Public Sub Edit(ByVal row As DataRowView)
-        Dim testDataView As New DataView(dsAppointmentBook.Appointments)
+        Dim view As New DataView(dsAppointmentBook.Appointments)
 
         If (row Is Nothing) Then
             ' Add New
-            row = testDataView.AddNew()
+            row = view.AddNew()
 
             Dim newDate As Date = Date.Today
             Dim currentTime As TimeSpan = Date.Now.TimeOfDay
@@ -61,7 +61,7 @@ Public Class frmAppointmentMemo
             ' The row is copied into this form's own dataset, and the view's first row is taken as
             ' that copy, so the Appointments table must be empty before this call.
             dsAppointmentBook.Appointments.ImportRow(row.Row)
-            row = testDataView.Item(0)
+            row = view.Item(0)
         End If
         mDataRow = row
 
@@ -71,10 +71,10 @@ Public Class frmAppointmentMemo
 
     Public Sub AddNew(ByVal startDate As Date, ByVal endDate As Date, _
      ByVal owner As ScheduleAppointmentOwner)
-        Dim testDataView As New DataView(dsAppointmentBook.Appointments)
+        Dim view As New DataView(dsAppointmentBook.Appointments)
 
         ' Add New
-        mDataRow = testDataView.AddNew()
+        mDataRow = view.AddNew()
         mDataRow("OwnerID") = owner.Value
         mDataRow.BeginEdit()
 
