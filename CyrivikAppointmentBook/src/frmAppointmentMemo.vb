@@ -133,7 +133,6 @@ Public Class frmAppointmentMemo
         ' Load appointment times
         Dim startDate As Date = CDate(mDataRow.Item("StartDate"))
         Dim endDate As Date = CDate(mDataRow.Item("EndDate"))
-        Dim duration As TimeSpan = endDate.Subtract(startDate)
         mDuration = endDate.Subtract(startDate)
 
         lblAppTime.Text = startDate.ToShortTimeString + " - " + endDate.ToShortTimeString
@@ -148,7 +147,7 @@ Public Class frmAppointmentMemo
     Private Sub GetValuesFromControls()
 
         ' Save the memo
-        mDataRow.Item("Memo") = IIf(rtbAppointmentMemo.TextLength = 0, System.DBNull.Value, CObj(rtbAppointmentMemo.Text))
+        mDataRow.Item("Memo") = IIf(rtbAppointmentMemo.TextLength = 0, System.DBNull.Value, rtbAppointmentMemo.Text)
 
     End Sub
 
@@ -159,8 +158,6 @@ Public Class frmAppointmentMemo
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         MyBase.OnResize(e)
-
-        Dim sdfg As Integer
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click, toolBar1.ButtonClick
