@@ -120,9 +120,7 @@ Public Class SalesView
         If Not CanEdit Then Return
         ' Check if any edits to the grid data have been made
         If Me.jsgxSales.DataChanged AndAlso Not Me.jsgxSales.UpdateData() Then Return
-        Dim row As GridEXRow = Me.jsgxSales.GetRow
-        Dim rowView As DataRowView = row.DataRow
-        App.DataManager.EditPurchase(rowView)
+        App.DataManager.EditPurchase(Me.jsgxSales.GetRow.DataRow)
     End Sub
 
     Public ReadOnly Property ViewControl() As System.Windows.Forms.Control Implements IView.ViewControl
@@ -157,7 +155,7 @@ Public Class SalesView
             AddViews(Me.jsgxSales.Layouts, list)
             ' With three listed views, size is 2 and the array holds indexes 0 to 2. An empty list
             ' gives -1, which yields an empty array.
-            Dim size As Integer = CType(list.Count - 1, Int32)
+            Dim size As Integer = list.Count - 1
             Dim parameterArray(size) As String
             For i As Int32 = 0 To size
                 parameterArray(i) = CType(list.Item(i), String)
