@@ -156,12 +156,12 @@ Public Class SalesView
             ' With three listed views, size is 2 and the array holds indexes 0 to 2. An empty list
             ' gives -1, which yields an empty array.
             Dim size As Integer = list.Count - 1
-            Dim parameterArray(size) As String
+            Dim names(size) As String
             For i As Int32 = 0 To size
-                parameterArray(i) = CType(list.Item(i), String)
+                names(i) = CType(list.Item(i), String)
             Next
 
-            Return parameterArray
+            Return names
         End Get
     End Property
 
