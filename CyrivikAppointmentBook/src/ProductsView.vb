@@ -92,7 +92,7 @@ Public Class ProductsView
                     fs.Close()
                 End Using
             Catch
-                ' intentional - no saved layout to load.
+                ' intentional - a saved layout that cannot be read is ignored.
             End Try
         End If
     End Sub

@@ -14,7 +14,7 @@ Public Class frmCustomers
 
     End Sub
 
-#Region " Constructor "
+#Region " Fields "
 
     Private appointmentHistoryFilled As Boolean
     Private salesHistoryFilled As Boolean
