@@ -40,11 +40,11 @@ Public Class frmAppointmentMemo
     End Property
 
     Public Sub Edit(ByVal row As DataRowView)
-        Dim testDataView As New DataView(dsAppointmentBook.Appointments)
+        Dim view As New DataView(dsAppointmentBook.Appointments)
 
         If (row Is Nothing) Then
             ' Add New
-            row = testDataView.AddNew()
+            row = view.AddNew()
 
             Dim newDate As Date = Date.Today
             Dim currentTime As TimeSpan = Date.Now.TimeOfDay
@@ -61,7 +61,7 @@ Public Class frmAppointmentMemo
             ' The row is copied into this form's own dataset, and the view's first row is taken as
             ' that copy, so the Appointments table must be empty before this call.
             dsAppointmentBook.Appointments.ImportRow(row.Row)
-            row = testDataView.Item(0)
+            row = view.Item(0)
         End If
         mDataRow = row
 
@@ -71,10 +71,10 @@ Public Class frmAppointmentMemo
 
     Public Sub AddNew(ByVal startDate As Date, ByVal endDate As Date, _
      ByVal owner As ScheduleAppointmentOwner)
-        Dim testDataView As New DataView(dsAppointmentBook.Appointments)
+        Dim view As New DataView(dsAppointmentBook.Appointments)
 
         ' Add New
-        mDataRow = testDataView.AddNew()
+        mDataRow = view.AddNew()
         mDataRow("OwnerID") = owner.Value
         mDataRow.BeginEdit()
 
@@ -133,7 +133,6 @@ Public Class frmAppointmentMemo
         ' Load appointment times
         Dim startDate As Date = CDate(mDataRow.Item("StartDate"))
         Dim endDate As Date = CDate(mDataRow.Item("EndDate"))
-        Dim duration As TimeSpan = endDate.Subtract(startDate)
         mDuration = endDate.Subtract(startDate)
 
         lblAppTime.Text = startDate.ToShortTimeString + " - " + endDate.ToShortTimeString
@@ -148,7 +147,7 @@ Public Class frmAppointmentMemo
     Private Sub GetValuesFromControls()
 
         ' Save the memo
-        mDataRow.Item("Memo") = IIf(rtbAppointmentMemo.TextLength = 0, System.DBNull.Value, CObj(rtbAppointmentMemo.Text))
+        mDataRow.Item("Memo") = IIf(rtbAppointmentMemo.TextLength = 0, System.DBNull.Value, rtbAppointmentMemo.Text)
 
     End Sub
 
@@ -159,8 +158,6 @@ Public Class frmAppointmentMemo
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         MyBase.OnResize(e)
-
-        Dim sdfg As Integer
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click, toolBar1.ButtonClick
