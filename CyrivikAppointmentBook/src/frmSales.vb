@@ -117,10 +117,10 @@ Public Class frmSales
         App.DataManager.FillPurchaseCategories(dsAppointmentBook)
         ' The keys "PurchaseCategory" and "Discount" must match the DropDown Key values in the
         ' grid layout.
-        CType(jsgxPurchaseDetails.DropDowns("PurchaseCategory"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "PurchaseCategories")
+        jsgxPurchaseDetails.DropDowns("PurchaseCategory").SetDataBinding(dsAppointmentBook, "PurchaseCategories")
         ' Find all the Item Discounts and populate them into the grid's Dropdown list for "Discount" column
         App.DataManager.FillDiscounts(dsAppointmentBook)
-        CType(jsgxPurchaseDetails.DropDowns("Discount"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "Discounts")
+        jsgxPurchaseDetails.DropDowns("Discount").SetDataBinding(dsAppointmentBook, "Discounts")
         jsgxPurchaseDetails.Refresh()
         ' Pupulating fields lists with available data
         App.DataManager.FillCustomersList(dsAppointmentBook)
@@ -219,7 +219,7 @@ Public Class frmSales
     Private Sub jsgxPurchaseDetails_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxPurchaseDetails.Enter
         ' Find all the Item Categories and populate them into the grid's Dropdown list for "category" column
         App.DataManager.FillPurchaseCategories(dsAppointmentBook)
-        CType(jsgxPurchaseDetails.DropDowns("PurchaseCategory"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "PurchaseCategories")
+        jsgxPurchaseDetails.DropDowns("PurchaseCategory").SetDataBinding(dsAppointmentBook, "PurchaseCategories")
         ' Find all the Items that belong to the selected Category and populate them into the grid's Dropdown list for "Items" column
         FillServicesValueList()
     End Sub
@@ -340,9 +340,7 @@ Public Class frmSales
                 ' EndEdit commits the purchase row before it is written to the database.
                 mDataRow.EndEdit()
                 ' Update the database
-                Dim ok As Boolean
-                ok = UpdatePurchase()
-                If Not ok Then Exit Sub
+                If Not UpdatePurchase() Then Exit Sub
             End If
 
             ' The appointment is marked only after the purchase has been saved, and only for sales
