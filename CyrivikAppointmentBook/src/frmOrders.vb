@@ -203,11 +203,11 @@ Partial Public Class frmOrders
     ''' </summary>
     ''' ---------------------------------------------------------------------
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        Dim i As Integer
+        Dim result As Integer
         ' Button2 makes No the default answer, so pressing Enter does not delete.
-        i = MessageBox.Show("Are you sure you want to delete this Order?", "AppointmentBook", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+        result = MessageBox.Show("Are you sure you want to delete this Order?", "AppointmentBook", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
-        If i = System.Windows.Forms.DialogResult.Yes Then
+        If result = System.Windows.Forms.DialogResult.Yes Then
             Try
                 ' When the orders list is active, the pending edit is dropped and the list view
                 ' deletes by OrderID. Otherwise the row is deleted and saved at once, and the form

@@ -208,7 +208,7 @@ Partial Public Class frmProducts
     Private Function ValidatedRequiredFields() As Boolean
         ' Every field is checked, not just the first empty one, so each gets its own error mark. A
         ' filled field has its old mark cleared with "". Supplier and category are not checked.
-        Dim m_bIsValid As Boolean = True
+        Dim isValid As Boolean = True
 
         Try
             Dim ProductName As String = editProductName.Text
@@ -219,47 +219,47 @@ Partial Public Class frmProducts
             Dim strUnitPrice As String = editUnitPrice.Text
 
             If (ProductName = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editProductName, "Please enter a Product Name")
             Else
                 ErrProvider.SetError(Me.editProductName, "")
             End If
 
             If (strQuantityPerUnit = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editQuantityPerUnit, "Please enter a Quantity Per Unit value")
             Else
                 ErrProvider.SetError(Me.editQuantityPerUnit, "")
             End If
 
             If (strUnitsInStock = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editUnitsInStock, "Please enter a Units in Stock value")
             Else
                 ErrProvider.SetError(Me.editUnitsInStock, "")
             End If
 
             If (strUnitsOnOrder = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editUnitsOnOrder, "Please enter a Units on Order value")
             Else
                 ErrProvider.SetError(Me.editUnitsOnOrder, "")
             End If
 
             If (strReorderLevel = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editReorderLevel, "Please enter a Reorder Level value")
             Else
                 ErrProvider.SetError(Me.editReorderLevel, "")
             End If
 
             If (strUnitPrice = String.Empty) Then
-                m_bIsValid = False
+                isValid = False
                 ErrProvider.SetError(Me.editUnitPrice, "Please enter a Unit Price")
             Else
                 ErrProvider.SetError(Me.editUnitPrice, "")
             End If
-            Return m_bIsValid
+            Return isValid
 
         Catch ex As Exception
             ' After this message the function ends without a Return, so it yields False and

@@ -191,13 +191,13 @@ Public Class frmSales
         If e.Row.RowType = Janus.Windows.GridEX.RowType.Record Then
 
             e.Row.Cells("DetailTotal").Value = 0
-            Dim type As Integer
+            Dim itemID As Integer
 
             ' Cells(1) and Cells(2) are picked by position, so they depend on the column order in
             ' the layout: PurchaseType first, then ItemID.
             If CInt(e.Row.Cells(1).Value) = PurchaseType.Service Then
 
-                type = CInt(e.Row.Cells(2).Value)
+                itemID = CInt(e.Row.Cells(2).Value)
                 ' The ItemID column has a single value list for every row, so it is rebuilt for
                 ' the type of the row being loaded.
                 FillServicesValueList()
@@ -205,7 +205,7 @@ Public Class frmSales
 
             ElseIf CInt(e.Row.Cells(1).Value) = PurchaseType.Product Then
 
-                type = CInt(e.Row.Cells(2).Value)
+                itemID = CInt(e.Row.Cells(2).Value)
                 FillProductsValueList()
             End If
             ' Each loaded record gets DetailTotal from its stored PurchasePrice, because the
@@ -595,15 +595,15 @@ Public Class frmSales
     '---------------------------------------------------------------
     Private Sub OpenCashDrawer()
         Dim LineTerm As New Cyrivik.AppointmentBook.LineTerm
-        Dim Cash As String
+        Dim trigger As String
         ' Nothing is sent if the port does not open.
         If LineTerm.Open Then
             System.Diagnostics.Debug.WriteLine("COM PORT OPEN")
-            Cash = Configuration.ConfigurationSettings.AppSettings("Trigger")
+            trigger = Configuration.ConfigurationSettings.AppSettings("Trigger")
             Try
                 ' A single character whose code is the "Trigger" setting is sent. A failed
                 ' conversion or send is ignored, and the port is still closed.
-                LineTerm.TransactCommand(Chr(CInt(Cash)))
+                LineTerm.TransactCommand(Chr(CInt(trigger)))
             Catch ex As Exception
             End Try
             LineTerm.Close()
