@@ -20,7 +20,7 @@ Partial Public Class frmSelectCustomer
     Friend WithEvents dsAppointmentBook As Cyrivik.AppointmentBook.AppointmentBook
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents imlGridImages As System.Windows.Forms.ImageList
-    Friend WithEvents optAplhabetical As System.Windows.Forms.RadioButton
+    Friend WithEvents optAlphabetical As System.Windows.Forms.RadioButton
     Friend WithEvents optCountry As System.Windows.Forms.RadioButton
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
@@ -40,7 +40,7 @@ Partial Public Class frmSelectCustomer
         Me.CustomersAdapter = New System.Data.OleDb.OleDbDataAdapter
         Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         Me.btnOK = New System.Windows.Forms.Button
-        Me.optAplhabetical = New System.Windows.Forms.RadioButton
+        Me.optAlphabetical = New System.Windows.Forms.RadioButton
         Me.optCountry = New System.Windows.Forms.RadioButton
         Me.btnCancel = New System.Windows.Forms.Button
         CType(Me.GridEX1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -132,15 +132,15 @@ Partial Public Class frmSelectCustomer
         Me.btnOK.TabIndex = 2
         Me.btnOK.Text = "OK"
         '
-        'optAplhabetical
+        'optAlphabetical
         '
-        Me.optAplhabetical.Checked = True
-        Me.optAplhabetical.Location = New System.Drawing.Point(268, 8)
-        Me.optAplhabetical.Name = "optAplhabetical"
-        Me.optAplhabetical.Size = New System.Drawing.Size(146, 20)
-        Me.optAplhabetical.TabIndex = 3
-        Me.optAplhabetical.TabStop = True
-        Me.optAplhabetical.Text = "Alphabetical"
+        Me.optAlphabetical.Checked = True
+        Me.optAlphabetical.Location = New System.Drawing.Point(268, 8)
+        Me.optAlphabetical.Name = "optAlphabetical"
+        Me.optAlphabetical.Size = New System.Drawing.Size(146, 20)
+        Me.optAlphabetical.TabIndex = 3
+        Me.optAlphabetical.TabStop = True
+        Me.optAlphabetical.Text = "Alphabetical"
         '
         'optCountry
         '
@@ -168,7 +168,7 @@ Partial Public Class frmSelectCustomer
         Me.ClientSize = New System.Drawing.Size(621, 302)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.optCountry)
-        Me.Controls.Add(Me.optAplhabetical)
+        Me.Controls.Add(Me.optAlphabetical)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.GridEX1)

@@ -14,9 +14,9 @@ Partial Public Class frmSelectCustomer
         'Add any initialization after the InitializeComponent() call
     End Sub
 
-    Private Sub optAplhabetical_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optAplhabetical.CheckedChanged
+    Private Sub optAlphabetical_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optAlphabetical.CheckedChanged
 
-        If optAplhabetical.Checked Then
+        If optAlphabetical.Checked Then
             optCountry.Checked = False
             Me.GridEX1.RootTable.Groups.Clear()
             GridEX1.Focus()
@@ -27,7 +27,7 @@ Partial Public Class frmSelectCustomer
     Private Sub optCountry_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optCountry.CheckedChanged
 
         If optCountry.Checked Then
-            optAplhabetical.Checked = False
+            optAlphabetical.Checked = False
             ' Alphabetical clears Groups, so switching back and forth never stacks Country groups.
             GridEX1.RootTable.Groups.Add(New GridEXGroup(Me.GridEX1.RootTable.Columns("Country"), Janus.Windows.GridEX.SortOrder.Ascending))
             GridEX1.FirstRow = 0

@@ -24,10 +24,10 @@ Partial Class frmServices
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents imlIcons As System.Windows.Forms.ImageList
     Friend WithEvents lblCategoryID As System.Windows.Forms.Label
-    Friend WithEvents lblUnitPrice As System.Windows.Forms.Label
+    Friend WithEvents lblPrice As System.Windows.Forms.Label
     Friend WithEvents dsAppointmentBook As AppointmentBook
-    Friend WithEvents lblReorderLevel As System.Windows.Forms.Label
-    Friend WithEvents lblUnitsOnOrder As System.Windows.Forms.Label
+    Friend WithEvents lblBreakTime As System.Windows.Forms.Label
+    Friend WithEvents lblTimeTaken As System.Windows.Forms.Label
     Friend WithEvents editServiceName As System.Windows.Forms.TextBox
     Friend WithEvents editPrice As System.Windows.Forms.TextBox
     Friend WithEvents lblServiceID As System.Windows.Forms.Label
@@ -50,11 +50,11 @@ Partial Class frmServices
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.lblCategoryID = New System.Windows.Forms.Label
-        Me.lblUnitPrice = New System.Windows.Forms.Label
+        Me.lblPrice = New System.Windows.Forms.Label
         Me.editPrice = New System.Windows.Forms.TextBox
         Me.editCategoryID = New Janus.Windows.GridEX.EditControls.MultiColumnCombo
-        Me.lblReorderLevel = New System.Windows.Forms.Label
-        Me.lblUnitsOnOrder = New System.Windows.Forms.Label
+        Me.lblBreakTime = New System.Windows.Forms.Label
+        Me.lblTimeTaken = New System.Windows.Forms.Label
         Me.jsccTimeTaken = New Janus.Windows.CalendarCombo.CalendarCombo
         Me.jsccBreakTime = New Janus.Windows.CalendarCombo.CalendarCombo
         Me.ErrProvider = New System.Windows.Forms.ErrorProvider
@@ -146,14 +146,14 @@ Partial Class frmServices
         Me.lblCategoryID.TabIndex = 4
         Me.lblCategoryID.Text = "Category ID:"
         '
-        'lblUnitPrice
+        'lblPrice
         '
-        Me.lblUnitPrice.AutoSize = True
-        Me.lblUnitPrice.Location = New System.Drawing.Point(22, 152)
-        Me.lblUnitPrice.Name = "lblUnitPrice"
-        Me.lblUnitPrice.Size = New System.Drawing.Size(40, 20)
-        Me.lblUnitPrice.TabIndex = 6
-        Me.lblUnitPrice.Text = "Price:"
+        Me.lblPrice.AutoSize = True
+        Me.lblPrice.Location = New System.Drawing.Point(22, 152)
+        Me.lblPrice.Name = "lblPrice"
+        Me.lblPrice.Size = New System.Drawing.Size(40, 20)
+        Me.lblPrice.TabIndex = 6
+        Me.lblPrice.Text = "Price:"
         '
         'editPrice
         '
@@ -221,25 +221,25 @@ Partial Class frmServices
         Me.editCategoryID.TabIndex = 5
         Me.editCategoryID.ValueMember = "ServiceCategoryID"
         '
-        'lblReorderLevel
+        'lblBreakTime
         '
-        Me.lblReorderLevel.AutoSize = True
-        Me.lblReorderLevel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblReorderLevel.Location = New System.Drawing.Point(341, 189)
-        Me.lblReorderLevel.Name = "lblReorderLevel"
-        Me.lblReorderLevel.Size = New System.Drawing.Size(81, 20)
-        Me.lblReorderLevel.TabIndex = 10
-        Me.lblReorderLevel.Text = "Break Time:"
+        Me.lblBreakTime.AutoSize = True
+        Me.lblBreakTime.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBreakTime.Location = New System.Drawing.Point(341, 189)
+        Me.lblBreakTime.Name = "lblBreakTime"
+        Me.lblBreakTime.Size = New System.Drawing.Size(81, 20)
+        Me.lblBreakTime.TabIndex = 10
+        Me.lblBreakTime.Text = "Break Time:"
         '
-        'lblUnitsOnOrder
+        'lblTimeTaken
         '
-        Me.lblUnitsOnOrder.AutoSize = True
-        Me.lblUnitsOnOrder.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblUnitsOnOrder.Location = New System.Drawing.Point(22, 189)
-        Me.lblUnitsOnOrder.Name = "lblUnitsOnOrder"
-        Me.lblUnitsOnOrder.Size = New System.Drawing.Size(83, 20)
-        Me.lblUnitsOnOrder.TabIndex = 8
-        Me.lblUnitsOnOrder.Text = "Time Taken:"
+        Me.lblTimeTaken.AutoSize = True
+        Me.lblTimeTaken.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTimeTaken.Location = New System.Drawing.Point(22, 189)
+        Me.lblTimeTaken.Name = "lblTimeTaken"
+        Me.lblTimeTaken.Size = New System.Drawing.Size(83, 20)
+        Me.lblTimeTaken.TabIndex = 8
+        Me.lblTimeTaken.Text = "Time Taken:"
         '
         'jsccTimeTaken
         '
@@ -297,9 +297,9 @@ Partial Class frmServices
         Me.Controls.Add(Me.jsccTimeTaken)
         Me.Controls.Add(Me.editCategoryID)
         Me.Controls.Add(Me.lblCategoryID)
-        Me.Controls.Add(Me.lblReorderLevel)
-        Me.Controls.Add(Me.lblUnitPrice)
-        Me.Controls.Add(Me.lblUnitsOnOrder)
+        Me.Controls.Add(Me.lblBreakTime)
+        Me.Controls.Add(Me.lblPrice)
+        Me.Controls.Add(Me.lblTimeTaken)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.editPrice)
