@@ -44,7 +44,7 @@ Partial Public Class frmSelectCustomer
         row = GridEX1.GetRow
 
         If Not row Is Nothing Then
-            If row.RowType = CType(2, Janus.Windows.GridEX.RowType) Then
+            If row.RowType = Janus.Windows.GridEX.RowType.GroupHeader Then
                 GridEX1.Row += 1
             End If
         End If

@@ -164,7 +164,7 @@ Public Class frmSuppliers
             ValidatedRequiredFields = validate
 
         Catch ex As Exception
-            MessageBox.Show("One or more fields has no or invalid data. Required fields are " & Chr(13) & Chr(10) & "the Company Name and the Contact Name.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("One or more fields has no or invalid data. Required fields are " & vbCrLf & "the Company Name and the Contact Name.", "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Function
 
