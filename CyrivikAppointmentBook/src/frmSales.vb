@@ -220,7 +220,7 @@ Public Class frmSales
         ' Find all the Item Categories and populate them into the grid's Dropdown list for "category" column
         App.DataManager.FillPurchaseCategories(dsAppointmentBook)
         jsgxPurchaseDetails.DropDowns("PurchaseCategory").SetDataBinding(dsAppointmentBook, "PurchaseCategories")
-        ' Find all the Items that belong to the selected Category and populate them into the grid's Dropdown list for "Items" column
+        ' Fill the grid's value list for the ItemID column with all the services
         FillServicesValueList()
     End Sub
 
