@@ -117,10 +117,10 @@ Public Class frmSales
         App.DataManager.FillPurchaseCategories(dsAppointmentBook)
         ' The keys "PurchaseCategory" and "Discount" must match the DropDown Key values in the
         ' grid layout.
-        CType(jsgxPurchaseDetails.DropDowns("PurchaseCategory"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "PurchaseCategories")
+        jsgxPurchaseDetails.DropDowns("PurchaseCategory").SetDataBinding(dsAppointmentBook, "PurchaseCategories")
         ' Find all the Item Discounts and populate them into the grid's Dropdown list for "Discount" column
         App.DataManager.FillDiscounts(dsAppointmentBook)
-        CType(jsgxPurchaseDetails.DropDowns("Discount"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "Discounts")
+        jsgxPurchaseDetails.DropDowns("Discount").SetDataBinding(dsAppointmentBook, "Discounts")
         jsgxPurchaseDetails.Refresh()
         ' Pupulating fields lists with available data
         App.DataManager.FillCustomersList(dsAppointmentBook)
@@ -191,13 +191,13 @@ Public Class frmSales
         If e.Row.RowType = Janus.Windows.GridEX.RowType.Record Then
 
             e.Row.Cells("DetailTotal").Value = 0
-            Dim type As Integer
+            Dim itemID As Integer
 
             ' Cells(1) and Cells(2) are picked by position, so they depend on the column order in
             ' the layout: PurchaseType first, then ItemID.
             If CInt(e.Row.Cells(1).Value) = PurchaseType.Service Then
 
-                type = CInt(e.Row.Cells(2).Value)
+                itemID = CInt(e.Row.Cells(2).Value)
                 ' The ItemID column has a single value list for every row, so it is rebuilt for
                 ' the type of the row being loaded.
                 FillServicesValueList()
@@ -205,7 +205,7 @@ Public Class frmSales
 
             ElseIf CInt(e.Row.Cells(1).Value) = PurchaseType.Product Then
 
-                type = CInt(e.Row.Cells(2).Value)
+                itemID = CInt(e.Row.Cells(2).Value)
                 FillProductsValueList()
             End If
             ' Each loaded record gets DetailTotal from its stored PurchasePrice, because the
@@ -219,8 +219,8 @@ Public Class frmSales
     Private Sub jsgxPurchaseDetails_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles jsgxPurchaseDetails.Enter
         ' Find all the Item Categories and populate them into the grid's Dropdown list for "category" column
         App.DataManager.FillPurchaseCategories(dsAppointmentBook)
-        CType(jsgxPurchaseDetails.DropDowns("PurchaseCategory"), Janus.Windows.GridEX.GridEX).SetDataBinding(dsAppointmentBook, "PurchaseCategories")
-        ' Find all the Items that belong to the selected Category and populate them into the grid's Dropdown list for "Items" column
+        jsgxPurchaseDetails.DropDowns("PurchaseCategory").SetDataBinding(dsAppointmentBook, "PurchaseCategories")
+        ' Fill the grid's value list for the ItemID column with all the services
         FillServicesValueList()
     End Sub
 
@@ -340,9 +340,7 @@ Public Class frmSales
                 ' EndEdit commits the purchase row before it is written to the database.
                 mDataRow.EndEdit()
                 ' Update the database
-                Dim ok As Boolean
-                ok = UpdatePurchase()
-                If Not ok Then Exit Sub
+                If Not UpdatePurchase() Then Exit Sub
             End If
 
             ' The appointment is marked only after the purchase has been saved, and only for sales
@@ -597,15 +595,15 @@ Public Class frmSales
     '---------------------------------------------------------------
     Private Sub OpenCashDrawer()
         Dim LineTerm As New Cyrivik.AppointmentBook.LineTerm
-        Dim Cash As String
+        Dim trigger As String
         ' Nothing is sent if the port does not open.
         If LineTerm.Open Then
             System.Diagnostics.Debug.WriteLine("COM PORT OPEN")
-            Cash = Configuration.ConfigurationSettings.AppSettings("Trigger")
+            trigger = Configuration.ConfigurationSettings.AppSettings("Trigger")
             Try
                 ' A single character whose code is the "Trigger" setting is sent. A failed
                 ' conversion or send is ignored, and the port is still closed.
-                LineTerm.TransactCommand(Chr(CInt(Cash)))
+                LineTerm.TransactCommand(Chr(CInt(trigger)))
             Catch ex As Exception
             End Try
             LineTerm.Close()

@@ -14,9 +14,9 @@ Partial Public Class frmSelectCustomer
         'Add any initialization after the InitializeComponent() call
     End Sub
 
-    Private Sub optAplhabetical_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optAplhabetical.CheckedChanged
+    Private Sub optAlphabetical_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optAlphabetical.CheckedChanged
 
-        If optAplhabetical.Checked Then
+        If optAlphabetical.Checked Then
             optCountry.Checked = False
             Me.GridEX1.RootTable.Groups.Clear()
             GridEX1.Focus()
@@ -27,7 +27,7 @@ Partial Public Class frmSelectCustomer
     Private Sub optCountry_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optCountry.CheckedChanged
 
         If optCountry.Checked Then
-            optAplhabetical.Checked = False
+            optAlphabetical.Checked = False
             ' Alphabetical clears Groups, so switching back and forth never stacks Country groups.
             GridEX1.RootTable.Groups.Add(New GridEXGroup(Me.GridEX1.RootTable.Columns("Country"), Janus.Windows.GridEX.SortOrder.Ascending))
             GridEX1.FirstRow = 0
@@ -44,7 +44,7 @@ Partial Public Class frmSelectCustomer
         row = GridEX1.GetRow
 
         If Not row Is Nothing Then
-            If row.RowType = CType(2, Janus.Windows.GridEX.RowType) Then
+            If row.RowType = Janus.Windows.GridEX.RowType.GroupHeader Then
                 GridEX1.Row += 1
             End If
         End If
