@@ -126,7 +126,10 @@ Public Class DataManagerTests
         Assert.True(Quiet(Function() Dm.SelectCustomerSalesHistory("C1", ds)))
         Assert.Equal({"Cut", "Gel"}, ds.ServiceSales.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ServiceName"))).OrderBy(Function(n) n))
         Assert.Equal("Ann", Dm.GetCustomerRow("C1").FirstName)
-        Quiet(Function() Dm.UpdateAppointmentSale(11))
+        Quiet(Function()
+                  Dm.UpdateAppointmentSale(11)
+                  Return True
+              End Function)
         Assert.Equal(1L, Db("SELECT SaleDone <> 0 FROM Appointments WHERE AppointmentID = 11"))
         Assert.Equal(0L, CLng(Db("SELECT count(*) FROM Appointments WHERE SaleDone <> 0 AND AppointmentID <> 11")))
     End Sub
@@ -219,7 +222,7 @@ Public Class DataManagerTests
                                   g.SetValue("CompanyName", "Rail")
                                   g.UpdateData()
                                   CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                              End Sub, Sub() CType(f.Controls.Find("btnShipppers", True)(0), Button).PerformClick())
+                              End Sub, Sub() CType(f.Controls.Find("btnShippers", True)(0), Button).PerformClick())
             Dim shipVia As Janus.Windows.GridEX.EditControls.ValueListUpDown = CType(f.Controls.Find("jsudShipVia", True)(0), Janus.Windows.GridEX.EditControls.ValueListUpDown)
             Assert.Equal({"3=Post", "4=Rail"}, shipVia.ValueList.Select(Function(i) i.Value & "=" & i.Text))
             Assert.Equal(4L, Db("SELECT ShipperID FROM Shippers WHERE CompanyName = 'Rail'"))

@@ -304,7 +304,7 @@ Public Class MainWindowTests
             Assert.True(expand.Enabled)
             CType(Field(main, "mnuCollapse"), MenuItem).PerformClick()
             Assert.Equal(3, grid.RowCount)
-            CType(Field(main, "mnunExpand"), MenuItem).PerformClick()
+            CType(Field(main, "mnuExpand"), MenuItem).PerformClick()
             Assert.Equal(6, grid.RowCount)
             Dim box As Boolean = grid.GroupByBoxVisible
             ClickMenu(main, "mnuView", "mnuGroupByboxVisibility")

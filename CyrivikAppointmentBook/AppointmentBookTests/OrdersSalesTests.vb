@@ -153,7 +153,7 @@ Public Class OrdersSalesTests
                               ok.Focus()
                               ok.PerformClick()
                               If d.Visible Then d.DialogResult = DialogResult.Cancel
-                          End Sub, Sub() Ctl(Of Button)(frm, "btnShipppers").PerformClick())
+                          End Sub, Sub() Ctl(Of Button)(frm, "btnShippers").PerformClick())
         Assert.Equal("DHL", Sql("SELECT CompanyName FROM Shippers WHERE ShipperID = 2"))
         Assert.Contains(Ctl(Of ValueListUpDown)(frm, "jsudShipVia").ValueList, Function(i) i.Text = "DHL")
         Ctl(Of Button)(frm, "btnCancel").PerformClick()

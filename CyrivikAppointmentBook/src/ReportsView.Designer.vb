@@ -36,7 +36,7 @@ Partial Class ReportsView
     Friend WithEvents mz100 As System.Windows.Forms.MenuItem
     Friend WithEvents mzPage As System.Windows.Forms.MenuItem
     Friend WithEvents mzTwoPages As System.Windows.Forms.MenuItem
-    Friend WithEvents mzThumnails As System.Windows.Forms.MenuItem
+    Friend WithEvents mzThumbnails As System.Windows.Forms.MenuItem
     Friend WithEvents tbbuttonPrint As System.Windows.Forms.ToolBarButton
     Friend WithEvents tbbuttonSep1 As System.Windows.Forms.ToolBarButton
     Friend WithEvents status As System.Windows.Forms.StatusBar
@@ -69,7 +69,7 @@ Partial Class ReportsView
         Me.mz100 = New System.Windows.Forms.MenuItem()
         Me.mzPage = New System.Windows.Forms.MenuItem()
         Me.mzTwoPages = New System.Windows.Forms.MenuItem()
-        Me.mzThumnails = New System.Windows.Forms.MenuItem()
+        Me.mzThumbnails = New System.Windows.Forms.MenuItem()
         Me.tbtnSep2 = New System.Windows.Forms.ToolBarButton()
         Me.tbtnPageSetup = New System.Windows.Forms.ToolBarButton()
         Me.tbtnSep3 = New System.Windows.Forms.ToolBarButton()
@@ -168,7 +168,7 @@ Partial Class ReportsView
         '
         'mnuZoom
         '
-        Me.mnuZoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mz100, Me.mzPage, Me.mzTwoPages, Me.mzThumnails})
+        Me.mnuZoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mz100, Me.mzPage, Me.mzTwoPages, Me.mzThumbnails})
         '
         'mz100
         '
@@ -185,10 +185,10 @@ Partial Class ReportsView
         Me.mzTwoPages.Index = 2
         Me.mzTwoPages.Text = "Two Pages"
         '
-        'mzThumnails
+        'mzThumbnails
         '
-        Me.mzThumnails.Index = 3
-        Me.mzThumnails.Text = "Thumbnails"
+        Me.mzThumbnails.Index = 3
+        Me.mzThumbnails.Text = "Thumbnails"
         '
         'tbtnSep2
         '

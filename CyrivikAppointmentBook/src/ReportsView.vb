@@ -111,7 +111,7 @@ Public Class ReportsView
     ''' <summary>
     ''' AutoZoom fits the whole grid into the window, here 3 x 5 = 15 pages.
     ''' </summary>
-    Private Sub mzThumnails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mzThumnails.Click
+    Private Sub mzThumbnails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mzThumbnails.Click
         PrintPreviewControl1.Rows = 3
         PrintPreviewControl1.Columns = 5
         PrintPreviewControl1.AutoZoom = True

@@ -59,7 +59,7 @@ Partial Class frmMain
         Me.mnuFormatView = New System.Windows.Forms.MenuItem
         Me.mnuAutomaticFormatting = New System.Windows.Forms.MenuItem
         Me.mnuExpandCollapse = New System.Windows.Forms.MenuItem
-        Me.mnunExpand = New System.Windows.Forms.MenuItem
+        Me.mnuExpand = New System.Windows.Forms.MenuItem
         Me.mnuCollapse = New System.Windows.Forms.MenuItem
         Me.mnuViewSummary = New System.Windows.Forms.MenuItem
         Me.MenuItem7 = New System.Windows.Forms.MenuItem
@@ -232,13 +232,13 @@ Partial Class frmMain
         'mnuExpandCollapse
         '
         Me.mnuExpandCollapse.Index = 5
-        Me.mnuExpandCollapse.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnunExpand, Me.mnuCollapse})
+        Me.mnuExpandCollapse.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuExpand, Me.mnuCollapse})
         Me.mnuExpandCollapse.Text = "Expand/Collapse Groups"
         '
-        'mnunExpand
+        'mnuExpand
         '
-        Me.mnunExpand.Index = 0
-        Me.mnunExpand.Text = "Expand All"
+        Me.mnuExpand.Index = 0
+        Me.mnuExpand.Text = "Expand All"
         '
         'mnuCollapse
         '
@@ -710,7 +710,7 @@ Partial Class frmMain
     Friend WithEvents mnuFormatView As System.Windows.Forms.MenuItem
     Friend WithEvents mnuAutomaticFormatting As System.Windows.Forms.MenuItem
     Friend WithEvents mnuExpandCollapse As System.Windows.Forms.MenuItem
-    Friend WithEvents mnunExpand As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuExpand As System.Windows.Forms.MenuItem
     Friend WithEvents mnuCollapse As System.Windows.Forms.MenuItem
     Friend WithEvents mnuViewSummary As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem

@@ -675,7 +675,7 @@ Public Class frmMain
         mActiveView.GetGridEXHandler.ShowFormatView()
     End Sub
 
-    Private Sub mnunExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnunExpand.Click
+    Private Sub mnuExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExpand.Click
         mActiveView.GetGridEXHandler.GridEX.ExpandGroups()
     End Sub
     Private Sub mnuCollapse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCollapse.Click

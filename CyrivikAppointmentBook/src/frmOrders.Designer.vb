@@ -75,7 +75,7 @@ Partial Class frmOrders
         Me.btnUpdate = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
-        Me.btnShipppers = New System.Windows.Forms.Button
+        Me.btnShippers = New System.Windows.Forms.Button
         Me.txtSubTotal = New System.Windows.Forms.TextBox
         Me.jsmcCustomerID = New Janus.Windows.GridEX.EditControls.MultiColumnCombo
         Me.jsudShipVia = New Janus.Windows.GridEX.EditControls.ValueListUpDown
@@ -532,14 +532,14 @@ Partial Class frmOrders
         Me.btnCancel.TabIndex = 20
         Me.btnCancel.Text = "&Cancel"
         '
-        'btnShipppers
+        'btnShippers
         '
-        Me.btnShipppers.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.btnShipppers.Location = New System.Drawing.Point(666, 156)
-        Me.btnShipppers.Name = "btnShipppers"
-        Me.btnShipppers.Size = New System.Drawing.Size(25, 21)
-        Me.btnShipppers.TabIndex = 9
-        Me.btnShipppers.Text = "..."
+        Me.btnShippers.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.btnShippers.Location = New System.Drawing.Point(666, 156)
+        Me.btnShippers.Name = "btnShippers"
+        Me.btnShippers.Size = New System.Drawing.Size(25, 21)
+        Me.btnShippers.TabIndex = 9
+        Me.btnShippers.Text = "..."
         '
         'txtSubTotal
         '
@@ -609,7 +609,7 @@ Partial Class frmOrders
         Me.ClientSize = New System.Drawing.Size(696, 481)
         Me.Controls.Add(Me.jsudShipVia)
         Me.Controls.Add(Me.jsmcCustomerID)
-        Me.Controls.Add(Me.btnShipppers)
+        Me.Controls.Add(Me.btnShippers)
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.btnCancel)
@@ -687,7 +687,7 @@ Partial Class frmOrders
     Friend WithEvents txtFreight As System.Windows.Forms.TextBox
     Friend WithEvents txtTotal As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents btnShipppers As System.Windows.Forms.Button
+    Friend WithEvents btnShippers As System.Windows.Forms.Button
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button

@@ -491,7 +491,7 @@ Partial Public Class frmOrders
     ''' 	Add a new shipper
     ''' </summary>
     ''' ---------------------------------------------------------------------
-    Private Sub btnShipppers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShipppers.Click
+    Private Sub btnShippers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShippers.Click
         Dim frm As New frmShippers
 
         frm.Data = New DataView(dsAppointmentBook.Shippers)
