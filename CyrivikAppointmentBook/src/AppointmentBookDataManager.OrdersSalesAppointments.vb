@@ -470,13 +470,13 @@ Partial Public Class AppointmentBookDataManager
         End If
     End Sub
 
-    Public Function EditAppointment(ByVal dataRow As DataRowView)
+    Public Sub EditAppointment(ByVal dataRow As DataRowView)
         Dim frm As New frmAppointments
         frm.Edit(dataRow)
-    End Function
+    End Sub
 
 
-    Public Function UpdateAppointmentSale(ByVal appointmentID As Long)
+    Public Sub UpdateAppointmentSale(ByVal appointmentID As Long)
         Dim cmd As New OleDbCommand("UPDATE Appointments SET SaleDone = True WHERE (AppointmentID = ?)")
         Try
             cmd.Parameters.Add("AppointmentID", appointmentID)
@@ -492,7 +492,7 @@ Partial Public Class AppointmentBookDataManager
         ' The command is disposed after the Try whether or not the update failed. A failure only
         ' shows a warning.
         cmd.Dispose()
-    End Function
+    End Sub
 
     ' POSTCODES
     Public Function FillPostcodeList(ByVal ds As AppointmentBook) As Boolean
