@@ -128,9 +128,7 @@ Public Class ReportsView
     End Sub
 
     Private Sub cmbReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReport.SelectedIndexChanged
-        Dim connectionString As String
-        connectionString &= App.ConnectionString
-        connectionString &= ";Persist Security Info=False"
+        Dim connectionString As String = App.ConnectionString & ";Persist Security Info=False"
         Try
             Cursor = Cursors.WaitCursor
             status.Text = "Loading " + cmbReport.Text
