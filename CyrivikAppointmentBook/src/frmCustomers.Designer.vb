@@ -19,8 +19,8 @@ Partial Class frmCustomers
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents gpbContact As System.Windows.Forms.GroupBox
-    Friend WithEvents lblContactName As System.Windows.Forms.Label
-    Friend WithEvents lblContactTitle As System.Windows.Forms.Label
+    Friend WithEvents lblFirstName As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents lblAddress As System.Windows.Forms.Label
     Friend WithEvents lblCity As System.Windows.Forms.Label
     Friend WithEvents lblCountry As System.Windows.Forms.Label
@@ -38,7 +38,7 @@ Partial Class frmCustomers
     Friend WithEvents lblState As System.Windows.Forms.Label
     Friend WithEvents editState As System.Windows.Forms.TextBox
     Friend WithEvents editFirstName As System.Windows.Forms.TextBox
-    Friend WithEvents lblCompanyName As System.Windows.Forms.Label
+    Friend WithEvents lblLastName As System.Windows.Forms.Label
     Friend WithEvents editLastName As System.Windows.Forms.TextBox
     Friend WithEvents editPostCode As System.Windows.Forms.TextBox
     Friend WithEvents lblMobile As System.Windows.Forms.Label
@@ -82,11 +82,11 @@ Partial Class frmCustomers
         Me.cmbTitle = New System.Windows.Forms.ComboBox
         Me.jsdtBirthDate = New Janus.Windows.CalendarCombo.CalendarCombo
         Me.lblBirthDate = New System.Windows.Forms.Label
-        Me.lblCompanyName = New System.Windows.Forms.Label
+        Me.lblLastName = New System.Windows.Forms.Label
         Me.editLastName = New System.Windows.Forms.TextBox
         Me.editFirstName = New System.Windows.Forms.TextBox
-        Me.lblContactName = New System.Windows.Forms.Label
-        Me.lblContactTitle = New System.Windows.Forms.Label
+        Me.lblFirstName = New System.Windows.Forms.Label
+        Me.lblTitle = New System.Windows.Forms.Label
         Me.lblAddress = New System.Windows.Forms.Label
         Me.lblCity = New System.Windows.Forms.Label
         Me.lblCountry = New System.Windows.Forms.Label
@@ -257,11 +257,11 @@ Partial Class frmCustomers
         Me.gpbContact.Controls.Add(Me.cmbTitle)
         Me.gpbContact.Controls.Add(Me.jsdtBirthDate)
         Me.gpbContact.Controls.Add(Me.lblBirthDate)
-        Me.gpbContact.Controls.Add(Me.lblCompanyName)
+        Me.gpbContact.Controls.Add(Me.lblLastName)
         Me.gpbContact.Controls.Add(Me.editLastName)
         Me.gpbContact.Controls.Add(Me.editFirstName)
-        Me.gpbContact.Controls.Add(Me.lblContactName)
-        Me.gpbContact.Controls.Add(Me.lblContactTitle)
+        Me.gpbContact.Controls.Add(Me.lblFirstName)
+        Me.gpbContact.Controls.Add(Me.lblTitle)
         Me.gpbContact.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.gpbContact.Location = New System.Drawing.Point(6, 33)
         Me.gpbContact.Name = "gpbContact"
@@ -306,15 +306,15 @@ Partial Class frmCustomers
         Me.lblBirthDate.TabIndex = 6
         Me.lblBirthDate.Text = "Birth Date:"
         '
-        'lblCompanyName
+        'lblLastName
         '
-        Me.lblCompanyName.AutoSize = True
-        Me.lblCompanyName.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.lblCompanyName.Location = New System.Drawing.Point(9, 53)
-        Me.lblCompanyName.Name = "lblCompanyName"
-        Me.lblCompanyName.Size = New System.Drawing.Size(61, 17)
-        Me.lblCompanyName.TabIndex = 4
-        Me.lblCompanyName.Text = "Last Name:"
+        Me.lblLastName.AutoSize = True
+        Me.lblLastName.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.lblLastName.Location = New System.Drawing.Point(9, 53)
+        Me.lblLastName.Name = "lblLastName"
+        Me.lblLastName.Size = New System.Drawing.Size(61, 17)
+        Me.lblLastName.TabIndex = 4
+        Me.lblLastName.Text = "Last Name:"
         '
         'editLastName
         '
@@ -332,23 +332,23 @@ Partial Class frmCustomers
         Me.editFirstName.TabIndex = 1
         Me.editFirstName.Text = ""
         '
-        'lblContactName
+        'lblFirstName
         '
-        Me.lblContactName.AutoSize = True
-        Me.lblContactName.Location = New System.Drawing.Point(9, 21)
-        Me.lblContactName.Name = "lblContactName"
-        Me.lblContactName.Size = New System.Drawing.Size(62, 17)
-        Me.lblContactName.TabIndex = 0
-        Me.lblContactName.Text = "First Name:"
+        Me.lblFirstName.AutoSize = True
+        Me.lblFirstName.Location = New System.Drawing.Point(9, 21)
+        Me.lblFirstName.Name = "lblFirstName"
+        Me.lblFirstName.Size = New System.Drawing.Size(62, 17)
+        Me.lblFirstName.TabIndex = 0
+        Me.lblFirstName.Text = "First Name:"
         '
-        'lblContactTitle
+        'lblTitle
         '
-        Me.lblContactTitle.AutoSize = True
-        Me.lblContactTitle.Location = New System.Drawing.Point(354, 21)
-        Me.lblContactTitle.Name = "lblContactTitle"
-        Me.lblContactTitle.Size = New System.Drawing.Size(30, 17)
-        Me.lblContactTitle.TabIndex = 2
-        Me.lblContactTitle.Text = "Title:"
+        Me.lblTitle.AutoSize = True
+        Me.lblTitle.Location = New System.Drawing.Point(354, 21)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(30, 17)
+        Me.lblTitle.TabIndex = 2
+        Me.lblTitle.Text = "Title:"
         '
         'lblAddress
         '
