@@ -185,7 +185,7 @@ Partial Class CustomersView
         Me.jspdCustomers.CardColumnsPerPage = 2
         Me.jspdCustomers.DocumentName = "Customers"
         Me.jspdCustomers.ExpandFarColumn = False
-        Me.jspdCustomers.FitColumns = Janus.Windows.GridEX.FitColumnsMode.NoFitColumns
+        Me.jspdCustomers.FitColumns = Janus.Windows.GridEX.FitColumnsMode.NoFit
         Me.jspdCustomers.GridEX = Me.jsgCustomers
         Me.jspdCustomers.PageFooterCenter = ""
         Me.jspdCustomers.PageFooterLeft = ""

@@ -151,7 +151,7 @@ Partial Class OrdersView
         Me.jspdOrders.CardColumnsPerPage = 2
         Me.jspdOrders.DocumentName = "Orders"
         Me.jspdOrders.ExpandFarColumn = False
-        Me.jspdOrders.FitColumns = Janus.Windows.GridEX.FitColumnsMode.Never
+        Me.jspdOrders.FitColumns = Janus.Windows.GridEX.FitColumnsMode.NoFit
         Me.jspdOrders.GridEX = Me.jsgxOrders
         Me.jspdOrders.PageFooterCenter = ""
         Me.jspdOrders.PageFooterLeft = ""

@@ -86,13 +86,13 @@ Public Class PageSetup
     ''' </summary>
     Private Sub SetPreviewImage()
         Dim previewImage As Image = Nothing
-        If Me.currentView = Janus.Windows.Schedule.ScheduleView.MonthView Then
+        If Me.currentView = Janus.Windows.Schedule.ScheduleView.Month Then
             If Me.cmbLayout.SelectedIndex = 0 Then
                 previewImage = Me.imgPreview.Images(4)
             Else
                 previewImage = Me.imgPreview.Images(5)
             End If
-        ElseIf Me.currentView = Janus.Windows.Schedule.ScheduleView.WeekView Then
+        ElseIf Me.currentView = Janus.Windows.Schedule.ScheduleView.Week Then
             If Me.cmbLayout.SelectedIndex = 0 Then
                 previewImage = Me.imgPreview.Images(2)
             Else
@@ -170,13 +170,13 @@ Public Class PageSetup
         ' Each branch enables only the controls that its view uses. Everything else stays disabled
         ' as set in the designer.
         Select Case Me.currentView
-            Case Janus.Windows.Schedule.ScheduleView.MonthView
+            Case Janus.Windows.Schedule.ScheduleView.Month
                 Me.cmbLayout.Enabled = True
                 Me.chbDayViewPrintMode.Enabled = False
                 Me.chbCompress.Enabled = True
                 Me.chbCompress.Checked = Me.schedulePrintDocument.CompressWeekEnds
                 Me.AppointmentsFont = Me.schedulePrintDocument.MonthFont
-            Case Janus.Windows.Schedule.ScheduleView.WeekView
+            Case Janus.Windows.Schedule.ScheduleView.Week
                 Me.chbDayViewPrintMode.Enabled = False
                 Me.cmbLayout.Enabled = True
                 Me.AppointmentsFont = Me.schedulePrintDocument.WeekFont
@@ -226,10 +226,10 @@ Public Class PageSetup
         ' Only the font for the current view is written, and the other view fonts keep their
         ' values.
         Select Case Me.currentView
-            Case Janus.Windows.Schedule.ScheduleView.MonthView
+            Case Janus.Windows.Schedule.ScheduleView.Month
                 Me.schedulePrintDocument.CompressWeekEnds = Me.chbCompress.Checked
                 Me.schedulePrintDocument.MonthFont = Me.AppointmentsFont
-            Case Janus.Windows.Schedule.ScheduleView.WeekView
+            Case Janus.Windows.Schedule.ScheduleView.Week
                 Me.schedulePrintDocument.WeekFont = Me.AppointmentsFont
             Case Else
                 Me.schedulePrintDocument.DayFont = Me.AppointmentsFont

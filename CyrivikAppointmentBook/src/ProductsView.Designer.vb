@@ -86,7 +86,7 @@ Partial Class ProductsView
         Me.jspdProducts.CardColumnsPerPage = 2
         Me.jspdProducts.DocumentName = "Products"
         Me.jspdProducts.ExpandFarColumn = False
-        Me.jspdProducts.FitColumns = Janus.Windows.GridEX.FitColumnsMode.Default
+        Me.jspdProducts.FitColumns = Janus.Windows.GridEX.FitColumnsMode.NoFit
         Me.jspdProducts.GridEX = Me.jsgxProducts
         Me.jspdProducts.PageFooterCenter = ""
         Me.jspdProducts.PageFooterLeft = ""

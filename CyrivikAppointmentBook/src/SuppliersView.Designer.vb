@@ -142,7 +142,7 @@ Partial Public Class SuppliersView
         Me.jspdSuppliers.CardColumnsPerPage = 2
         Me.jspdSuppliers.DocumentName = "Suppliers"
         Me.jspdSuppliers.ExpandFarColumn = False
-        Me.jspdSuppliers.FitColumns = Janus.Windows.GridEX.FitColumnsMode.None
+        Me.jspdSuppliers.FitColumns = Janus.Windows.GridEX.FitColumnsMode.NoFit
         Me.jspdSuppliers.GridEX = Me.jsgxSuppliers
         Me.jspdSuppliers.PageFooterCenter = ""
         Me.jspdSuppliers.PageFooterLeft = ""

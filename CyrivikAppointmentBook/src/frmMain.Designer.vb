@@ -612,7 +612,7 @@ Partial Class frmMain
         Me.jsmcEmployeeID.DisplayMember = "Name"
         Me.jsmcEmployeeID.ForeColor = System.Drawing.SystemColors.WindowText
         Me.jsmcEmployeeID.HasImage = True
-        Me.jsmcEmployeeID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Middle
+        Me.jsmcEmployeeID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Center
         Me.jsmcEmployeeID.Location = New System.Drawing.Point(925, 0)
         Me.jsmcEmployeeID.Name = "jsmcEmployeeID"
         Me.jsmcEmployeeID.Size = New System.Drawing.Size(195, 26)

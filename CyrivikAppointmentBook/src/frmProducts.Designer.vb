@@ -315,7 +315,7 @@ Partial Class frmProducts
         Me.editSupplierID.ForeColor = System.Drawing.SystemColors.WindowText
         Me.editSupplierID.HasImage = True
         Me.editSupplierID.ImageList = Me.imlIcons
-        Me.editSupplierID.ImageVerticalAlignment = CType(1, Janus.Windows.GridEX.ImageVerticalAlignment)
+        Me.editSupplierID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Center
         Me.editSupplierID.Location = New System.Drawing.Point(146, 109)
         Me.editSupplierID.Name = "editSupplierID"
         Me.editSupplierID.Size = New System.Drawing.Size(477, 24)
@@ -374,7 +374,7 @@ Partial Class frmProducts
         Me.editCategoryID.DisplayMember = "ProductCategoryName"
         Me.editCategoryID.ForeColor = System.Drawing.SystemColors.WindowText
         Me.editCategoryID.HasImage = True
-        Me.editCategoryID.ImageVerticalAlignment = CType(1, Janus.Windows.GridEX.ImageVerticalAlignment)
+        Me.editCategoryID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Center
         Me.editCategoryID.Location = New System.Drawing.Point(146, 151)
         Me.editCategoryID.Name = "editCategoryID"
         Me.editCategoryID.Size = New System.Drawing.Size(478, 24)

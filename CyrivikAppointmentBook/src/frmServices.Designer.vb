@@ -214,7 +214,7 @@ Partial Class frmServices
         Me.editCategoryID.DisplayMember = "ServiceCategoryName"
         Me.editCategoryID.ForeColor = System.Drawing.SystemColors.WindowText
         Me.editCategoryID.HasImage = True
-        Me.editCategoryID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Top
+        Me.editCategoryID.ImageVerticalAlignment = Janus.Windows.GridEX.ImageVerticalAlignment.Near
         Me.editCategoryID.Location = New System.Drawing.Point(133, 109)
         Me.editCategoryID.Name = "editCategoryID"
         Me.editCategoryID.Size = New System.Drawing.Size(463, 24)

@@ -32,11 +32,7 @@ Namespace Janus.Windows.GridEX
         MultipleSelection
     End Enum
     Public Enum FitColumnsMode
-        [Default]
-        Never
         NoFit
-        NoFitColumns
-        None
         SizingColumns
     End Enum
     Public Enum FocusStyle
@@ -89,8 +85,6 @@ Namespace Janus.Windows.GridEX
     Public Enum ImageVerticalAlignment
         Near = 0
         Center = 1
-        Middle = 1
-        Top = 0
     End Enum
     Public Enum BorderStyle
         None

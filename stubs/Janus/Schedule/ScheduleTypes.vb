@@ -8,8 +8,6 @@ Namespace Janus.Windows.Schedule
         WorkWeek = 1
         Week = 2
         Month = 3
-        WeekView = Week
-        MonthView = Month
     End Enum
 
     ''' <summary>Time-slot size, as slots per hour.</summary>
