@@ -228,12 +228,12 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdateOrderDetails(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.Order_Details.GetChanges()
-            If appDT Is Nothing Then Return True
-            daOrderDetails.Update(appDT)
+            Dim changes As DataTable = ds.Order_Details.GetChanges()
+            If changes Is Nothing Then Return True
+            daOrderDetails.Update(changes)
             ' Order details have no autonumber key, so the saved copy is merged back by key.
             ds.Order_Details.AcceptChanges()
-            ds.Merge(appDT)
+            ds.Merge(changes)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -362,12 +362,12 @@ Partial Public Class AppointmentBookDataManager
 
     Public Function UpdatePurchaseDetails(ByVal ds As AppointmentBook) As Boolean
         Try
-            Dim appDT As DataTable = ds.PurchaseDetails.GetChanges()
-            If appDT Is Nothing Then Return True
-            daPurchaseDetails.Update(appDT)
+            Dim changes As DataTable = ds.PurchaseDetails.GetChanges()
+            If changes Is Nothing Then Return True
+            daPurchaseDetails.Update(changes)
             ' As with order details, the saved copy is merged back by key.
             ds.PurchaseDetails.AcceptChanges()
-            ds.Merge(appDT)
+            ds.Merge(changes)
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message, "AppointmentBook", MessageBoxButtons.OK, MessageBoxIcon.Error)
