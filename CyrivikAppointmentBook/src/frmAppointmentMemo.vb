@@ -153,7 +153,7 @@ Public Class frmAppointmentMemo
 
 #End Region
 
-    Private Sub AppointmentMemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAppointmentMemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
